@@ -1,0 +1,74 @@
+Imports System.Data.SqlClient
+Imports System.Data
+Namespace Service_Order_DRATAVIO
+Public Class frm_manualpopup
+    Dim conn As New SqlConnection(commonUser.Common.conn)
+    Dim cmd As SqlCommand = Nothing
+    Private Sub frm_manualpopup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+    End Sub
+
+    Private Sub btn_add_Click(sender As Object, e As EventArgs) Handles btn_add.Click
+        Dim fileids As String = txt_fileid.Text
+        ' Each line break becomes a comma and the carriage return is then dropped, so "101\r\n202"
+        ' becomes "101,202"; a trailing newline leaves a trailing comma.
+        Dim SQLstr As String = fileids.Replace(vbLf, ",")
+        Dim file_id_list As String = SQLstr.Replace(vbCr, "").Replace(" ", " ")
+        Dim dbstring As String
+        Dim dsfile As DataSet
+        Dim da0 As SqlDataAdapter
+        Dim dbstring0 As String
+        Dim dsfile0 As DataSet
+        Dim da As SqlDataAdapter
+
+
+        If conn.State = ConnectionState.Closed Then conn.Open()
+        dbstring = "User_manualQA"
+        cmd = Nothing
+        cmd = New SqlCommand(dbstring, conn)
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.Parameters.AddWithValue("@file_id_LIST", file_id_list)
+        cmd.Parameters.AddWithValue("@uid", commonUser.Common.uID)
+
+        dsfile = New DataSet
+        da0 = New SqlDataAdapter(cmd)
+        da0.Fill(dsfile)
+
+
+        ' Runs after the queueing call on the same connection, so the files just queued can be
+        ' returned.
+        dbstring0 = "getmanualFileid"
+        cmd = Nothing
+        cmd = New SqlCommand(dbstring0, conn)
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.Parameters.AddWithValue("@uid", commonUser.Common.uID)
+        dsfile0 = New DataSet
+        da = New SqlDataAdapter(cmd)
+        da.Fill(dsfile0)
+        ' With no row, the verify screen keeps its current file id.
+        If dsfile0.Tables(0).Rows.Count > 0 Then
+            frm_QAnVerify.txt_fileid.Text = dsfile0.Tables(0).Rows(0).Item("file_id").ToString.Trim
+        End If
+
+        Try
+            ' This checks the popup's own box, not the verify screen's.
+            If txt_fileid.Text = "" Then
+                frm_QAnVerify.getfiledetail(0)
+            End If
+        Catch ex As Exception
+
+        End Try
+        Me.Close()
+    End Sub
+
+    Private Sub txt_fileid_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_fileid.KeyPress
+        ' Only backspace (8) and digits (48-57) are accepted as typed keys; Enter (13) is rejected
+        ' too.
+        If Asc(e.KeyChar) <> 8 Then
+            If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
+                e.Handled = True
+            End If
+        End If
+    End Sub
+End Class
+End Namespace
