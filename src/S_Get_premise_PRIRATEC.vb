@@ -315,55 +315,55 @@ Public Class S_Get_premise_PRIRATEC
 
         End If
         Dim cmbtext As String
-        ' frm_QAnVerify's form type decides which set of fields receives the address.
-        cmbtext = frm_QAnVerify.cmb_formtype.Text.Trim
+        ' ViewandQA's form type decides which set of fields receives the address.
+        cmbtext = ViewandQA.cmb_formtype.Text.Trim
         If cmbtext = "Service Record" Then
-            frm_QAnVerify.txt_StreetNo.Text = StreetNo
-            frm_QAnVerify.ddl_Sub1.Text = Sub1
-            frm_QAnVerify.ddl_Prefix.Text = Prefix
-            frm_QAnVerify.ddl_StreetName.Text = StreetName
-            frm_QAnVerify.ddl_suffix.Text = Suffix
-            frm_QAnVerify.ddl_Type.Text = Type
-            frm_QAnVerify.ddl_CityName.Text = CityName
-            frm_QAnVerify.ddl_TownshipName.Text = TownshipName
-            frm_QAnVerify.txt_PremiseNo.Text = PremiseNo
-            frm_QAnVerify.txt_APT.Text = APT
-            frm_QAnVerify.txt_BLVD.Text = BLVD
-            frm_QAnVerify.txt_SUITE.Text = SUITE
-            frm_QAnVerify.txt_LOT.Text = LOT
-            frm_QAnVerify.ddl_CountyName.Text = CountyName
-            frm_QAnVerify.txt_RuralRoute.Text = RuralRoute
-            frm_QAnVerify.txt_GridCode.Text = GridCode
-            frm_QAnVerify.txt_zipcode.Text = ZipCode
-            frm_QAnVerify.txt_TaxDistrict.Text = TaxDistrict
-            frm_QAnVerify.ddl_LOA.Text = LOA
-            frm_QAnVerify.txt_Development.Text = Development
-            frm_QAnVerify.txt_SiteID.Text = SiteID
+            ViewandQA.txt_StreetNo.Text = StreetNo
+            ViewandQA.ddl_Sub1.Text = Sub1
+            ViewandQA.ddl_Prefix.Text = Prefix
+            ViewandQA.ddl_StreetName.Text = StreetName
+            ViewandQA.ddl_suffix.Text = Suffix
+            ViewandQA.ddl_Type.Text = Type
+            ViewandQA.ddl_CityName.Text = CityName
+            ViewandQA.ddl_TownshipName.Text = TownshipName
+            ViewandQA.txt_PremiseNo.Text = PremiseNo
+            ViewandQA.txt_APT.Text = APT
+            ViewandQA.txt_BLVD.Text = BLVD
+            ViewandQA.txt_SUITE.Text = SUITE
+            ViewandQA.txt_LOT.Text = LOT
+            ViewandQA.ddl_CountyName.Text = CountyName
+            ViewandQA.txt_RuralRoute.Text = RuralRoute
+            ViewandQA.txt_GridCode.Text = GridCode
+            ViewandQA.txt_zipcode.Text = ZipCode
+            ViewandQA.txt_TaxDistrict.Text = TaxDistrict
+            ViewandQA.ddl_LOA.Text = LOA
+            ViewandQA.txt_Development.Text = Development
+            ViewandQA.txt_SiteID.Text = SiteID
         ElseIf cmbtext = "Service Record-2" Then
-            frm_QAnVerify.txt_StreetNo2.Text = StreetNo
-            frm_QAnVerify.ddl_Sub1_2.Text = Sub1
-            frm_QAnVerify.ddl_Prefix2.Text = Prefix
-            frm_QAnVerify.ddl_StreetName2.Text = StreetName
-            frm_QAnVerify.ddl_suffix2.Text = Suffix
-            frm_QAnVerify.ddl_Type2.Text = Type
-            frm_QAnVerify.ddl_CityName2.Text = CityName
-            frm_QAnVerify.ddl_TownshipName2.Text = TownshipName
-            frm_QAnVerify.txt_PremiseNo2.Text = PremiseNo
-            frm_QAnVerify.txt_APT2.Text = APT
-            frm_QAnVerify.txt_BLVD2.Text = BLVD
-            frm_QAnVerify.txt_SUITE2.Text = SUITE
-            frm_QAnVerify.txt_LOT2.Text = LOT
-            frm_QAnVerify.ddl_CountyName2.Text = CountyName
-            frm_QAnVerify.txt_RuralRoute2.Text = RuralRoute
-            frm_QAnVerify.txt_GridCode2.Text = GridCode
-            frm_QAnVerify.txt_zipcode2.Text = ZipCode
-            frm_QAnVerify.txt_TaxDistrict2.Text = TaxDistrict
-            frm_QAnVerify.txt_Development2.Text = Development
-            frm_QAnVerify.ddl_LOA2.Text = LOA
-            frm_QAnVerify.txt_OperatingArea2.Text = LOA
-            frm_QAnVerify.txt_LOCdescription2.Text = OperatingArea
-            frm_QAnVerify.txt_SiteID2.Text = SiteID
-            frm_QAnVerify.ddl_CountyName2.Focus()
+            ViewandQA.txt_StreetNo2.Text = StreetNo
+            ViewandQA.ddl_Sub1_2.Text = Sub1
+            ViewandQA.ddl_Prefix2.Text = Prefix
+            ViewandQA.ddl_StreetName2.Text = StreetName
+            ViewandQA.ddl_suffix2.Text = Suffix
+            ViewandQA.ddl_Type2.Text = Type
+            ViewandQA.ddl_CityName2.Text = CityName
+            ViewandQA.ddl_TownshipName2.Text = TownshipName
+            ViewandQA.txt_PremiseNo2.Text = PremiseNo
+            ViewandQA.txt_APT2.Text = APT
+            ViewandQA.txt_BLVD2.Text = BLVD
+            ViewandQA.txt_SUITE2.Text = SUITE
+            ViewandQA.txt_LOT2.Text = LOT
+            ViewandQA.ddl_CountyName2.Text = CountyName
+            ViewandQA.txt_RuralRoute2.Text = RuralRoute
+            ViewandQA.txt_GridCode2.Text = GridCode
+            ViewandQA.txt_zipcode2.Text = ZipCode
+            ViewandQA.txt_TaxDistrict2.Text = TaxDistrict
+            ViewandQA.txt_Development2.Text = Development
+            ViewandQA.ddl_LOA2.Text = LOA
+            ViewandQA.txt_OperatingArea2.Text = LOA
+            ViewandQA.txt_LOCdescription2.Text = OperatingArea
+            ViewandQA.txt_SiteID2.Text = SiteID
+            ViewandQA.ddl_CountyName2.Focus()
 
 
         End If

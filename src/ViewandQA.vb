@@ -63,11 +63,6 @@ Partial Public Class ViewandQA
     ''' It is one client for every open ViewandQA window, not one per form.
     ''' </summary>
     Private Shared readonly s3Client As IAmazonS3
-    ''' <summary>
-    ''' Const members are implicitly Shared and are compiled into the assembly. Changing the bucket,
-    ''' key id or secret means rebuilding, not editing configuration.
-    ''' </summary>
-    Const bucketName As String = "scan.files.example"
 
     ''' <summary>
     ''' Every WithEvents field above is Nothing until InitializeComponent returns. Any code added

@@ -4,6 +4,12 @@ Namespace Service_Order_DRATAVIO
 Public Class frm_manualpopup
     Dim conn As New SqlConnection(commonUser.Common.conn)
     Dim cmd As SqlCommand = Nothing
+    ' The QA screen is C#, out of this project's reach: the open one is reached late-bound.
+    Private ReadOnly Property frm_QAnVerify As Object
+        Get
+            Return Application.OpenForms("frm_QAnVerify")
+        End Get
+    End Property
     Private Sub frm_manualpopup_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
