@@ -37,6 +37,9 @@ Public Class frm_main
         AddScreen(buttons, "Assign", Sub() frm_assign_PRIRATEC.Show())
         AddScreen(buttons, "Reassign", Sub() frm_Reassign_PRIRATEC.Show())
         AddScreen(buttons, "Manual QA", Sub() frm_manualpopup.Show())
+        AddScreen(buttons, "Data Entry", Sub() OpenGeneric("frm_dataentry"))
+        AddScreen(buttons, "Re-Data Entry", Sub() OpenGeneric("frm_redataentry"))
+        AddScreen(buttons, "QA and Verify", Sub() OpenGeneric("frm_QAnVerify"))
         ClientSize = New Size(260, buttons.Controls.Count * 36 + 10)
     End Sub
 
