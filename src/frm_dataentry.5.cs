@@ -6,7 +6,6 @@ namespace Service_Order_DRATAVIO
     using System.Drawing.Printing;
     using System.Windows.Forms;
 
-    [Microsoft.VisualBasic.CompilerServices.DesignerGenerated]
     public partial class frm_dataentry : Form
     {
         /// <summary>

@@ -2,7 +2,6 @@ namespace Service_Order_DRATAVIO {
     using System;
     using System.Windows.Forms;
     using System.Data.SqlClient;
-    using AxAcroPDFLib;
 
     public partial class frm_dataentry : System.Windows.Forms.Form
     {

@@ -4,8 +4,7 @@ using Microsoft.VisualBasic.CompilerServices;
 
 namespace Service_Order_DRATAVIO
 {
-    [Microsoft.VisualBasic.CompilerServices.DesignerGenerated()]
-    public class frm_dataentry : System.Windows.Forms.Form
+    public partial class frm_dataentry : System.Windows.Forms.Form
     {
         private System.Data.SqlClient.SqlConnection conn;
 

@@ -1,7 +1,5 @@
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
-using Service_Order_DRATAVIO.My;
-using Service_Order_DRATAVIO.My.Resources;
 using System;
 using System.Diagnostics;
 using System.Runtime.CompilerServices;

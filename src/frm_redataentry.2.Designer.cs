@@ -4,7 +4,6 @@ using Microsoft.VisualBasic.CompilerServices;
 
 namespace Service_Order_DRATAVIO
 {
-[Microsoft.VisualBasic.CompilerServices.DesignerGenerated()]
 public partial class frm_redataentry : System.Windows.Forms.Form
 {
 private void getfiledata(int file_id)

@@ -6,7 +6,6 @@ using System.Windows.Forms;
 using Service_Order_DRATAVIO;
 namespace Service_Order_DRATAVIO
 {
-  [DesignerGenerated()]
   public partial class frm_redataentry : Form
   {
     #region " Windows Form Designer generated code "

@@ -1,5 +1,4 @@
 using System.Windows.Forms;
-using AcroPDFLib;
 using System.Data.SqlClient;
 using System.Data;
 using Microsoft.VisualBasic;

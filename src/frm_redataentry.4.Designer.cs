@@ -1,6 +1,5 @@
 namespace Service_Order_DRATAVIO
 {
-    [Microsoft.VisualBasic.CompilerServices.DesignerGenerated()]
     public partial class frm_redataentry : System.Windows.Forms.Form
     {
 

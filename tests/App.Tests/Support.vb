@@ -95,7 +95,8 @@ Public Module Screens
         Dim port = Environment.GetEnvironmentVariable("TDS_PORT")
         If port IsNot Nothing Then commonUser.Common.conn = commonUser.Common.conn.Replace(",14330;", "," & port & ";")
         Dim main As New frm_main
-        main.Controls(0).Controls.Cast(Of Control).First(Function(b) b.Text = caption).PerformClick()
+        main.Show()
+        main.Controls(0).Controls.OfType(Of Button).First(Function(b) b.Text = caption).PerformClick()
         Return Application.OpenForms.OfType(Of T).Single()
     End Function
 

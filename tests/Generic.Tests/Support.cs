@@ -96,7 +96,8 @@ public static class Screens
         var port = Environment.GetEnvironmentVariable("TDS_PORT");
         if (port != null) Service_Order_DRATAVIO.commonUser.Common.conn = Service_Order_DRATAVIO.commonUser.Common.conn.Replace(",14330;", "," + port + ";");
         var main = new frm_main();
-        main.Controls[0].Controls.Cast<Control>().First(b => b.Text == caption).PerformClick();
+        main.Show();
+        main.Controls[0].Controls.OfType<Button>().First(b => b.Text == caption).PerformClick();
         return Application.OpenForms.OfType<T>().Single();
     }
 
