@@ -227,9 +227,8 @@ sealed class Session
         uint seq, wndw;
         lock (this)
         {
-            var waitUntil = DateTime.UtcNow.AddSeconds(60);
-            while (!closed && (int)(sendSeq + 1 - peerHighWater) > 0 && DateTime.UtcNow < waitUntil)
-                Monitor.Wait(this, 1000);
+            // MC-SMP flow control: wait until the client's window admits the next sequence number.
+            while (!closed && (int)(sendSeq + 1 - peerHighWater) > 0) Monitor.Wait(this, 1000);
             if (closed) return;
             seq = ++sendSeq;
             wndw = recvSeq + Connection.RecvWindow;
