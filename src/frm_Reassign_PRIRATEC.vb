@@ -253,8 +253,8 @@ Public Class frm_Reassign_PRIRATEC
         Try
 
             If conn.State = ConnectionState.Closed Then conn.Open()
-            ' A negative drawer ID counts as no drawer chosen. Zero passes this check.
-            If ddl_drawer.SelectedValue < 0 Then
+            ' No drawer chosen (Nothing counts as 0) or a drawer id below 1 is refused.
+            If ddl_drawer.SelectedValue <= 0 Then
                 MsgBox("Select Drawer.", vbOKOnly + vbInformation, "Re-Assigning Card")
                 Exit Sub
             End If
