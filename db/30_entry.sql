@@ -101,7 +101,32 @@ CREATE PROCEDURE AddNew_Data(
     IN SUITE VARCHAR(50), IN LOT_NUMBER VARCHAR(50), IN Comments VARCHAR(2000),
     IN MAIN_SIZE VARCHAR(50), IN MAIN_TYPE VARCHAR(50),
     IN GIS_ID VARCHAR(100), IN OperatingArea VARCHAR(100), IN LOC_Description VARCHAR(200),
-    IN ContentType VARCHAR(100))
+    IN ContentType VARCHAR(100),
+    -- the generic screen (frm_dataentry) sends these as well
+    IN name VARCHAR(200), IN service_wo_no VARCHAR(200), IN pipe_type VARCHAR(200),
+    IN pressure VARCHAR(200), IN size_of_tap VARCHAR(200), IN length_main_to_curb_valve_ft INT,
+    IN length_main_to_curb_valve_in INT, IN length_curb_valve_to_property_line_ft INT,
+    IN length_curb_valve_to_property_line_in INT, IN length_main_to_property_line_ft INT,
+    IN length_main_to_property_line_in INT, IN length_property_line_to_meter_ft INT,
+    IN length_property_line_to_meter_in INT, IN size_of_main VARCHAR(200),
+    IN type_of_main VARCHAR(200), IN depth_of_main VARCHAR(200), IN tested_with VARCHAR(200),
+    IN tested_to VARCHAR(200), IN psig_for_minutes VARCHAR(200),
+    IN installed_by_contractor VARCHAR(200), IN foreman VARCHAR(200), IN f_stub TINYINT,
+    IN f_inserted TINYINT, IN f_retired TINYINT, IN f_leak TINYINT, IN f_split TINYINT,
+    IN pipe_condition VARCHAR(200), IN lenmtrtomain INT, IN sceginspect VARCHAR(200),
+    IN nature_of_work VARCHAR(200), IN kind_of_joint VARCHAR(200), IN split_sleeve VARCHAR(200),
+    IN loc_of_cock VARCHAR(200), IN kind_of_box VARCHAR(200), IN type_coating VARCHAR(200),
+    IN reason_of_abandon VARCHAR(200), IN f_noblow TINYINT, IN f_gassource TINYINT,
+    IN f_tappingtee TINYINT, IN f_linesealed TINYINT, IN f_defcoatcor TINYINT,
+    IN f_multimeter VARCHAR(10), IN f_serstop TINYINT, IN f_cathodpro TINYINT, IN f_tee TINYINT,
+    IN f_taptee TINYINT, IN f_galvanized TINYINT, IN tap_t_size VARCHAR(200),
+    IN tap_t_inlet VARCHAR(200), IN tap_t_outlet VARCHAR(200), IN f_insulated TINYINT,
+    IN f_anoderiser TINYINT, IN otheranode_lbs VARCHAR(200), IN connection_data VARCHAR(200),
+    IN misc_card_type VARCHAR(200), IN f_relocate TINYINT, IN f_replace TINYINT,
+    IN main_year_installed VARCHAR(200), IN a_ps_reading VARCHAR(200),
+    IN total_anodes_1 VARCHAR(200), IN total_anodes_17 VARCHAR(200), IN lr VARCHAR(200),
+    IN inches_wc VARCHAR(200), IN RetiredSize VARCHAR(200), IN UnitsRetired VARCHAR(200),
+    IN LengthRetired VARCHAR(200), IN RetiredQty VARCHAR(200), IN `2LbSystem` TINYINT)
 BEGIN
     CALL sc_save_service_data(file_id, file_name, file_type, add_streetno, add_prefix, add_prefix_2,
         add_streetname, add_suffix, street_suffix_cd, STREET_LOCATION_1_CD, STREET_LOCATION_2_CD,
@@ -111,6 +136,21 @@ BEGIN
         TaxDistrict, ZipCode, EFV, STUB, PIPE_SIZE, PIPE_LENGTH, APARTMENT_NUMBER, BUILDING_NUMBER,
         SUITE, LOT_NUMBER, Comments, MAIN_SIZE, MAIN_TYPE, GIS_ID, OperatingArea, LOC_Description,
         ContentType);
+    CALL sc_save_dataentry_data(
+        file_id, name, service_wo_no, pipe_type, pressure, size_of_tap,
+        length_main_to_curb_valve_ft, length_main_to_curb_valve_in,
+        length_curb_valve_to_property_line_ft, length_curb_valve_to_property_line_in,
+        length_main_to_property_line_ft, length_main_to_property_line_in,
+        length_property_line_to_meter_ft, length_property_line_to_meter_in, size_of_main,
+        type_of_main, depth_of_main, tested_with, tested_to, psig_for_minutes,
+        installed_by_contractor, foreman, f_stub, f_inserted, f_retired, f_leak, f_split,
+        pipe_condition, lenmtrtomain, sceginspect, nature_of_work, kind_of_joint, split_sleeve,
+        loc_of_cock, kind_of_box, type_coating, reason_of_abandon, f_noblow, f_gassource,
+        f_tappingtee, f_linesealed, f_defcoatcor, f_multimeter, f_serstop, f_cathodpro, f_tee,
+        f_taptee, f_galvanized, tap_t_size, tap_t_inlet, tap_t_outlet, f_insulated, f_anoderiser,
+        otheranode_lbs, connection_data, misc_card_type, f_relocate, f_replace, main_year_installed,
+        a_ps_reading, total_anodes_1, total_anodes_17, lr, inches_wc, RetiredSize, UnitsRetired,
+        LengthRetired, RetiredQty, `2LbSystem`);
 END //
 
 DROP PROCEDURE IF EXISTS Update_Data //
@@ -131,7 +171,32 @@ CREATE PROCEDURE Update_Data(
     IN SUITE VARCHAR(50), IN LOT_NUMBER VARCHAR(50), IN Comments VARCHAR(2000),
     IN MAIN_SIZE VARCHAR(50), IN MAIN_TYPE VARCHAR(50),
     IN GIS_ID VARCHAR(100), IN OperatingArea VARCHAR(100), IN LOC_Description VARCHAR(200),
-    IN ContentType VARCHAR(100))
+    IN ContentType VARCHAR(100),
+    -- the generic screen (frm_dataentry) sends these as well
+    IN name VARCHAR(200), IN service_wo_no VARCHAR(200), IN pipe_type VARCHAR(200),
+    IN pressure VARCHAR(200), IN size_of_tap VARCHAR(200), IN length_main_to_curb_valve_ft INT,
+    IN length_main_to_curb_valve_in INT, IN length_curb_valve_to_property_line_ft INT,
+    IN length_curb_valve_to_property_line_in INT, IN length_main_to_property_line_ft INT,
+    IN length_main_to_property_line_in INT, IN length_property_line_to_meter_ft INT,
+    IN length_property_line_to_meter_in INT, IN size_of_main VARCHAR(200),
+    IN type_of_main VARCHAR(200), IN depth_of_main VARCHAR(200), IN tested_with VARCHAR(200),
+    IN tested_to VARCHAR(200), IN psig_for_minutes VARCHAR(200),
+    IN installed_by_contractor VARCHAR(200), IN foreman VARCHAR(200), IN f_stub TINYINT,
+    IN f_inserted TINYINT, IN f_retired TINYINT, IN f_leak TINYINT, IN f_split TINYINT,
+    IN pipe_condition VARCHAR(200), IN lenmtrtomain INT, IN sceginspect VARCHAR(200),
+    IN nature_of_work VARCHAR(200), IN kind_of_joint VARCHAR(200), IN split_sleeve VARCHAR(200),
+    IN loc_of_cock VARCHAR(200), IN kind_of_box VARCHAR(200), IN type_coating VARCHAR(200),
+    IN reason_of_abandon VARCHAR(200), IN f_noblow TINYINT, IN f_gassource TINYINT,
+    IN f_tappingtee TINYINT, IN f_linesealed TINYINT, IN f_defcoatcor TINYINT,
+    IN f_multimeter VARCHAR(10), IN f_serstop TINYINT, IN f_cathodpro TINYINT, IN f_tee TINYINT,
+    IN f_taptee TINYINT, IN f_galvanized TINYINT, IN tap_t_size VARCHAR(200),
+    IN tap_t_inlet VARCHAR(200), IN tap_t_outlet VARCHAR(200), IN f_insulated TINYINT,
+    IN f_anoderiser TINYINT, IN otheranode_lbs VARCHAR(200), IN connection_data VARCHAR(200),
+    IN misc_card_type VARCHAR(200), IN f_relocate TINYINT, IN f_replace TINYINT,
+    IN main_year_installed VARCHAR(200), IN a_ps_reading VARCHAR(200),
+    IN total_anodes_1 VARCHAR(200), IN total_anodes_17 VARCHAR(200), IN lr VARCHAR(200),
+    IN inches_wc VARCHAR(200), IN RetiredSize VARCHAR(200), IN UnitsRetired VARCHAR(200),
+    IN LengthRetired VARCHAR(200), IN RetiredQty VARCHAR(200), IN `2LbSystem` TINYINT)
 BEGIN
     CALL sc_save_service_data(file_id, file_name, file_type, add_streetno, add_prefix, add_prefix_2,
         add_streetname, add_suffix, street_suffix_cd, STREET_LOCATION_1_CD, STREET_LOCATION_2_CD,
@@ -141,6 +206,21 @@ BEGIN
         TaxDistrict, ZipCode, EFV, STUB, PIPE_SIZE, PIPE_LENGTH, APARTMENT_NUMBER, BUILDING_NUMBER,
         SUITE, LOT_NUMBER, Comments, MAIN_SIZE, MAIN_TYPE, GIS_ID, OperatingArea, LOC_Description,
         ContentType);
+    CALL sc_save_dataentry_data(
+        file_id, name, service_wo_no, pipe_type, pressure, size_of_tap,
+        length_main_to_curb_valve_ft, length_main_to_curb_valve_in,
+        length_curb_valve_to_property_line_ft, length_curb_valve_to_property_line_in,
+        length_main_to_property_line_ft, length_main_to_property_line_in,
+        length_property_line_to_meter_ft, length_property_line_to_meter_in, size_of_main,
+        type_of_main, depth_of_main, tested_with, tested_to, psig_for_minutes,
+        installed_by_contractor, foreman, f_stub, f_inserted, f_retired, f_leak, f_split,
+        pipe_condition, lenmtrtomain, sceginspect, nature_of_work, kind_of_joint, split_sleeve,
+        loc_of_cock, kind_of_box, type_coating, reason_of_abandon, f_noblow, f_gassource,
+        f_tappingtee, f_linesealed, f_defcoatcor, f_multimeter, f_serstop, f_cathodpro, f_tee,
+        f_taptee, f_galvanized, tap_t_size, tap_t_inlet, tap_t_outlet, f_insulated, f_anoderiser,
+        otheranode_lbs, connection_data, misc_card_type, f_relocate, f_replace, main_year_installed,
+        a_ps_reading, total_anodes_1, total_anodes_17, lr, inches_wc, RetiredSize, UnitsRetired,
+        LengthRetired, RetiredQty, `2LbSystem`);
 END //
 
 -- @var 'SUBMIT' (first save) / 'UPDATE': marks the card keyed (processed = 1)
@@ -322,19 +402,37 @@ BEGIN
      WHERE f.assigned_to = assignedto;
 END //
 
--- keyed data of a card, no row when nothing is stored.  The first columns are in a fixed order
--- (0 file_id, 1 file_name, 2 file_type, 3-8 address, 9 Status, 10 date_installed, 11 city,
--- 12 subdivision); the VB screens read by name.
+-- keyed data of a card, no row when nothing is stored.  The generic screen (frm_dataentry) reads
+-- the first 86 columns by position: 0 file_id, 1 file_name, 2 file_type, 3-8 address, 9 name,
+-- 10 date_installed, 11 city, 12 subdivision, ... in the order of its save parameters, except
+-- that it reads the 2 lb flag at 80 and inches WC at 85.  The PRIRATEC screens read by name.
 DROP PROCEDURE IF EXISTS SO_FrmDataentry_getfiledata //
 CREATE PROCEDURE SO_FrmDataentry_getfiledata(IN fileid INT)
 BEGIN
-    SELECT d.file_id, d.file_name, d.file_type,
-           d.add_streetno, d.add_prefix, d.add_prefix_2, d.add_streetname, d.add_suffix, d.street_suffix_cd,
-           d.Status, d.date_installed, d.city, d.subdivision,
-           d.STREET_LOCATION_1_CD, d.STREET_LOCATION_2_CD, d.County_Name, d.Township_Name,
-           d.PREMISE_NO, d.Site_ID, d.LOA, d.Linen_Number, d.Material_Type, d.Riser_Type, d.Grid_Code,
-           d.TypeOfService, d.Regulator_install_Dt, d.DATE_ABANDON, d.remark, d.RuralRoute,
-           d.Development, d.ServiceSketch, d.TaxDistrict, d.ZipCode, d.EFV, d.STUB, d.PIPE_SIZE,
+    SELECT
+           d.file_id, d.file_name, d.file_type, d.add_streetno, d.add_prefix, d.add_prefix_2,
+           d.add_streetname, d.add_suffix, d.street_suffix_cd, d.name, d.date_installed, d.city,
+           d.subdivision, d.service_wo_no, d.PIPE_SIZE, d.pipe_type, d.pressure, d.size_of_tap,
+           d.length_main_to_curb_valve_ft, d.length_main_to_curb_valve_in,
+           d.length_curb_valve_to_property_line_ft, d.length_curb_valve_to_property_line_in,
+           d.length_main_to_property_line_ft, d.length_main_to_property_line_in,
+           d.length_property_line_to_meter_ft, d.length_property_line_to_meter_in, d.size_of_main,
+           d.type_of_main, d.depth_of_main, d.tested_with, d.tested_to, d.psig_for_minutes,
+           d.installed_by_contractor, d.foreman, d.remark, d.PREMISE_NO, d.f_stub, d.f_inserted,
+           d.f_retired, d.f_leak, d.f_split, d.pipe_condition, d.lenmtrtomain, d.sceginspect,
+           d.nature_of_work, d.kind_of_joint, d.split_sleeve, d.loc_of_cock, d.kind_of_box,
+           d.type_coating, d.DATE_ABANDON, d.reason_of_abandon, d.f_noblow, d.f_gassource,
+           d.f_tappingtee, d.f_linesealed, d.f_defcoatcor, d.f_multimeter, d.f_serstop,
+           d.f_cathodpro, d.f_tee, d.f_taptee, d.f_galvanized, d.tap_t_size, d.tap_t_inlet,
+           d.tap_t_outlet, d.f_insulated, d.f_anoderiser, d.otheranode_lbs, d.connection_data,
+           d.misc_card_type, d.f_relocate, d.f_replace, d.STREET_LOCATION_1_CD,
+           d.STREET_LOCATION_2_CD, d.main_year_installed, d.a_ps_reading, d.total_anodes_1,
+           d.total_anodes_17, d.lr, d.f_2LbSystem AS `2LbSystem`, d.RetiredSize, d.UnitsRetired,
+           d.LengthRetired, d.RetiredQty, d.inches_wc,
+           -- the PRIRATEC screen reads these by name
+           d.County_Name, d.Township_Name, d.Site_ID, d.LOA, d.Linen_Number, d.Material_Type,
+           d.Riser_Type, d.Grid_Code, d.TypeOfService, d.Status, d.Regulator_install_Dt,
+           d.RuralRoute, d.Development, d.ServiceSketch, d.TaxDistrict, d.ZipCode, d.EFV, d.STUB,
            d.PIPE_LENGTH, d.APARTMENT_NUMBER, d.BUILDING_NUMBER, d.SUITE, d.LOT_NUMBER, d.Comments,
            d.MAIN_SIZE, d.MAIN_TYPE, d.GIS_ID, d.OperatingArea, d.LOC_Description, d.ContentType,
            COALESCE(f.last_remark, '') AS last_remark

@@ -18,11 +18,12 @@ Partial Public Class PRIRATEC_EntryTest
     Private Shared ReadOnly bucketRegion As RegionEndpoint = RegionEndpoint.USWest2
 
     ''' <summary>
-    ''' The file details are loaded before the default form type is set.
+    ''' The default form type is set before the file details are loaded, so a saved card's own
+    ''' form type (set by getfiledata) stays.
     ''' </summary>
     Private Sub PRIRATEC_EntryTest_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        getfiledetail(getminfile_notprocessed())
         cmb_formtype.Text = "Service Record"
+        getfiledetail(getminfile_notprocessed())
         ' The pass comment controls appear only when commonUser.env equals "Prod - I" exactly. The
         ' comparison is case-sensitive, so any other value hides them.
         If commonUser.env = "Prod - I" Then

@@ -161,7 +161,7 @@ Partial Public Class PRIRATEC_EntryTest
             txt_LOCdescription2.Text = ""
             txt_Comments2.Text = ""
             txt_Development2.Text = ""
-            ddl_ServiceSketch2.Text = ""
+            ddl_ServiceSketch2.SelectedIndex = -1
             txt_ContentType2.Text = ""
             ddl_EFV2.SelectedIndex = -1
             ddl_STUB2.SelectedIndex = -1

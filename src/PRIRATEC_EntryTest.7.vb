@@ -564,7 +564,7 @@ Partial Public Class PRIRATEC_EntryTest
                     End If
                     ' As in the first branch, the street values are applied only after
                     ' Fill_Streetname returns.
-                    Fill_Streetname(ddl_StreetName, StreetNo, directional, preDire)
+                    Fill_Streetname(ddl_StreetName2, StreetNo, directional, preDire)
                     txt_StreetNo2.Text = StreetNo
                     ddl_Sub1_2.Text = directional
                     ddl_Prefix2.Text = preDire

@@ -239,7 +239,7 @@ Partial Public Class PRIRATEC_EntryTest
                 ddl_suffix2.Text = ""
                 ddl_Type2.Text = ""
                 txt_APT2.Text = ""
-                txt_APT2.Text = ""
+                txt_BLVD2.Text = ""
                 ddl_CountyName2.Text = ""
                 ddl_TownshipName2.Text = ""
                 ddl_CityName2.Text = ""
@@ -250,7 +250,8 @@ Partial Public Class PRIRATEC_EntryTest
                 txt_zipcode2.Text = ""
                 txt_TaxDistrict2.Text = ""
                 txt_Development2.Text = ""
-                ddl_LOA2.Text = ""
+                txt_SUITE2.Text = ""
+                txt_LOT2.Text = ""
 
                 txt_OperatingArea2.Text = ""
 

@@ -201,7 +201,7 @@ Public Class S_Get_premise_PRIRATEC
     End Sub
 
     ''' <summary>
-    ''' Copies the selected match into the open frm_QAnVerify and closes this dialog.
+    ''' Copies the selected match into the open ViewandQA and closes this dialog.
     ''' </summary>
     Private Sub gdv_overall_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gdv_overall.CellDoubleClick
         If gdv_overall.Rows.Count = 0 Then

@@ -162,13 +162,13 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("Material_Type").ToString() <> "") Then
                     ddl_MaterialType.Text = ds.Tables(0).Rows(0)("Material_Type").ToString().Trim()
                 Else
-                    ddl_MaterialType.Text = ""
+                    ddl_MaterialType.SelectedIndex = -1
                 End If
 
                 If (ds.Tables(0).Rows(0)("Riser_Type").ToString() <> "") Then
                     ddl_RiserType.Text = ds.Tables(0).Rows(0)("Riser_Type").ToString().Trim()
                 Else
-                    ddl_RiserType.Text = ""
+                    ddl_RiserType.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("Grid_Code").ToString() <> "") Then
                     txt_GridCode.Text = ds.Tables(0).Rows(0)("Grid_Code").ToString().Trim()
@@ -178,7 +178,7 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("TypeOfService").ToString() <> "") Then
                     ddl_TypeService.Text = ds.Tables(0).Rows(0)("TypeOfService").ToString().Trim()
                 Else
-                    ddl_TypeService.Text = ""
+                    ddl_TypeService.SelectedIndex = -1
                 End If
 
                 ' A stored date equal to 1/1/1900 means no date and is shown as an empty box. The
@@ -239,7 +239,7 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("ServiceSketch").ToString() <> "") Then
                     ddl_ServiceSketch.Text = ds.Tables(0).Rows(0)("ServiceSketch").ToString().Trim()
                 Else
-                    ddl_ServiceSketch.Text = ""
+                    ddl_ServiceSketch.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("TaxDistrict").ToString() <> "") Then
                     txt_TaxDistrict.Text = ds.Tables(0).Rows(0)("TaxDistrict").ToString().Trim()
@@ -254,17 +254,17 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("EFV").ToString() <> "") Then
                     ddl_EFV.Text = ds.Tables(0).Rows(0)("EFV").ToString().Trim()
                 Else
-                    ddl_EFV.Text = ""
+                    ddl_EFV.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("STUB").ToString() <> "") Then
                     ddl_STUB.Text = ds.Tables(0).Rows(0)("STUB").ToString().Trim()
                 Else
-                    ddl_STUB.Text = ""
+                    ddl_STUB.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("PIPE_SIZE").ToString() <> "") Then
                     ddl_MaterialSize.Text = ds.Tables(0).Rows(0)("PIPE_SIZE").ToString().Trim()
                 Else
-                    ddl_MaterialSize.Text = ""
+                    ddl_MaterialSize.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("PIPE_LENGTH").ToString() <> "") Then
                     txt_MaterialLength.Text = ds.Tables(0).Rows(0)("PIPE_LENGTH").ToString().Trim()
@@ -299,12 +299,12 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("MAIN_SIZE").ToString() <> "") Then
                     ddl_MAIN_SIZE.Text = ds.Tables(0).Rows(0)("MAIN_SIZE").ToString().Trim()
                 Else
-                    ddl_MAIN_SIZE.Text = ""
+                    ddl_MAIN_SIZE.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("MAIN_TYPE").ToString() <> "") Then
                     ddl_MAIN_TYPE.Text = ds.Tables(0).Rows(0)("MAIN_TYPE").ToString().Trim()
                 Else
-                    ddl_MAIN_TYPE.Text = ""
+                    ddl_MAIN_TYPE.SelectedIndex = -1
                 End If
                 '-----------------End-------------
             ElseIf (file_type = "Service Record-2") Then
@@ -407,13 +407,13 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("Material_Type").ToString() <> "") Then
                     ddl_MaterialType2.Text = ds.Tables(0).Rows(0)("Material_Type").ToString().Trim()
                 Else
-                    ddl_MaterialType2.Text = ""
+                    ddl_MaterialType2.SelectedIndex = -1
                 End If
                 '-------------------------------------------------------------------------
                 If (ds.Tables(0).Rows(0)("Riser_Type").ToString() <> "") Then
                     ddl_RiserType2.Text = ds.Tables(0).Rows(0)("Riser_Type").ToString().Trim()
                 Else
-                    ddl_RiserType2.Text = ""
+                    ddl_RiserType2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("Grid_Code").ToString() <> "") Then
                     txt_GridCode2.Text = ds.Tables(0).Rows(0)("Grid_Code").ToString().Trim()
@@ -423,7 +423,7 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("TypeOfService").ToString() <> "") Then
                     ddl_TypeService2.Text = ds.Tables(0).Rows(0)("TypeOfService").ToString().Trim()
                 Else
-                    ddl_TypeService2.Text = ""
+                    ddl_TypeService2.SelectedIndex = -1
                 End If
 
                 ' As in the first layout, 1/1/1900 means no date, and a null column makes CDate
@@ -501,7 +501,7 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("ServiceSketch").ToString() <> "") Then
                     ddl_ServiceSketch2.Text = ds.Tables(0).Rows(0)("ServiceSketch").ToString().Trim()
                 Else
-                    ddl_ServiceSketch2.Text = ""
+                    ddl_ServiceSketch2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("ContentType").ToString() <> "") Then
                     txt_ContentType2.Text = ds.Tables(0).Rows(0)("ContentType").ToString().Trim()
@@ -517,17 +517,17 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("EFV").ToString() <> "") Then
                     ddl_EFV2.Text = ds.Tables(0).Rows(0)("EFV").ToString().Trim()
                 Else
-                    ddl_EFV2.Text = ""
+                    ddl_EFV2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("STUB").ToString() <> "") Then
                     ddl_STUB2.Text = ds.Tables(0).Rows(0)("STUB").ToString().Trim()
                 Else
-                    ddl_STUB2.Text = ""
+                    ddl_STUB2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("PIPE_SIZE").ToString() <> "") Then
                     ddl_MaterialSize2.Text = ds.Tables(0).Rows(0)("PIPE_SIZE").ToString().Trim()
                 Else
-                    ddl_MaterialSize2.Text = ""
+                    ddl_MaterialSize2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("PIPE_LENGTH").ToString() <> "") Then
                     txt_MaterialLength2.Text = ds.Tables(0).Rows(0)("PIPE_LENGTH").ToString().Trim()
@@ -558,13 +558,13 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("MAIN_SIZE").ToString() <> "") Then
                     ddl_MAIN_SIZE2.Text = ds.Tables(0).Rows(0)("MAIN_SIZE").ToString().Trim()
                 Else
-                    ddl_MAIN_SIZE2.Text = ""
+                    ddl_MAIN_SIZE2.SelectedIndex = -1
                 End If
 
                 If (ds.Tables(0).Rows(0)("MAIN_TYPE").ToString() <> "") Then
                     ddl_MAIN_TYPE2.Text = ds.Tables(0).Rows(0)("MAIN_TYPE").ToString().Trim()
                 Else
-                    ddl_MAIN_TYPE2.Text = ""
+                    ddl_MAIN_TYPE2.SelectedIndex = -1
                 End If
 
                 'Service record -2

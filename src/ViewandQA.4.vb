@@ -211,6 +211,20 @@ Partial Public Class ViewandQA
 
 
     End Sub
+    ''' <summary>
+    ''' View Msg: the card's details and remarks, handed to frm_vwMsg through
+    ''' commonUser.Common.imageid as Quick View does.
+    ''' </summary>
+    Private Sub btn_vwMsg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_vwMsg.Click
+        If txt_fileid.Text.Trim() <> "" Then
+            commonUser.Common.imageid = txt_fileid.Text.Trim()
+            Dim frm_msg As New frm_vwMsg
+            frm_msg.ShowDialog()
+        Else
+            MsgBox("Please Enter File ID", MsgBoxStyle.Information, "Go")
+            txt_fileid.Focus()
+        End If
+    End Sub
     ' btn_go Click event
     Private Sub btn_go_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_go.Click
 
@@ -302,7 +316,7 @@ Partial Public Class ViewandQA
             Dim result As DialogResult
             ' ServiceSketch and TypeOfService block the save. GridCode, MaterialType and Township
             ' only need confirmation. The "Service Record-2" branch has no GridCode check.
-            If cmb_formtype.Text = "Service Record" Then
+            If cmb_formtype.Text.Trim() = "Service Record" Then
                 If ddl_ServiceSketch.Text.Trim() = "" Then
                     MsgBox("ServiceSketch can not be left blank.", MsgBoxStyle.Information, "Data View N QA")
                     ddl_ServiceSketch.Focus()
@@ -426,7 +440,7 @@ Partial Public Class ViewandQA
             ' file_id is an Integer, so the text is converted here and a non-numeric id throws
             ' before any branch runs.
             file_id = txt_fileid.Text.Trim()
-            If cmb_formtype.Text = "Service Record" Then
+            If cmb_formtype.Text.Trim() = "Service Record" Then
 
                 file_id = txt_fileid.Text.Trim()
                 file_name = txt_filedesc.Text
@@ -616,6 +630,7 @@ Partial Public Class ViewandQA
 
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             ElseIf cmb_formtype.Text.Trim() = "Service Record-2" Then
                 Try
@@ -680,6 +695,7 @@ Partial Public Class ViewandQA
 
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    Exit Sub
                 End Try
             End If
 

@@ -363,7 +363,7 @@ namespace Service_Order_DRATAVIO {
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txtmainToBackOfCurb.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    length_main_to_main = Conversions.ToInteger(txt_pipesize_length.Text);
+                    length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_pipesize_length.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     a_ps_reading = txtPS_Reading.Text;
                     RetiredSize = cmbRetiredSize.Text;
                     UnitsRetired = txtUnitsRetired.Text;
@@ -938,6 +938,7 @@ namespace Service_Order_DRATAVIO {
                     file_type = cmb_formtype.Text;
                     add_streetno = txt_3_add1.Text;
                     add_prefix = cmb_3_add2.Text;
+                    add_prefix_2 = cmb_3_add2_1.Text;
                     add_streetname = cmb_3_add3.Text;
                     add_suffix = cmb_3_add4_1.Text;
                     street_suffix_cd = cmb_3_add4.Text;

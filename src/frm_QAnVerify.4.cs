@@ -534,7 +534,7 @@ namespace Service_Order_DRATAVIO
             string street_prefix_2;
             string street_suffix_1;
             string city;
-            S_Get_premise get_ps;
+            S_Get_premise_PRIRATEC get_ps;
 
             house_no = "";
             house_prefix_num = "";
@@ -552,7 +552,7 @@ namespace Service_Order_DRATAVIO
                 house_prefix_num2 = this.cmb_100b_add2_1.Text;
                 street_prefix_2 = this.cmb_100b_add3.Text;
                 // str takes the add4_1 field and street_suffix_1 takes add4. They are passed in
-                // that order to S_Get_premise, which is not the order used by get_premiseno_CITY.
+                // that order to S_Get_premise_PRIRATEC, which is not the order used by get_premiseno_CITY.
                 str = this.cmb_100b_add4_1.Text;
                 street_suffix_1 = this.cmb_100b_add4.Text;
                 city = this.cmb_100b_city.Text;
@@ -739,7 +739,7 @@ namespace Service_Order_DRATAVIO
             }
             // ShowDialog blocks, so BringToFront and Focus act on a dialog that has already
             // closed.
-            get_ps = new S_Get_premise(house_no, house_prefix_num, house_prefix_num2, street_prefix_2, str, street_suffix_1, city);
+            get_ps = new S_Get_premise_PRIRATEC(house_no, house_prefix_num, house_prefix_num2, street_prefix_2, str, street_suffix_1, city);
             get_ps.ShowDialog();
             get_ps.BringToFront();
             get_ps.Focus();

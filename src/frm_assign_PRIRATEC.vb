@@ -87,11 +87,11 @@ Public Class frm_assign_PRIRATEC
             Dim ds As DataSet = New DataSet()
             da = New SqlDataAdapter(cmd)
             da.Fill(ds)
+            ddl_office.DisplayMember = "Name"
+            ddl_office.ValueMember = "ID"
             ' Binding can trigger FillCabinet, which closes the shared connection, so no database
             ' call may follow this line.
             ddl_office.DataSource = ds.Tables(0)
-            ddl_office.DisplayMember = "Name"
-            ddl_office.ValueMember = "ID"
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -110,8 +110,7 @@ Public Class frm_assign_PRIRATEC
             Dim officeid As Object = 0
             Try
                 ' Convert.ToInt16 gives 0 when nothing is selected. It throws when SelectedValue
-                ' is still a DataRowView (DataSource set before ValueMember) or exceeds 32767, and
-                ' only a throw yields -1.
+                ' exceeds 32767, and only a throw yields -1.
                 officeid = Convert.ToInt16(ddl_office.SelectedValue)
             Catch ex As Exception
                 officeid = -1
@@ -124,10 +123,10 @@ Public Class frm_assign_PRIRATEC
             Dim ds As DataSet = New DataSet()
             da = New SqlDataAdapter(cmd)
             da.Fill(ds)
-            ' Binding can trigger FillDrawer, which closes the shared connection.
-            ddl_cabinet.DataSource = ds.Tables(0)
             ddl_cabinet.DisplayMember = "Name"
             ddl_cabinet.ValueMember = "ID"
+            ' Binding can trigger FillDrawer, which closes the shared connection.
+            ddl_cabinet.DataSource = ds.Tables(0)
 
         Catch ex As Exception
         End Try

@@ -37,13 +37,13 @@ namespace Service_Order_DRATAVIO
 						cmb_100b_add3.Text = dr[6].ToString();
 						cmb_100b_add4_1.Text = dr[7].ToString();
 						cmb_100b_add4.Text = dr[8].ToString();
-						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_100b_dated.Text = "";
 						else
 						{
 							txt_100b_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
 						}
-						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_100b_dateabandon.Text = "";
 						else
 						{
@@ -82,13 +82,13 @@ namespace Service_Order_DRATAVIO
 						cmb_100b_m_add3.Text = dr[6].ToString();
 						cmb_100b_m_add4_1.Text = dr[7].ToString();
 						cmb_100b_m_add4.Text = dr[8].ToString();
-						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_100b_m_dated.Text = "";
 						else
 						{
 							txt_100b_m_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
 						}
-						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_100b_m_dateabandon.Text = "";
 						else
 						{
@@ -126,13 +126,13 @@ namespace Service_Order_DRATAVIO
 						cmbStreetname1.Text = dr[6].ToString();
 						cmbsuffix12.Text = dr[7].ToString();
 						cmbsuffix22.Text = dr[8].ToString();
-						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txtDate1.Text = "";
 						else
 						{
 							txtDate1.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
 						}
-						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_Retired_date.Text = "";
 						else
 						{
@@ -168,13 +168,13 @@ namespace Service_Order_DRATAVIO
 						cmbStreetname_m.Text = dr[6].ToString();
 						cmbsuffix1_m.Text = dr[7].ToString();
 						cmbsuffix2_m.Text = dr[8].ToString();
-						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txtDate_m.Text = "";
 						else
 						{
 							txtDate_m.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
 						}
-						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_Retired_date_m.Text = "";
 						else
 						{
@@ -184,7 +184,7 @@ namespace Service_Order_DRATAVIO
 						cmb_pipe_size_m.SelectedValue = dr[14].ToString();
 						cmb_typeofservice_m.SelectedValue = dr[15].ToString();
 						cmbTapSize_m.SelectedValue = dr[17].ToString();
-						txtmainToBackOfCurb.Text = dr[18].ToString();
+						txtmainToBackOfCurb_m.Text = dr[18].ToString();
 						cmb_main_size_m.SelectedValue = dr[26].ToString();
 						cmb_main_type_m.SelectedValue = dr[27].ToString();
 						txtDepthMain_m.Text = dr[28].ToString();
@@ -210,13 +210,13 @@ namespace Service_Order_DRATAVIO
 						cmbStreetname.Text = dr[6].ToString();
 						cmbsuffix1.Text = dr[7].ToString();
 						cmbsuffix2.Text = dr[8].ToString();
-						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[10].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txtDate_p1.Text = "";
 						else
 						{
 							txtDate_p1.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
 						}
-						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1899, 12, 30)) == 0))
+						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_Retired_date_p1.Text = "";
 						else
 						{
@@ -630,8 +630,8 @@ namespace Service_Order_DRATAVIO
 						cmb_loccd_1.Text = dr[73].ToString();
 						txt_loccd_2.Text = dr[74].ToString();
 					}
-					dr.Close();
 				}
+				dr.Close();
 			}
 		}
 	}

@@ -57,9 +57,9 @@ Public Class frm_manualpopup
         End If
 
         Try
-            ' This checks the popup's own box, not the verify screen's.
-            If txt_fileid.Text = "" Then
-                frm_QAnVerify.getfiledetail(0)
+            ' Loads the card just written into the verify screen's box.
+            If frm_QAnVerify.txt_fileid.Text <> "" Then
+                frm_QAnVerify.getfiledetail(CInt(frm_QAnVerify.txt_fileid.Text))
             End If
         Catch ex As Exception
 

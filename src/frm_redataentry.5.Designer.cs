@@ -267,7 +267,7 @@ namespace Service_Order_DRATAVIO
 				cmb_6_pipekind.SelectedIndex = -1;
 				cmb_6_pipekind.SelectedIndex = -1;
 				txt_6_ser_ft.Text = "";
-				txt_y_ser_in.Text = "";
+				txt_6_ser_in.Text = "";
 				txt_6_depser_ft.Text = "";
 				txt_6_depser_in.Text = "";
 				cmb_6_mainsize.SelectedIndex = -1;

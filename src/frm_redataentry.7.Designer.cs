@@ -197,7 +197,7 @@ namespace Service_Order_DRATAVIO
                 }
             }
 
-            var get_premise = new Get_premise(street, add2, add2_1, premisetypetxt, add4_1, add4, city);
+            var get_premise = new Get_premisePRIRATEC(street, add2, add2_1, premisetypetxt, add4_1, add4, city);
             get_premise.ShowDialog();
             get_premise.BringToFront();
             get_premise.Focus();

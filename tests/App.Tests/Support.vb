@@ -108,8 +108,10 @@ Public Module Screens
 
     ''' <summary>Closes every screen, so that the next test starts from the main window again.</summary>
     Public Sub CloseAll()
-        For Each f In Application.OpenForms.Cast(Of Form).ToList()
-            f.Close()
-        Next
+        Using New Dialogs ' closing validates a control, which may ask and open a dialog
+            For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                f.Close()
+            Next
+        End Using
     End Sub
 End Module

@@ -109,6 +109,7 @@ public static class Screens
     /// <summary>Closes every screen, so that the next test starts from the main window again.</summary>
     public static void CloseAll()
     {
-        foreach (var f in Application.OpenForms.Cast<Form>().ToList()) f.Close();
+        using (new Dialogs()) // closing validates a control, which may ask and open a dialog
+            foreach (var f in Application.OpenForms.Cast<Form>().ToList()) f.Close();
     }
 }
