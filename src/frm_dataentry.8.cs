@@ -112,22 +112,6 @@ namespace Service_Order_DRATAVIO
             return fileid;
         }
 
-        private void btn_next_Click(object sender, EventArgs e)
-        {
-            if (Operators.ConditionalCompareObjectGreater(getnext_fileid(Conversions.ToInteger(txt_fileid.Text.Trim())), 0, false))
-                getfiledetail(Conversions.ToInteger(getnext_fileid(Conversions.ToInteger(txt_fileid.Text.Trim()))));
-            else
-                Interaction.MsgBox("No More image files available.", MsgBoxStyle.Information, "Next Image");
-        }
-
-        private void btn_prev_Click(object sender, EventArgs e)
-        {
-            if (Operators.ConditionalCompareObjectGreater(getprev_fileid(Conversions.ToInteger(txt_fileid.Text.Trim())), 0, false))
-                getfiledetail(Conversions.ToInteger(getprev_fileid(Conversions.ToInteger(txt_fileid.Text.Trim()))));
-            else
-                Interaction.MsgBox("No More image files available.", MsgBoxStyle.Information, "Previous Image");
-        }
-
         /// <summary>Marks the card keyed: "SUBMIT" for the first save, "UPDATE" after.</summary>
         private void update_fileid_status(string file_id)
         {

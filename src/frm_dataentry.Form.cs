@@ -502,10 +502,8 @@ namespace Service_Order_DRATAVIO
         internal ComboBox cmb_l_misCtype;
         internal TextBox txt_l_premiseno;
         internal TextBox txt_l_remark;
-        internal Button btn_prev;
         internal Button btn_rewind;
         internal Button btn_submit;
-        internal Button btn_next;
         internal AxAcroPDF AxPdf1;
 
         [DebuggerStepThrough()]
@@ -1498,10 +1496,8 @@ namespace Service_Order_DRATAVIO
             this.txt_l_remark = new TextBox { Name = "txt_l_remark", Location = new Point(251, 124), Size = new Size(235, 21) }; this.Panell.Controls.Add(this.txt_l_remark);
             // card image and buttons
             this.AxPdf1 = new AxAcroPDF { Name = "AxPdf1", Location = new Point(6, 6), Size = new Size(405, 690), BorderStyle = BorderStyle.FixedSingle }; this.Controls.Add(this.AxPdf1);
-            this.btn_prev = new Button { Name = "btn_prev", Location = new Point(420, 660), Size = new Size(120, 30), Text = "<< PREV" }; this.btn_prev.Click += btn_prev_Click; this.Controls.Add(this.btn_prev);
             this.btn_rewind = new Button { Name = "btn_rewind", Location = new Point(550, 660), Size = new Size(120, 30), Text = "REWIND" }; this.btn_rewind.Click += btn_rewind_Click; this.Controls.Add(this.btn_rewind);
             this.btn_submit = new Button { Name = "btn_submit", Location = new Point(680, 660), Size = new Size(120, 30), Text = "SUBMIT" }; this.btn_submit.Click += btn_submit_Click; this.Controls.Add(this.btn_submit);
-            this.btn_next = new Button { Name = "btn_next", Location = new Point(810, 660), Size = new Size(120, 30), Text = "NEXT >>" }; this.btn_next.Click += btn_next_Click; this.Controls.Add(this.btn_next);
             this.ClientSize = new Size(1430, 700);
             this.Name = "frm_dataentry";
             this.Text = "Data Entry";

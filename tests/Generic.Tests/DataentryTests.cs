@@ -7,7 +7,8 @@ using Xunit;
 
 /// <summary>
 /// Generic data entry (frm_dataentry) opened from the start's "Data Entry" button, signed in as
-/// user 1 (App.config). Cards 701-703 are the user's lowest: 701 and 702 not keyed yet.
+/// user 1 (App.config). Cards 701-703 are the user's only ones while a test runs (the others are
+/// lent to user 9701): 701 and 702 not keyed yet.
 /// </summary>
 public class DataentryTests : IDisposable
 {
@@ -16,6 +17,7 @@ public class DataentryTests : IDisposable
         Screens.CloseAll();
         Db.Exec("DELETE FROM service_data WHERE file_id BETWEEN 701 AND 703");
         Db.Exec("DELETE FROM files WHERE file_id BETWEEN 701 AND 703");
+        Db.Exec("UPDATE files SET assigned_to = 9701 WHERE assigned_to = 1");
         Db.Exec("INSERT INTO files (file_id, file_name, assigned_to, division) VALUES " +
                 "(701, 'cards/701.pdf', 1, 'CENTRAL'), (702, 'cards/702.pdf', 1, 'CENTRAL'), (703, 'cards/703.pdf', 1, 'EASTERN')");
         Db.Exec("DELETE FROM lookup_values WHERE list_name IN ('PIPE SIZE', 'PIPE TYPE') AND t_values LIKE 'T7%'");
@@ -24,7 +26,11 @@ public class DataentryTests : IDisposable
         Db.Exec("INSERT INTO premises (PREMISE_NO, HOUSE_NO, STREET_NM, STREET_SUFFIX_CD, TOWN_NM) VALUES ('P701', '701', 'T7 ELM', 'ST', 'T7 TOWN')");
     }
 
-    public void Dispose() => Screens.CloseAll();
+    public void Dispose()
+    {
+        Screens.CloseAll();
+        Db.Exec("UPDATE files SET assigned_to = 1 WHERE assigned_to = 9701");
+    }
 
     /// <summary>Keyed data of card 701 as the screen stores a Yellow card.</summary>
     private static void KeyYellow(int fileId, string houseNo, int processed = 1)
@@ -92,9 +98,8 @@ public class DataentryTests : IDisposable
     public void Update_ComesBackToKeyedCardAndStoresChange()
     {
         KeyYellow(701, "15");
+        Db.Exec("UPDATE files SET processed = 1 WHERE file_id IN (702, 703)");
         var f = Screens.Open<frm_dataentry>("Data Entry");
-        Assert.Equal("702", f.txt_fileid.Text);
-        f.btn_prev.PerformClick();
         Assert.Equal("701", f.txt_fileid.Text);
         Assert.Equal("UPDATE", f.btn_submit.Text.Trim());
         Assert.Equal("Yellow", f.cmb_formtype.Text);
@@ -112,8 +117,8 @@ public class DataentryTests : IDisposable
     {
         KeyYellow(701, "15");
         Db.Exec("UPDATE files SET SUBMITTED_FLAG = 'Y' WHERE file_id = 701");
+        Db.Exec("UPDATE files SET processed = 1 WHERE file_id IN (702, 703)");
         var f = Screens.Open<frm_dataentry>("Data Entry");
-        f.btn_prev.PerformClick();
         f.txt_y_add1.Text = "17";
         using (var d = new Dialogs { Answer = "OK" })
         {
@@ -152,8 +157,8 @@ public class DataentryTests : IDisposable
     public void Rewind_OfTwoHundredBlockMiscFillsItsOwnBoxes()
     {
         Db.Exec("INSERT INTO service_data (file_id, file_type, length_main_to_curb_valve_ft) VALUES (701, 'FORM-200BLK-MISC', 44)");
+        Db.Exec("UPDATE files SET processed = 1 WHERE file_id = 701");
         var f = Screens.Open<frm_dataentry>("Data Entry");
-        f.btn_next.PerformClick();
         Assert.Equal("702", f.txt_fileid.Text);
         f.btn_rewind.PerformClick();
         Assert.Equal("44", f.txtmainToBackOfCurb_m.Text);
