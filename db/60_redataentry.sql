@@ -305,7 +305,7 @@ BEGIN
         NOW(), NOW());
 END //
 
--- UPDATE: rewrites the second keying, the same way
+-- UPDATE: rewrites the second keying, as SUBMIT stores it
 DROP PROCEDURE IF EXISTS Update_ReData //
 CREATE PROCEDURE Update_ReData(
     IN `file_id` VARCHAR(20), IN `file_name` VARCHAR(500), IN `file_type` VARCHAR(200),
@@ -338,59 +338,22 @@ CREATE PROCEDURE Update_ReData(
     IN `f_relocate` VARCHAR(200), IN `f_replace` VARCHAR(200),
     IN `STREET_LOCATION_1_CD` VARCHAR(200), IN `STREET_LOCATION_2_CD` VARCHAR(200))
 BEGIN
-    DECLARE v_file INT;
-    SET v_file = sc_to_int(`file_id`);
-    IF v_file IS NULL OR v_file <= 0 THEN
-        SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'File ID is missing.';
-    END IF;
-    DELETE FROM service_redata WHERE service_redata.file_id = v_file;
-    INSERT INTO service_redata (file_id, file_name, file_type, add_streetno, add_prefix, add_prefix_2, add_streetname,
-        add_suffix, street_suffix_cd, name, date_installed, city, subdivision, service_wo_no,
-        pipe_size, pipe_type, pressure, size_of_tap, length_main_to_curb_valve_ft,
-        length_main_to_curb_valve_in, length_curb_valve_to_property_line_ft,
-        length_curb_valve_to_property_line_in, length_main_to_property_line_ft,
-        length_main_to_property_line_in, length_property_line_to_meter_ft,
-        length_property_line_to_meter_in, size_of_main, type_of_main, depth_of_main, tested_with,
-        tested_to, psig_for_minutes, installed_by_contractor, foreman, remark, PREMISE_NO, f_stub,
-        f_inserted, f_retired, f_leak, f_split, pipe_condition, lenmtrtomain, sceginspect,
-        nature_of_work, kind_of_joint, split_sleeve, loc_of_cock, kind_of_box, type_coating,
-        DATE_ABANDON, reason_of_abandon, f_noblow, f_gassource, f_tappingtee, f_linesealed,
-        f_defcoatcor, f_multimeter, f_serstop, f_cathodpro, f_tee, f_taptee, f_galvanized,
-        tap_t_size, tap_t_inlet, tap_t_outlet, f_insulated, f_anoderiser, otheranode_lbs,
-        connection_data, misc_card_type, f_relocate, f_replace, STREET_LOCATION_1_CD,
-        STREET_LOCATION_2_CD, created_date, updated_date)
-    VALUES (v_file, COALESCE(`file_name`, ''), COALESCE(`file_type`, ''), COALESCE(`add_streetno`, ''),
-        COALESCE(`add_prefix`, ''), COALESCE(`add_prefix_2`, ''), COALESCE(`add_streetname`, ''),
-        COALESCE(`add_suffix`, ''), COALESCE(`street_suffix_cd`, ''), COALESCE(`name`, ''),
-        sc_to_date(`date_installed`), COALESCE(`city`, ''), COALESCE(`subdivision`, ''),
-        COALESCE(`service_wo_no`, ''), COALESCE(`pipe_size`, ''), COALESCE(`pipe_type`, ''),
-        COALESCE(`pressure`, ''), COALESCE(`size_of_tap`, ''),
-        COALESCE(`length_main_to_curb_valve_ft`, 0), COALESCE(`length_main_to_curb_valve_in`, 0),
-        COALESCE(`length_curb_valve_to_property_line_ft`, 0),
-        COALESCE(`length_curb_valve_to_property_line_in`, 0),
-        COALESCE(`length_main_to_property_line_ft`, 0),
-        COALESCE(`length_main_to_property_line_in`, 0),
-        COALESCE(`length_property_line_to_meter_ft`, 0),
-        COALESCE(`length_property_line_to_meter_in`, 0), COALESCE(`size_of_main`, ''),
-        COALESCE(`type_of_main`, ''), COALESCE(`depth_of_main`, ''), COALESCE(`tested_with`, ''),
-        COALESCE(`tested_to`, ''), COALESCE(`psig_for_minutes`, ''),
-        COALESCE(`installed_by_contractor`, ''), COALESCE(`foreman`, ''), COALESCE(`remark`, ''),
-        COALESCE(`PREMISE_NO`, ''), sc_redata_flag(`f_stub`), sc_redata_flag(`f_inserted`),
-        sc_redata_flag(`f_retired`), sc_redata_flag(`f_leak`), sc_redata_flag(`f_split`),
-        COALESCE(`pipe_condition`, ''), COALESCE(`lenmtrtomain`, 0), COALESCE(`sceginspect`, ''),
-        COALESCE(`nature_of_work`, ''), COALESCE(`kind_of_joint`, ''), COALESCE(`split_sleeve`, ''),
-        COALESCE(`loc_of_cock`, ''), COALESCE(`kind_of_box`, ''), COALESCE(`type_coating`, ''),
-        sc_to_date(`DATE_ABANDON`), COALESCE(`reason_of_abandon`, ''), sc_redata_flag(`f_noblow`),
-        sc_redata_flag(`f_gassource`), sc_redata_flag(`f_tappingtee`),
-        sc_redata_flag(`f_linesealed`), sc_redata_flag(`f_defcoatcor`),
-        sc_redata_flag(`f_multimeter`), sc_redata_flag(`f_serstop`), sc_redata_flag(`f_cathodpro`),
-        sc_redata_flag(`f_tee`), sc_redata_flag(`f_taptee`), sc_redata_flag(`f_galvanized`),
-        COALESCE(`tap_t_size`, ''), COALESCE(`tap_t_inlet`, ''), COALESCE(`tap_t_outlet`, ''),
-        sc_redata_flag(`f_insulated`), sc_redata_flag(`f_anoderiser`),
-        COALESCE(`otheranode_lbs`, ''), COALESCE(`connection_data`, ''),
-        COALESCE(`misc_card_type`, ''), sc_redata_flag(`f_relocate`), sc_redata_flag(`f_replace`),
-        COALESCE(`STREET_LOCATION_1_CD`, ''), COALESCE(`STREET_LOCATION_2_CD`, ''),
-        NOW(), NOW());
+    CALL AddReNew_Data(`file_id`, `file_name`, `file_type`, `add_streetno`, `add_prefix`,
+        `add_prefix_2`, `add_streetname`, `add_suffix`, `street_suffix_cd`, `name`,
+        `date_installed`, `city`, `subdivision`, `service_wo_no`, `pipe_size`, `pipe_type`,
+        `pressure`, `size_of_tap`, `length_main_to_curb_valve_ft`, `length_main_to_curb_valve_in`,
+        `length_curb_valve_to_property_line_ft`, `length_curb_valve_to_property_line_in`,
+        `length_main_to_property_line_ft`, `length_main_to_property_line_in`,
+        `length_property_line_to_meter_ft`, `length_property_line_to_meter_in`, `size_of_main`,
+        `type_of_main`, `depth_of_main`, `tested_with`, `tested_to`, `psig_for_minutes`,
+        `installed_by_contractor`, `foreman`, `remark`, `PREMISE_NO`, `f_stub`, `f_inserted`,
+        `f_retired`, `f_leak`, `f_split`, `pipe_condition`, `lenmtrtomain`, `sceginspect`,
+        `nature_of_work`, `kind_of_joint`, `split_sleeve`, `loc_of_cock`, `kind_of_box`,
+        `type_coating`, `DATE_ABANDON`, `reason_of_abandon`, `f_noblow`, `f_gassource`,
+        `f_tappingtee`, `f_linesealed`, `f_defcoatcor`, `f_multimeter`, `f_serstop`, `f_cathodpro`,
+        `f_tee`, `f_taptee`, `f_galvanized`, `tap_t_size`, `tap_t_inlet`, `tap_t_outlet`,
+        `f_insulated`, `f_anoderiser`, `otheranode_lbs`, `connection_data`, `misc_card_type`,
+        `f_relocate`, `f_replace`, `STREET_LOCATION_1_CD`, `STREET_LOCATION_2_CD`);
 END //
 
 -- row 0: the first keying (service_data), row 1: the second (service_redata), same columns
