@@ -198,16 +198,15 @@ CREATE PROCEDURE Update_Data(
     IN inches_wc VARCHAR(200), IN RetiredSize VARCHAR(200), IN UnitsRetired VARCHAR(200),
     IN LengthRetired VARCHAR(200), IN RetiredQty VARCHAR(200), IN `2LbSystem` TINYINT)
 BEGIN
-    CALL sc_save_service_data(file_id, file_name, file_type, add_streetno, add_prefix, add_prefix_2,
+    -- saving is the same for a new card and a keyed one
+    CALL AddNew_Data(file_id, file_name, file_type, add_streetno, add_prefix, add_prefix_2,
         add_streetname, add_suffix, street_suffix_cd, STREET_LOCATION_1_CD, STREET_LOCATION_2_CD,
         city, County_Name, Township_Name, subdivision, PREMISE_NO, Site_ID, LOA, Linen_Number,
         Material_Type, Riser_Type, Grid_Code, TypeOfService, date_installed, Status,
         Regulator_install_Dt, DATE_ABANDON, remark, RuralRoute, Development, ServiceSketch,
         TaxDistrict, ZipCode, EFV, STUB, PIPE_SIZE, PIPE_LENGTH, APARTMENT_NUMBER, BUILDING_NUMBER,
         SUITE, LOT_NUMBER, Comments, MAIN_SIZE, MAIN_TYPE, GIS_ID, OperatingArea, LOC_Description,
-        ContentType);
-    CALL sc_save_dataentry_data(
-        file_id, name, service_wo_no, pipe_type, pressure, size_of_tap,
+        ContentType, name, service_wo_no, pipe_type, pressure, size_of_tap,
         length_main_to_curb_valve_ft, length_main_to_curb_valve_in,
         length_curb_valve_to_property_line_ft, length_curb_valve_to_property_line_in,
         length_main_to_property_line_ft, length_main_to_property_line_in,
@@ -218,9 +217,9 @@ BEGIN
         loc_of_cock, kind_of_box, type_coating, reason_of_abandon, f_noblow, f_gassource,
         f_tappingtee, f_linesealed, f_defcoatcor, f_multimeter, f_serstop, f_cathodpro, f_tee,
         f_taptee, f_galvanized, tap_t_size, tap_t_inlet, tap_t_outlet, f_insulated, f_anoderiser,
-        otheranode_lbs, connection_data, misc_card_type, f_relocate, f_replace, main_year_installed,
-        a_ps_reading, total_anodes_1, total_anodes_17, lr, inches_wc, RetiredSize, UnitsRetired,
-        LengthRetired, RetiredQty, `2LbSystem`);
+        otheranode_lbs, connection_data, misc_card_type, f_relocate, f_replace,
+        main_year_installed, a_ps_reading, total_anodes_1, total_anodes_17, lr, inches_wc,
+        RetiredSize, UnitsRetired, LengthRetired, RetiredQty, `2LbSystem`);
 END //
 
 -- @var 'SUBMIT' (first save) / 'UPDATE': marks the card keyed (processed = 1)
