@@ -94,6 +94,11 @@ Public Module Screens
         Start.ReadSettings()
         Dim port = Environment.GetEnvironmentVariable("TDS_PORT")
         If port IsNot Nothing Then commonUser.Common.conn = commonUser.Common.conn.Replace(",14330;", "," & port & ";")
+        ' Mono's engine-less WebBrowser keeps one flag for all browsers, which any browser's disposal,
+        ' finalizers included, clears; a new browser navigating after that throws. Earlier screens
+        ' are finalized here, before the new one is made.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Dim main As New frm_main
         main.Show()
         main.Controls(0).Controls.OfType(Of Button).First(Function(b) b.Text = caption).PerformClick()
