@@ -45,30 +45,49 @@ Partial Public Class PRIRATEC_EntryTest
             ddl_TypeService.Text = "Gas"
             ' Setting SelectedIndex to -1 drops the list selection and raises
             ' SelectedIndexChanged, so any handlers on these combos run while the form is being
-            ' cleared.
+            ' cleared. It is set twice: on a list bound to a table the first -1 is undone by the
+            ' binding, which selects the first item again.
             ddl_StreetName.SelectedIndex = -1
+            ddl_StreetName.SelectedIndex = -1
+            ddl_LOA.SelectedIndex = -1
             ddl_LOA.SelectedIndex = -1
             txt_APT.Text = ""
             ddl_CityName.SelectedIndex = -1
+            ddl_CityName.SelectedIndex = -1
+            ddl_CountyName.SelectedIndex = -1
             ddl_CountyName.SelectedIndex = -1
             ddl_MaterialType.SelectedIndex = -1
+            ddl_MaterialType.SelectedIndex = -1
+            ddl_Prefix.SelectedIndex = -1
             ddl_Prefix.SelectedIndex = -1
             ddl_RiserType.SelectedIndex = -1
+            ddl_RiserType.SelectedIndex = -1
+            ddl_Status.SelectedIndex = -1
             ddl_Status.SelectedIndex = -1
             ddl_Sub1.SelectedIndex = -1
+            ddl_Sub1.SelectedIndex = -1
+            ddl_SubDiv.SelectedIndex = -1
             ddl_SubDiv.SelectedIndex = -1
             ddl_suffix.SelectedIndex = -1
+            ddl_suffix.SelectedIndex = -1
+            ddl_TownshipName.SelectedIndex = -1
             ddl_TownshipName.SelectedIndex = -1
             ddl_Type.SelectedIndex = -1
+            ddl_Type.SelectedIndex = -1
+            ddl_TypeService.SelectedIndex = -1
             ddl_TypeService.SelectedIndex = -1
             txt_Remarks11.Text = ""
             txt_Development.Text = ""
             txt_RuralRoute.Text = ""
             ddl_ServiceSketch.SelectedIndex = -1
+            ddl_ServiceSketch.SelectedIndex = -1
             txt_TaxDistrict.Text = ""
             txt_zipcode.Text = ""
             ddl_EFV.SelectedIndex = -1
+            ddl_EFV.SelectedIndex = -1
             ddl_STUB.SelectedIndex = -1
+            ddl_STUB.SelectedIndex = -1
+            ddl_MaterialSize.SelectedIndex = -1
             ddl_MaterialSize.SelectedIndex = -1
             txt_MaterialLength.Text = ""
 
@@ -88,8 +107,9 @@ Partial Public Class PRIRATEC_EntryTest
             ddl_suffix.Text = ""
             ddl_TownshipName.Text = ""
             ddl_Type.Text = ""
-            ' This must come after ddl_TypeService.SelectedIndex = -1. If it is moved above that
-            ' line, the combo ends blank instead of "Gas".
+            ' This must come after ddl_TypeService.SelectedIndex = -1, which would clear it. The
+            ' combo is a drop-down list, so "Gas" shows only where its list holds that item; else
+            ' it stays blank.
             ddl_TypeService.Text = "Gas"
 
             ddl_ServiceSketch.Text = ""
@@ -106,7 +126,9 @@ Partial Public Class PRIRATEC_EntryTest
             ' Same order as the other combos: index first, then text, so both the selection and
             ' the typed text end empty.
             ddl_MAIN_SIZE.SelectedIndex = -1
+            ddl_MAIN_SIZE.SelectedIndex = -1
             ddl_MAIN_SIZE.Text = ""
+            ddl_MAIN_TYPE.SelectedIndex = -1
             ddl_MAIN_TYPE.SelectedIndex = -1
             ddl_MAIN_TYPE.Text = ""
         ElseIf cmb_formtype.Text.Trim = "Service Record-2" Then
@@ -138,19 +160,33 @@ Partial Public Class PRIRATEC_EntryTest
             ddl_Type2.Text = ""
             ddl_TypeService2.Text = "Gas"
             ddl_StreetName2.SelectedIndex = -1
+            ddl_StreetName2.SelectedIndex = -1
+            ddl_LOA2.SelectedIndex = -1
             ddl_LOA2.SelectedIndex = -1
             txt_APT2.Text = ""
             ddl_CityName2.SelectedIndex = -1
+            ddl_CityName2.SelectedIndex = -1
+            ddl_CountyName2.SelectedIndex = -1
             ddl_CountyName2.SelectedIndex = -1
             ddl_MaterialType2.SelectedIndex = -1
+            ddl_MaterialType2.SelectedIndex = -1
+            ddl_Prefix2.SelectedIndex = -1
             ddl_Prefix2.SelectedIndex = -1
             ddl_RiserType2.SelectedIndex = -1
+            ddl_RiserType2.SelectedIndex = -1
+            ddl_Status2.SelectedIndex = -1
             ddl_Status2.SelectedIndex = -1
             ddl_Sub1_2.SelectedIndex = -1
+            ddl_Sub1_2.SelectedIndex = -1
+            ddl_SubDiv2.SelectedIndex = -1
             ddl_SubDiv2.SelectedIndex = -1
             ddl_suffix2.SelectedIndex = -1
+            ddl_suffix2.SelectedIndex = -1
+            ddl_TownshipName2.SelectedIndex = -1
             ddl_TownshipName2.SelectedIndex = -1
             ddl_Type2.SelectedIndex = -1
+            ddl_Type2.SelectedIndex = -1
+            ddl_TypeService2.SelectedIndex = -1
             ddl_TypeService2.SelectedIndex = -1
             txt_Remarks2.Text = ""
             txt_RuralRoute2.Text = ""
@@ -162,9 +198,13 @@ Partial Public Class PRIRATEC_EntryTest
             txt_Comments2.Text = ""
             txt_Development2.Text = ""
             ddl_ServiceSketch2.SelectedIndex = -1
+            ddl_ServiceSketch2.SelectedIndex = -1
             txt_ContentType2.Text = ""
             ddl_EFV2.SelectedIndex = -1
+            ddl_EFV2.SelectedIndex = -1
             ddl_STUB2.SelectedIndex = -1
+            ddl_STUB2.SelectedIndex = -1
+            ddl_MaterialSize2.SelectedIndex = -1
             ddl_MaterialSize2.SelectedIndex = -1
             txt_MaterialLength2.Text = ""
 
@@ -183,7 +223,7 @@ Partial Public Class PRIRATEC_EntryTest
             ddl_TownshipName2.Text = ""
             ddl_Type2.Text = ""
             ' Set after ddl_TypeService2.SelectedIndex = -1 for the same reason as in the first
-            ' layout, so the combo keeps "Gas".
+            ' layout, so the combo keeps "Gas" where its list holds it.
             ddl_TypeService2.Text = "Gas"
             ddl_EFV2.Text = ""
             ddl_STUB2.Text = ""
@@ -195,7 +235,9 @@ Partial Public Class PRIRATEC_EntryTest
             txt_LOT2.Text = ""
 
             ddl_MAIN_SIZE2.SelectedIndex = -1
+            ddl_MAIN_SIZE2.SelectedIndex = -1
             ddl_MAIN_SIZE2.Text = ""
+            ddl_MAIN_TYPE2.SelectedIndex = -1
             ddl_MAIN_TYPE2.SelectedIndex = -1
             ddl_MAIN_TYPE2.Text = ""
         End If

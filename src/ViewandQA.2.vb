@@ -153,7 +153,8 @@ Partial Public Class ViewandQA
     ''' <summary>
     ''' Clears only the layout that matches the current form type, so the hidden layout keeps its
     ''' values. Dropdowns get both Text = "" and SelectedIndex = -1, so neither a typed value nor a
-    ''' chosen item survives.
+    ''' chosen item survives. SelectedIndex is set twice: on a list bound to a table the first -1
+    ''' is undone by the binding, which selects the first item again.
     ''' </summary>
     Private Sub resetfiledata()
         If cmb_formtype.Text.Trim = "Service Record" Then
@@ -186,31 +187,49 @@ Partial Public Class ViewandQA
             ddl_Type.Text = ""
             ddl_TypeService.Text = ""
             ddl_StreetName.SelectedIndex = -1
+            ddl_StreetName.SelectedIndex = -1
+            ddl_LOA.SelectedIndex = -1
             ddl_LOA.SelectedIndex = -1
 
             Me.txt_LOT.Text = ""
 
             ddl_CityName.SelectedIndex = -1
+            ddl_CityName.SelectedIndex = -1
+            ddl_CountyName.SelectedIndex = -1
             ddl_CountyName.SelectedIndex = -1
             ddl_MaterialType.SelectedIndex = -1
+            ddl_MaterialType.SelectedIndex = -1
+            ddl_Prefix.SelectedIndex = -1
             ddl_Prefix.SelectedIndex = -1
             ddl_RiserType.SelectedIndex = -1
+            ddl_RiserType.SelectedIndex = -1
+            ddl_Status.SelectedIndex = -1
             ddl_Status.SelectedIndex = -1
             ddl_Sub1.SelectedIndex = -1
+            ddl_Sub1.SelectedIndex = -1
+            ddl_SubDiv.SelectedIndex = -1
             ddl_SubDiv.SelectedIndex = -1
             ddl_suffix.SelectedIndex = -1
+            ddl_suffix.SelectedIndex = -1
+            ddl_TownshipName.SelectedIndex = -1
             ddl_TownshipName.SelectedIndex = -1
             ddl_Type.SelectedIndex = -1
+            ddl_Type.SelectedIndex = -1
+            ddl_TypeService.SelectedIndex = -1
             ddl_TypeService.SelectedIndex = -1
             Me.txt_Remarks.Text = ""
             Me.txt_Development.Text = ""
             Me.txt_RuralRoute.Text = ""
             ddl_ServiceSketch.SelectedIndex = -1
+            ddl_ServiceSketch.SelectedIndex = -1
             Me.txt_TaxDistrict.Text = ""
             Me.txt_zipcode.Text = ""
 
             ddl_EFV.SelectedIndex = -1
+            ddl_EFV.SelectedIndex = -1
             ddl_STUB.SelectedIndex = -1
+            ddl_STUB.SelectedIndex = -1
+            ddl_MaterialSize.SelectedIndex = -1
             ddl_MaterialSize.SelectedIndex = -1
             txt_MaterialLength.Text = ""
             ddl_StreetName.Text = ""
@@ -231,7 +250,8 @@ Partial Public Class ViewandQA
             ddl_TownshipName.Text = ""
             ddl_Type.Text = ""
             ' "Gas" is set after the SelectedIndex = -1 pass so it survives as the default service
-            ' type. Moving it above that pass would wipe it out.
+            ' type where the list holds that item (else the drop-down list stays blank). Moving it
+            ' above that pass would wipe it out.
             ddl_TypeService.Text = "Gas"
             ddl_ServiceSketch.Text = ""
             ddl_EFV.Text = ""
@@ -243,7 +263,9 @@ Partial Public Class ViewandQA
             txt_LOT.Text = ""
             txt_Comments.Text = ""
             ddl_MAIN_SIZE.SelectedIndex = -1
+            ddl_MAIN_SIZE.SelectedIndex = -1
             ddl_MAIN_SIZE.Text = ""
+            ddl_MAIN_TYPE.SelectedIndex = -1
             ddl_MAIN_TYPE.SelectedIndex = -1
             ddl_MAIN_TYPE.Text = ""
 
@@ -273,22 +295,36 @@ Partial Public Class ViewandQA
             ddl_Type2.Text = ""
             ddl_TypeService2.Text = ""
             ddl_StreetName2.SelectedIndex = -1
+            ddl_StreetName2.SelectedIndex = -1
+            ddl_LOA2.SelectedIndex = -1
             ddl_LOA2.SelectedIndex = -1
 
             txt_LOT2.Text = ""
 
 
             ddl_CityName2.SelectedIndex = -1
+            ddl_CityName2.SelectedIndex = -1
+            ddl_CountyName2.SelectedIndex = -1
             ddl_CountyName2.SelectedIndex = -1
             ddl_MaterialType2.SelectedIndex = -1
+            ddl_MaterialType2.SelectedIndex = -1
+            ddl_Prefix2.SelectedIndex = -1
             ddl_Prefix2.SelectedIndex = -1
             ddl_RiserType2.SelectedIndex = -1
+            ddl_RiserType2.SelectedIndex = -1
+            ddl_Status2.SelectedIndex = -1
             ddl_Status2.SelectedIndex = -1
             ddl_Sub1_2.SelectedIndex = -1
+            ddl_Sub1_2.SelectedIndex = -1
+            ddl_SubDiv2.SelectedIndex = -1
             ddl_SubDiv2.SelectedIndex = -1
             ddl_suffix2.SelectedIndex = -1
+            ddl_suffix2.SelectedIndex = -1
+            ddl_TownshipName2.SelectedIndex = -1
             ddl_TownshipName2.SelectedIndex = -1
             ddl_Type2.SelectedIndex = -1
+            ddl_Type2.SelectedIndex = -1
+            ddl_TypeService2.SelectedIndex = -1
             ddl_TypeService2.SelectedIndex = -1
             txt_Remarks2.Text = ""
 
@@ -303,11 +339,15 @@ Partial Public Class ViewandQA
             txt_Comments2.Text = ""
 
             txt_Development2.Text = ""
-            ddl_ServiceSketch2.Text = ""
+            ddl_ServiceSketch2.SelectedIndex = -1
+            ddl_ServiceSketch2.SelectedIndex = -1
             txt_ContentType2.Text = ""
 
             ddl_EFV2.SelectedIndex = -1
+            ddl_EFV2.SelectedIndex = -1
             ddl_STUB2.SelectedIndex = -1
+            ddl_STUB2.SelectedIndex = -1
+            ddl_MaterialSize2.SelectedIndex = -1
             ddl_MaterialSize2.SelectedIndex = -1
             txt_MaterialLength2.Text = ""
             ddl_StreetName2.Text = ""
@@ -340,7 +380,9 @@ Partial Public Class ViewandQA
             txt_LOT2.Text = ""
 
             ddl_MAIN_SIZE2.SelectedIndex = -1
+            ddl_MAIN_SIZE2.SelectedIndex = -1
             ddl_MAIN_SIZE2.Text = ""
+            ddl_MAIN_TYPE2.SelectedIndex = -1
             ddl_MAIN_TYPE2.SelectedIndex = -1
             ddl_MAIN_TYPE2.Text = ""
 

@@ -162,12 +162,15 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("Material_Type").ToString() <> "") Then
                     ddl_MaterialType.Text = ds.Tables(0).Rows(0)("Material_Type").ToString().Trim()
                 Else
+                    ' A bound list is cleared by setting -1 twice: its binding undoes the first.
+                    ddl_MaterialType.SelectedIndex = -1
                     ddl_MaterialType.SelectedIndex = -1
                 End If
 
                 If (ds.Tables(0).Rows(0)("Riser_Type").ToString() <> "") Then
                     ddl_RiserType.Text = ds.Tables(0).Rows(0)("Riser_Type").ToString().Trim()
                 Else
+                    ddl_RiserType.SelectedIndex = -1
                     ddl_RiserType.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("Grid_Code").ToString() <> "") Then
@@ -178,6 +181,7 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("TypeOfService").ToString() <> "") Then
                     ddl_TypeService.Text = ds.Tables(0).Rows(0)("TypeOfService").ToString().Trim()
                 Else
+                    ddl_TypeService.SelectedIndex = -1
                     ddl_TypeService.SelectedIndex = -1
                 End If
 
@@ -240,6 +244,7 @@ Partial Public Class ViewandQA
                     ddl_ServiceSketch.Text = ds.Tables(0).Rows(0)("ServiceSketch").ToString().Trim()
                 Else
                     ddl_ServiceSketch.SelectedIndex = -1
+                    ddl_ServiceSketch.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("TaxDistrict").ToString() <> "") Then
                     txt_TaxDistrict.Text = ds.Tables(0).Rows(0)("TaxDistrict").ToString().Trim()
@@ -255,15 +260,18 @@ Partial Public Class ViewandQA
                     ddl_EFV.Text = ds.Tables(0).Rows(0)("EFV").ToString().Trim()
                 Else
                     ddl_EFV.SelectedIndex = -1
+                    ddl_EFV.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("STUB").ToString() <> "") Then
                     ddl_STUB.Text = ds.Tables(0).Rows(0)("STUB").ToString().Trim()
                 Else
                     ddl_STUB.SelectedIndex = -1
+                    ddl_STUB.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("PIPE_SIZE").ToString() <> "") Then
                     ddl_MaterialSize.Text = ds.Tables(0).Rows(0)("PIPE_SIZE").ToString().Trim()
                 Else
+                    ddl_MaterialSize.SelectedIndex = -1
                     ddl_MaterialSize.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("PIPE_LENGTH").ToString() <> "") Then
@@ -300,10 +308,12 @@ Partial Public Class ViewandQA
                     ddl_MAIN_SIZE.Text = ds.Tables(0).Rows(0)("MAIN_SIZE").ToString().Trim()
                 Else
                     ddl_MAIN_SIZE.SelectedIndex = -1
+                    ddl_MAIN_SIZE.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("MAIN_TYPE").ToString() <> "") Then
                     ddl_MAIN_TYPE.Text = ds.Tables(0).Rows(0)("MAIN_TYPE").ToString().Trim()
                 Else
+                    ddl_MAIN_TYPE.SelectedIndex = -1
                     ddl_MAIN_TYPE.SelectedIndex = -1
                 End If
                 '-----------------End-------------
@@ -408,11 +418,13 @@ Partial Public Class ViewandQA
                     ddl_MaterialType2.Text = ds.Tables(0).Rows(0)("Material_Type").ToString().Trim()
                 Else
                     ddl_MaterialType2.SelectedIndex = -1
+                    ddl_MaterialType2.SelectedIndex = -1
                 End If
                 '-------------------------------------------------------------------------
                 If (ds.Tables(0).Rows(0)("Riser_Type").ToString() <> "") Then
                     ddl_RiserType2.Text = ds.Tables(0).Rows(0)("Riser_Type").ToString().Trim()
                 Else
+                    ddl_RiserType2.SelectedIndex = -1
                     ddl_RiserType2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("Grid_Code").ToString() <> "") Then
@@ -423,6 +435,7 @@ Partial Public Class ViewandQA
                 If (ds.Tables(0).Rows(0)("TypeOfService").ToString() <> "") Then
                     ddl_TypeService2.Text = ds.Tables(0).Rows(0)("TypeOfService").ToString().Trim()
                 Else
+                    ddl_TypeService2.SelectedIndex = -1
                     ddl_TypeService2.SelectedIndex = -1
                 End If
 
@@ -502,6 +515,7 @@ Partial Public Class ViewandQA
                     ddl_ServiceSketch2.Text = ds.Tables(0).Rows(0)("ServiceSketch").ToString().Trim()
                 Else
                     ddl_ServiceSketch2.SelectedIndex = -1
+                    ddl_ServiceSketch2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("ContentType").ToString() <> "") Then
                     txt_ContentType2.Text = ds.Tables(0).Rows(0)("ContentType").ToString().Trim()
@@ -518,15 +532,18 @@ Partial Public Class ViewandQA
                     ddl_EFV2.Text = ds.Tables(0).Rows(0)("EFV").ToString().Trim()
                 Else
                     ddl_EFV2.SelectedIndex = -1
+                    ddl_EFV2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("STUB").ToString() <> "") Then
                     ddl_STUB2.Text = ds.Tables(0).Rows(0)("STUB").ToString().Trim()
                 Else
                     ddl_STUB2.SelectedIndex = -1
+                    ddl_STUB2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("PIPE_SIZE").ToString() <> "") Then
                     ddl_MaterialSize2.Text = ds.Tables(0).Rows(0)("PIPE_SIZE").ToString().Trim()
                 Else
+                    ddl_MaterialSize2.SelectedIndex = -1
                     ddl_MaterialSize2.SelectedIndex = -1
                 End If
                 If (ds.Tables(0).Rows(0)("PIPE_LENGTH").ToString() <> "") Then
@@ -559,11 +576,13 @@ Partial Public Class ViewandQA
                     ddl_MAIN_SIZE2.Text = ds.Tables(0).Rows(0)("MAIN_SIZE").ToString().Trim()
                 Else
                     ddl_MAIN_SIZE2.SelectedIndex = -1
+                    ddl_MAIN_SIZE2.SelectedIndex = -1
                 End If
 
                 If (ds.Tables(0).Rows(0)("MAIN_TYPE").ToString() <> "") Then
                     ddl_MAIN_TYPE2.Text = ds.Tables(0).Rows(0)("MAIN_TYPE").ToString().Trim()
                 Else
+                    ddl_MAIN_TYPE2.SelectedIndex = -1
                     ddl_MAIN_TYPE2.SelectedIndex = -1
                 End If
 

@@ -166,14 +166,22 @@ Public Class EntryTests
             f.btn_reset.PerformClick()
             Assert.Equal({"", ""}, {f.txt_StreetNo2.Text, f.ddl_ServiceSketch2.Text})
             f.cmb_formtype.Text = "Service Record"
+            f.ddl_MaterialType.Text = "COPPER"
+            f.ddl_ServiceSketch.Text = "NO"
+            f.ddl_MAIN_TYPE.Text = "PLASTIC"
             f.btn_reset.PerformClick()
-            Assert.Equal("", f.txt_StreetNo.Text)
+            Assert.Equal({"", "", "", ""}, {f.txt_StreetNo.Text, f.ddl_MaterialType.Text, f.ddl_ServiceSketch.Text, f.ddl_MAIN_TYPE.Text})
             Db.Exec("insert into service_data (file_id, file_type, add_streetno) values (9402, 'Service Record', '77')")
             f.btn_next.PerformClick()
             f.txt_StreetNo.Text = "78"
             f.btn_reset.PerformClick()
+            Assert.Equal("77", f.txt_StreetNo.Text)
+            ' a card never keyed shows blank lists, not the earlier card's picks
+            f.ddl_ServiceSketch.Text = "NO"
+            f.ddl_TypeService.Text = "COMMERCIAL"
+            f.btn_next.PerformClick()
         End Using
-        Assert.Equal("77", f.txt_StreetNo.Text)
+        Assert.Equal({"9403", "", ""}, {f.txt_fileid.Text, f.ddl_ServiceSketch.Text, f.ddl_TypeService.Text})
     End Sub
 
     <Fact>

@@ -69,6 +69,7 @@ Public Class ViewandQATests
         f.txt_StreetNo.Text = "99"
         f.txt_LinenNo.Text = "L7"
         f.txt_passcomment.Text = "street no. corrected"
+        f.ddl_STUB.Text = "NO"
         Using d As New Dialogs With {.Answer = "OK"}
             f.btn_submit.PerformClick()
             Assert.Equal({"Are you sure, you want to update the record?", "Record Updated Successfully!!"}, d.Messages)
@@ -77,7 +78,7 @@ Public Class ViewandQATests
         Dim row = Db.Rows("select qa_status, qa_verified_by, last_remark from files where file_id = 9501").Rows(0)
         Assert.Equal({"VERIFIED", "1", "street no. corrected"}, {row(0).ToString(), row(1).ToString(), row(2).ToString()})
         Assert.Equal("street no. corrected", Db.Scalar("select remark from service_card_remarks where file_id = 9501"))
-        Assert.Equal("", f.txt_fileid.Text)
+        Assert.Equal({"", ""}, {f.txt_fileid.Text, f.ddl_STUB.Text})
     End Sub
 
     <Fact>
@@ -115,11 +116,12 @@ Public Class ViewandQATests
     Public Sub Reset_reloads_the_saved_data()
         Dim f = OpenCard("9501")
         f.txt_StreetNo.Text = "99"
-        f.ddl_EFV.Text = "YES"
+        f.ddl_EFV.Text = "NO"
+        f.ddl_MAIN_TYPE.Text = "PLASTIC"
         Using d As New Dialogs With {.Answer = "OK"}
             f.btn_reset.PerformClick()
         End Using
-        Assert.Equal({"12", ""}, {f.txt_StreetNo.Text, f.ddl_EFV.Text})
+        Assert.Equal({"12", "", ""}, {f.txt_StreetNo.Text, f.ddl_EFV.Text, f.ddl_MAIN_TYPE.Text})
     End Sub
 
     <Fact>
