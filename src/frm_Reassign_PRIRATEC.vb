@@ -78,6 +78,9 @@ Public Class frm_Reassign_PRIRATEC
             ddl_office.DataSource = dts.Tables(0)
             ddl_office.DisplayMember = "NAME"
             ddl_office.ValueMember = "ID"
+            ' Under Mono an empty table raises no SelectedIndexChanged, so what its handler runs is run
+            ' here; the same follows the bindings of the from-users, cabinets and drawers.
+            If dts.Tables(0).Rows.Count = 0 Then FillUserENVOff_user()
 
         Catch ex As Exception
 
@@ -104,6 +107,7 @@ Public Class frm_Reassign_PRIRATEC
             ddl_FromUser.DataSource = dts.Tables(0)
             ddl_FromUser.DisplayMember = "NAME"
             ddl_FromUser.ValueMember = "ID"
+            If dts.Tables(0).Rows.Count = 0 Then FillUserENVOff_CAB() : FillENVAssigned_to()
 
         Catch ex As Exception
 
@@ -131,6 +135,7 @@ Public Class frm_Reassign_PRIRATEC
             ddl_cabinet.DataSource = dts.Tables(0)
             ddl_cabinet.DisplayMember = "NAME"
             ddl_cabinet.ValueMember = "ID"
+            If dts.Tables(0).Rows.Count = 0 Then FillUserENVOff_DRW()
 
         Catch ex As Exception
 
@@ -159,6 +164,7 @@ Public Class frm_Reassign_PRIRATEC
             ddl_drawer.DataSource = dts.Tables(0)
             ddl_drawer.DisplayMember = "NAME"
             ddl_drawer.ValueMember = "ID"
+            If dts.Tables(0).Rows.Count = 0 Then assigned()
 
         Catch ex As Exception
 

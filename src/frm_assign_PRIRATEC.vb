@@ -125,8 +125,10 @@ Public Class frm_assign_PRIRATEC
             da.Fill(ds)
             ddl_cabinet.DisplayMember = "Name"
             ddl_cabinet.ValueMember = "ID"
-            ' Binding can trigger FillDrawer, which closes the shared connection.
+            ' Binding can trigger FillDrawer, which closes the shared connection. An empty table
+            ' raises no SelectedIndexChanged under Mono, so the drawers are refilled here.
             ddl_cabinet.DataSource = ds.Tables(0)
+            If ds.Tables(0).Rows.Count = 0 Then FillDrawer()
 
         Catch ex As Exception
         End Try

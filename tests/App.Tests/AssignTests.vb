@@ -4,9 +4,9 @@ Public Class AssignTests
 
     Public Sub New()
         Db.Exec("delete from files where file_id between 9100 and 9199")
-        Db.Exec("delete from drawers where ID in (9101, 9102); delete from cabinets where ID = 9101; delete from offices where ID = 9101; delete from users where id in (9101, 9102)")
+        Db.Exec("delete from drawers where ID in (9101, 9102); delete from cabinets where ID = 9101; delete from offices where ID in (9101, 9102); delete from users where id in (9101, 9102)")
         Db.Exec("insert into users (id, USER_NAME, user_type) values (9101, 'zz entry', 'DEP'), (9102, 'zz qa', 'QDEP')")
-        Db.Exec("insert into offices (ID, NAME, env_id) values (9101, 'A Office', 1)")
+        Db.Exec("insert into offices (ID, NAME, env_id) values (9101, 'A Office', 1), (9102, 'B Office', 1)")
         Db.Exec("insert into cabinets (ID, NAME, office_id) values (9101, 'ZZ Cabinet', 9101)")
         Db.Exec("insert into drawers (ID, NAME, cabinet_id) values (9101, 'ZZ Drawer 1', 9101), (9102, 'ZZ Drawer 2', 9101)")
         Db.Exec("insert into files (file_id, file_name, drawer_id) values (9101, 'a.pdf', 9101), (9102, 'b.pdf', 9101), (9103, 'c.pdf', 9102)")
@@ -39,7 +39,9 @@ Public Class AssignTests
     Public Sub Assign_without_a_drawer_is_refused()
         Dim f = Screens.Open(Of frm_assign_PRIRATEC)("Assign")
         f.ddl_UserQA.SelectedValue = 9102
-        f.ddl_drawer.SelectedIndex = -1
+        ' an office with no cabinets leaves no drawer behind
+        f.ddl_office.SelectedValue = 9102
+        Assert.Equal({0, 0}, {f.ddl_cabinet.Items.Count, f.ddl_drawer.Items.Count})
         Using d As New Dialogs
             f.Button1.PerformClick()
             Assert.Equal({"Select Drawer."}, d.Messages)

@@ -4,9 +4,9 @@ Public Class ReassignTests
 
     Public Sub New()
         Db.Exec("delete from files where file_id between 9200 and 9299")
-        Db.Exec("delete from drawers where ID = 9201; delete from cabinets where ID = 9201; delete from offices where ID = 9201; delete from users where id in (9201, 9202)")
+        Db.Exec("delete from drawers where ID = 9201; delete from cabinets where ID = 9201; delete from offices where ID in (9201, 9202); delete from users where id in (9201, 9202)")
         Db.Exec("insert into users (id, USER_NAME, user_type) values (9201, 'zz from', 'DEP'), (9202, 'zz to', 'DEP')")
-        Db.Exec("insert into offices (ID, NAME, env_id) values (9201, 'ZZ Office', 1)")
+        Db.Exec("insert into offices (ID, NAME, env_id) values (9201, 'ZZ Office', 1), (9202, 'ZZ Empty Office', 1)")
         Db.Exec("insert into cabinets (ID, NAME, office_id) values (9201, 'ZZ Cabinet', 9201)")
         Db.Exec("insert into drawers (ID, NAME, cabinet_id) values (9201, 'ZZ Drawer', 9201)")
         Db.Exec("insert into files (file_id, file_name, drawer_id, assigned_to) values (9201, 'a', 9201, 9201), (9202, 'b', 9201, 9201), (9203, 'c', 9201, 9201)")
@@ -42,9 +42,12 @@ Public Class ReassignTests
         Using d As New Dialogs
             f.ddl_AssignedTo.SelectedValue = 9202
             f.txt_assignedcnt.Text = "1"
-            f.ddl_drawer.SelectedIndex = -1
+            ' an office with no from-user leaves no cabinet, drawer or count behind
+            f.ddl_office.SelectedValue = 9202
+            Assert.Equal({"0", "0", "0"}, {f.ddl_cabinet.Items.Count.ToString(), f.ddl_drawer.Items.Count.ToString(), f.txt_cnt.Text})
             f.Button1.PerformClick()
-            f.ddl_drawer.SelectedValue = 9201
+            f.ddl_office.SelectedValue = 9201
+            f.ddl_AssignedTo.SelectedValue = 9202
             f.txt_assignedcnt.Text = "two"
             f.Button1.PerformClick()
             f.txt_assignedcnt.Text = "4"
