@@ -76,32 +76,13 @@ BEGIN
      WHERE f.file_id = fileid;
 END //
 
--- keyed data of a card in the generic screens' column order (the order of Update_Data's
--- parameters; 80 is the 2 lb system flag and 85 inches w.c., as getfiledata reads them). Fields
--- that service_data does not hold come back blank, flags as 'False', so the screen can parse them.
--- No row when nothing is stored.
+-- keyed data of a card in the generic screens' column order, as frm_dataentry loads it (the
+-- order of Update_Data's parameters; 80 is the 2 lb system flag and 85 inches w.c.). No row when
+-- nothing is stored.
 DROP PROCEDURE IF EXISTS SO_FrmQaVerify_getfiledata //
 CREATE PROCEDURE SO_FrmQaVerify_getfiledata(IN fileid INT)
 BEGIN
-    SELECT d.file_id, COALESCE(d.file_name, ''), COALESCE(d.file_type, ''),
-           COALESCE(d.add_streetno, ''), COALESCE(d.add_prefix, ''), COALESCE(d.add_prefix_2, ''),
-           COALESCE(d.add_streetname, ''), COALESCE(d.add_suffix, ''), COALESCE(d.street_suffix_cd, ''),
-           '' AS name, d.date_installed, COALESCE(d.city, ''), COALESCE(d.subdivision, ''),
-           '' AS service_wo_no, COALESCE(d.PIPE_SIZE, '') AS pipe_size, '' AS pipe_type, '' AS pressure,
-           '' AS size_of_tap, '', '', '', '', '', '', '', '',
-           COALESCE(d.MAIN_SIZE, '') AS size_of_main, COALESCE(d.MAIN_TYPE, '') AS type_of_main,
-           '' AS depth_of_main, '' AS tested_with, '' AS tested_to, '' AS psig_for_minutes,
-           '' AS installed_by_contractor, '' AS foreman, COALESCE(d.remark, '') AS remark,
-           COALESCE(d.PREMISE_NO, '') AS PREMISE_NO,
-           'False', 'False', 'False', 'False', 'False',
-           '', '', '', '', '', '', '', '', '',
-           d.DATE_ABANDON, '' AS reason_of_abandon,
-           'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False', 'False',
-           '', '', '', 'False', 'False', '', '', '',
-           'False', 'False', COALESCE(d.STREET_LOCATION_1_CD, ''), COALESCE(d.STREET_LOCATION_2_CD, ''),
-           '', '', '', '', '', 'False', '', '', '', '', ''
-      FROM service_data d
-     WHERE d.file_id = fileid;
+    CALL SO_FrmDataentry_getfiledata(fileid);
 END //
 
 -- Pass to client: the card leaves the QA queues with the pass comment

@@ -60,3 +60,20 @@ INSERT IGNORE INTO lookup_values (list_name, t_values, sort_order) VALUES
     ('SKETCH', 'YES', 1), ('SKETCH', 'NO', 2),
     ('mainSize', '2"', 1), ('mainSize', '4"', 2), ('mainSize', '6"', 3),
     ('MainType', 'STEEL', 1), ('MainType', 'PLASTIC', 2), ('MainType', 'CAST IRON', 3);
+
+-- the lists of the generic screens (Data Entry, Re-Data Entry, QA and Verify)
+INSERT IGNORE INTO lookup_values (list_name, t_values, sort_order) VALUES
+    ('PIPE SIZE', '1/2"', 1), ('PIPE SIZE', '3/4"', 2), ('PIPE SIZE', '1"', 3),
+    ('PIPE TYPE', 'STEEL', 1), ('PIPE TYPE', 'PE', 2), ('PIPE TYPE', 'COPPER', 3),
+    ('TAP SIZE', '3/4"', 1), ('TAP SIZE', '1"', 2), ('TAP SIZE', '2"', 3),
+    ('MAIN SIZE', '2"', 1), ('MAIN SIZE', '4"', 2), ('MAIN SIZE', '6"', 3),
+    ('MAIN TYPE', 'STEEL', 1), ('MAIN TYPE', 'PE', 2), ('MAIN TYPE', 'CAST IRON', 3),
+    ('TESTED WITH', 'AIR', 1), ('TESTED WITH', 'GAS', 2),
+    ('TESTED TO', '60', 1), ('TESTED TO', '90', 2), ('TESTED TO', '100', 3),
+    ('PRESSURE', 'LOW', 1), ('PRESSURE', 'MEDIUM', 2), ('PRESSURE', 'HIGH', 3),
+    ('Type_of_coating', 'TAPE', 1), ('Type_of_coating', 'EPOXY', 2),
+    ('connection_data', 'TEE', 1), ('connection_data', 'SADDLE', 2),
+    ('Reason_of_abandon', 'RENEWED', 1), ('Reason_of_abandon', 'VACANT', 2),
+    ('Misc_Card_Type', 'METER', 1), ('Misc_Card_Type', 'REGULATOR', 2),
+    ('Nature_of_work', 'NEW', 1), ('Nature_of_work', 'RENEWAL', 2), ('Nature_of_work', 'REPAIR', 3),
+    ('Kind_of_joint', 'WELDED', 1), ('Kind_of_joint', 'COUPLED', 2);

@@ -138,6 +138,8 @@ namespace Service_Order_DRATAVIO
             this.pnl_mismatch.Controls.Add(this.Label62);
             this.txtreassignshow = new System.Windows.Forms.TextBox { Name = "txtreassignshow", Location = new Point(180, 10), Size = new Size(150, 21), Visible = false };
             this.pnl_mismatch.Controls.Add(this.txtreassignshow);
+            // the other choice, so that Mismatch can be undone
+            this.pnl_mismatch.Controls.Add(new System.Windows.Forms.RadioButton { Name = "radbtnmatch", Location = new Point(335, 10), Size = new Size(60, 21), Text = "Match", Checked = true });
             this.btn_first = new System.Windows.Forms.Button { Name = "btn_first", Location = new Point(5, 40), Size = new Size(60, 25), Text = "First" };
             this.Controls.Add(this.btn_first);
             this.btn_prev = new System.Windows.Forms.Button { Name = "btn_prev", Location = new Point(70, 40), Size = new Size(60, 25), Text = "Prev" };

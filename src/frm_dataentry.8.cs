@@ -285,8 +285,6 @@ namespace Service_Order_DRATAVIO
         {
             if (Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-200BLK-PAGE1", false) == 0)
                 txt_200b_premiseno_p1.Text = get_premiseno_CITY(txthouseNo.Text.Trim(), cmbPrefix1.Text.Trim(), cmbPrefix2.Text.Trim(), cmbStreetname.Text.Trim(), cmbsuffix2.Text.Trim(), cmb_200b_city_p1.Text.Trim(), cmbsuffix1.Text.Trim());
-            else if (Operators.CompareString(cmb_formtype.Text.Trim(), "MISC", false) == 0)
-                txt_l_premiseno.Text = get_premiseno_CITY(txt_l_add1.Text.Trim(), cmb_l_add2.Text.Trim(), cmb_l_add2_1.Text.Trim(), cmb_l_add3.Text.Trim(), cmb_l_add4.Text.Trim(), cmb_l_city.Text.Trim(), cmb_l_add4_1.Text.Trim());
         }
 
         // FORM-100BLK-MISC street name

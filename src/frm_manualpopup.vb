@@ -51,8 +51,9 @@ Public Class frm_manualpopup
         dsfile0 = New DataSet
         da = New SqlDataAdapter(cmd)
         da.Fill(dsfile0)
-        ' With no row, the verify screen keeps its current file id.
-        If dsfile0.Tables(0).Rows.Count > 0 Then
+        ' With no row, the verify screen keeps its current file id; with the verify screen closed,
+        ' the ids stay queued for it.
+        If dsfile0.Tables(0).Rows.Count > 0 AndAlso frm_QAnVerify IsNot Nothing Then
             frm_QAnVerify.txt_fileid.Text = dsfile0.Tables(0).Rows(0).Item("file_id").ToString.Trim
         End If
 

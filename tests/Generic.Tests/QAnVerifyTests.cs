@@ -92,7 +92,9 @@ public class QAnVerifyTests : IDisposable
     [Fact]
     public void Update_saves_the_corrected_card_marks_it_QA_verified_and_moves_on()
     {
+        Db.Exec("UPDATE service_data SET depth_of_main = '36', psig_for_minutes = '15', length_main_to_property_line_ft = 22, f_stub = 1, size_of_main = '4\"', pipe_type = 'PE' WHERE file_id = 5901");
         var f = Open();
+        Assert.Equal(new[] { "36", "15", "22", "True", "4\"", "PE" }, new[] { f.txt_100b_deptmain.Text, f.txt_100b_psigmin.Text, f.txt_100b_mainln_ft.Text, f.chk_stub.Checked.ToString(), f.cmb_100b_mainsize.Text, f.cmb_100b_pipekind.Text });
         using (var d = new Dialogs { Answer = "OK" })
         {
             f.txt_100b_add1.Text = "125";
@@ -105,6 +107,7 @@ public class QAnVerifyTests : IDisposable
         Assert.Equal("corrected by QA", row[1]);
         Assert.Equal("FORM-100BLK", row[2]);
         Assert.Equal("MAIN", row[3]);
+        Assert.Equal(new object[] { "36", "15", 22, (sbyte)1, "4\"", "PE" }, Db.Rows("SELECT depth_of_main, psig_for_minutes, length_main_to_property_line_ft, f_stub, size_of_main, pipe_type FROM service_data WHERE file_id = 5901").Rows[0].ItemArray);
         Assert.Equal("VERIFIED", Col("qa_status", 5901));
         Assert.Equal("house no. fixed", Col("last_remark", 5901));
         Assert.Equal("5902", f.txt_fileid.Text);
@@ -134,6 +137,11 @@ public class QAnVerifyTests : IDisposable
         Assert.True(f.txtreassignshow.Visible && f.Label62.Visible);
         using (new Dialogs { Answer = "OK" }) f.btn_submit.PerformClick();
         Assert.Equal(1L, Convert.ToInt64(Db.Scalar("SELECT COUNT(*) FROM mismatches WHERE file_id = 5901")));
+        // Match undoes it: the next card's update logs none
+        ((RadioButton)f.pnl_mismatch.Controls.Find("radbtnmatch", false).Single()).Checked = true;
+        Assert.False(f.radbtnmissmatch.Checked || f.txtreassignshow.Visible);
+        using (new Dialogs { Answer = "OK" }) f.btn_submit.PerformClick();
+        Assert.Equal(0L, Convert.ToInt64(Db.Scalar("SELECT COUNT(*) FROM mismatches WHERE file_id = 5902")));
     }
 
     [Fact]
@@ -257,12 +265,19 @@ public class QAnVerifyTests : IDisposable
     public void Manual_QA_popup_queues_the_ids_and_loads_the_first_into_the_open_QA_screen()
     {
         Db.Exec("UPDATE files SET processed = 0 WHERE file_id = 5904");
+        Action<string> queue = ids =>
+        {
+            var main = Application.OpenForms.OfType<frm_main>().Last();
+            main.Controls[0].Controls.OfType<Button>().First(b => b.Text == "Manual QA").PerformClick();
+            var popup = Application.OpenForms.OfType<frm_manualpopup>().Single();
+            popup.Controls.Find("txt_fileid", true).Single().Text = ids;
+            ((Button)popup.Controls.Find("btn_add", true).Single()).PerformClick();
+        };
+        // with the QA screen closed the ids are queued all the same
+        Open().Close();
+        queue("5904");
         var f = Open();
-        var main = Application.OpenForms.OfType<frm_main>().Last();
-        main.Controls[0].Controls.OfType<Button>().First(b => b.Text == "Manual QA").PerformClick();
-        var popup = Application.OpenForms.OfType<frm_manualpopup>().Single();
-        popup.Controls.Find("txt_fileid", true).Single().Text = "5904\r\n5902";
-        ((Button)popup.Controls.Find("btn_add", true).Single()).PerformClick();
+        queue("5902");
         Assert.Equal(new[] { 5904, 5902 }, Db.Rows("SELECT file_id FROM manual_qa_queue WHERE uid = 1 AND done = 0 ORDER BY id").Rows.Cast<System.Data.DataRow>().Select(r => Convert.ToInt32(r[0])));
         Assert.Equal("5904", f.txt_fileid.Text);
         Assert.Equal("cards/qa/card_5904.pdf", f.txt_filedesc.Text);
@@ -274,7 +289,7 @@ public class QAnVerifyTests : IDisposable
     {
         Db.Exec("UPDATE service_data SET file_type = 'FORM-200BLK' WHERE file_id = 5901");
         var f = Open();
-        Assert.Equal("", f.txt_pipesize_length.Text);
+        f.txt_pipesize_length.Text = "";
         f.txthouseNo1.Text = "124";
         using (new Dialogs { Answer = "OK" }) f.btn_submit.PerformClick();
         Assert.Equal("124", Db.Scalar("SELECT add_streetno FROM service_data WHERE file_id = 5901"));
