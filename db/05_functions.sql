@@ -19,24 +19,30 @@ BEGIN
     RETURN NULL;
 END //
 
--- date text from the screens: 'MM/dd/yyyy' (also M/d/yyyy, yyyy-MM-dd); '' / NULL / unreadable -> 1900-01-01
+-- date text from the screens: 'MM/dd/yyyy' (also M/d/yyyy, yyyy-MM-dd); '' / NULL -> 1900-01-01;
+-- other text is refused, as SQL Server refuses to convert it
 DROP FUNCTION IF EXISTS sc_to_date //
 CREATE FUNCTION sc_to_date(s VARCHAR(50)) RETURNS DATETIME
     DETERMINISTIC
 BEGIN
     DECLARE v DATETIME DEFAULT NULL;
     DECLARE t VARCHAR(50);
-    DECLARE CONTINUE HANDLER FOR SQLEXCEPTION SET v = NULL;
     SET t = TRIM(COALESCE(s, ''));
     IF t = '' THEN
         RETURN '1900-01-01';
     END IF;
-    IF t REGEXP '^[0-9]{1,2}/[0-9]{1,2}/[0-9]{4}' THEN
-        SET v = STR_TO_DATE(SUBSTRING_INDEX(t, ' ', 1), '%m/%d/%Y');
-    ELSEIF t REGEXP '^[0-9]{4}-[0-9]{1,2}-[0-9]{1,2}' THEN
-        SET v = STR_TO_DATE(SUBSTRING_INDEX(t, ' ', 1), '%Y-%m-%d');
+    BEGIN
+        DECLARE CONTINUE HANDLER FOR SQLEXCEPTION SET v = NULL;
+        IF t REGEXP '^[0-9]{1,2}/[0-9]{1,2}/[0-9]{4}' THEN
+            SET v = STR_TO_DATE(SUBSTRING_INDEX(t, ' ', 1), '%m/%d/%Y');
+        ELSEIF t REGEXP '^[0-9]{4}-[0-9]{1,2}-[0-9]{1,2}' THEN
+            SET v = STR_TO_DATE(SUBSTRING_INDEX(t, ' ', 1), '%Y-%m-%d');
+        END IF;
+    END;
+    IF v IS NULL THEN
+        SIGNAL SQLSTATE '22007' SET MESSAGE_TEXT = 'Conversion failed when converting date and/or time from character string.';
     END IF;
-    RETURN COALESCE(v, '1900-01-01');
+    RETURN v;
 END //
 
 -- NULL-or-blank test used for "blank parameter = no filter"

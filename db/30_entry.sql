@@ -575,7 +575,9 @@ END //
 -- ---------------------------------------------------------------- address assist (premises)
 -- Matching rule: house no., street name, prefixes, address suffix and street type must be equal
 -- (NULL = '' = blank, trimmed, case-insensitive); unit fields (apartment, building, suite, lot)
--- and any part marked "blank = any" below only filter when given.
+-- and any part marked "blank = any" below only filter when given.  The division (@divison) and
+-- the street location codes that the C# screens send are taken but not matched: premises hold
+-- neither.
 
 -- street names (column street_nm); blank parameters do not filter
 DROP PROCEDURE IF EXISTS Fill_Streetname //
@@ -593,7 +595,7 @@ END //
 -- street type (column 0) of the street; blank parts other than the street name do not filter
 DROP PROCEDURE IF EXISTS Fill_Streetprefix //
 CREATE PROCEDURE Fill_Streetprefix(IN HOUSE_NO VARCHAR(50), IN ADDR_PREFIX_1 VARCHAR(50), IN ADDR_PREFIX_2 VARCHAR(50),
-                                   IN STREET_NM VARCHAR(200), IN ADDR_SUFFIX_CD VARCHAR(50))
+                                   IN STREET_NM VARCHAR(200), IN ADDR_SUFFIX_CD VARCHAR(50), IN divison VARCHAR(100))
 BEGIN
     SELECT p.STREET_SUFFIX_CD, COUNT(*) AS cnt
       FROM premises p
@@ -613,7 +615,7 @@ DROP PROCEDURE IF EXISTS Get_premise_no //
 CREATE PROCEDURE Get_premise_no(IN HOUSE_NO VARCHAR(50), IN ADDR_PREFIX_1 VARCHAR(50), IN ADDR_PREFIX_2 VARCHAR(50),
                                 IN STREET_NM VARCHAR(200), IN STREET_SUFFIX_CD VARCHAR(50), IN ADDR_SUFFIX_CD VARCHAR(50),
                                 IN APARTMENT_NUMBER VARCHAR(50), IN BUILDING_NUMBER VARCHAR(50),
-                                IN SUITE VARCHAR(50), IN LOT_NO VARCHAR(50))
+                                IN SUITE VARCHAR(50), IN LOT_NO VARCHAR(50), IN divison VARCHAR(100))
 BEGIN
     SELECT p.PREMISE_NO, p.TOWN_NM, p.SITE_ID
       FROM premises p
@@ -662,7 +664,8 @@ CREATE PROCEDURE Get_premise_no_city(IN HOUSE_NO VARCHAR(50), IN ADDR_PREFIX_1 V
                                      IN STREET_NM VARCHAR(200), IN TOWN_NM VARCHAR(100),
                                      IN STREET_SUFFIX_CD VARCHAR(50), IN ADDR_SUFFIX_CD VARCHAR(50),
                                      IN APARTMENT_NUMBER VARCHAR(50), IN BUILDING_NUMBER VARCHAR(50),
-                                     IN SUITE VARCHAR(50), IN LOT_NO VARCHAR(50))
+                                     IN SUITE VARCHAR(50), IN LOT_NO VARCHAR(50), IN divison VARCHAR(100),
+                                     IN STREET_LOCATION_1_CD VARCHAR(100), IN STREET_LOCATION_2_CD VARCHAR(100))
 BEGIN
     SELECT p.PREMISE_NO, p.TOWN_NM, p.SITE_ID
       FROM premises p

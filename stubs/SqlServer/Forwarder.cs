@@ -39,6 +39,16 @@ sealed class Forwarder
         {
             var conn = s.Db.Open();
             var decl = GetParams(conn, name);
+            // As SQL Server does (Msg 8145), a parameter the procedure does not declare is refused.
+            string extra = decl == null ? null : args.Keys.FirstOrDefault(k => !decl.Any(d => string.Equals(d.name, k, StringComparison.OrdinalIgnoreCase)));
+            if (extra != null)
+            {
+                o.Error(8145, $"@{extra} is not a parameter for procedure {name}.");
+                o.Done(Tds.DONEPROC, Tds.DONE_ERROR, 0);
+                o.End();
+                return;
+            }
+            decl ??= Array.Empty<(string, string)>();
             cmd = new MySqlCommand { Connection = conn, CommandTimeout = 0 };
             var sql = new StringBuilder("CALL `").Append(name.Replace("`", "``")).Append("`(");
             for (int i = 0; i < decl.Length; i++)
@@ -92,23 +102,30 @@ sealed class Forwarder
         return n.Trim('[', ']', ' ', '"', '`');
     }
 
+    /// The procedure's parameters in order; null when there is no such procedure.
     (string name, string mode)[] GetParams(MySqlConnection conn, string proc)
     {
         if (procParams.TryGetValue(proc, out var cached)) return cached;
         var list = new List<(string, string)>();
+        bool found = false;
         using (var cmd = new MySqlCommand(
-            "SELECT PARAMETER_NAME, PARAMETER_MODE FROM information_schema.PARAMETERS " +
-            "WHERE SPECIFIC_SCHEMA = @db AND SPECIFIC_NAME = @name AND ROUTINE_TYPE = 'PROCEDURE' " +
-            "AND ORDINAL_POSITION > 0 ORDER BY ORDINAL_POSITION", conn))
+            "SELECT p.PARAMETER_NAME, p.PARAMETER_MODE FROM information_schema.ROUTINES r " +
+            "LEFT JOIN information_schema.PARAMETERS p ON p.SPECIFIC_SCHEMA = r.ROUTINE_SCHEMA " +
+            "AND p.SPECIFIC_NAME = r.ROUTINE_NAME AND p.ROUTINE_TYPE = 'PROCEDURE' AND p.ORDINAL_POSITION > 0 " +
+            "WHERE r.ROUTINE_SCHEMA = @db AND r.ROUTINE_NAME = @name AND r.ROUTINE_TYPE = 'PROCEDURE' " +
+            "ORDER BY p.ORDINAL_POSITION", conn))
         {
             cmd.Parameters.AddWithValue("@db", conn.Database);
             cmd.Parameters.AddWithValue("@name", proc);
             using var rd = cmd.ExecuteReader();
-            while (rd.Read()) list.Add((rd.GetString(0), rd.IsDBNull(1) ? "IN" : rd.GetString(1).ToUpperInvariant()));
+            while (rd.Read())
+            {
+                found = true;
+                if (!rd.IsDBNull(0)) list.Add((rd.GetString(0), rd.IsDBNull(1) ? "IN" : rd.GetString(1).ToUpperInvariant()));
+            }
         }
-        var arr = list.ToArray();
-        if (arr.Length > 0) procParams[proc] = arr; // an unknown or parameterless procedure is looked up again
-        return arr;
+        if (!found) return null; // an unknown procedure is looked up again
+        return procParams[proc] = list.ToArray();
     }
 
     /// Runs the command and writes all its result sets, then the closing DONE(PROC).

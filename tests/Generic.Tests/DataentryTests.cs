@@ -198,6 +198,14 @@ public class DataentryTests : IDisposable
             Assert.Equal("Invalid Date Format.", d.Last);
         }
         Assert.Equal("not a date", f.txt_Retired_date_p1.Text);
+        // a date left unchecked is refused by the save, not stored as 1900-01-01
+        f.txt_Retired_date_p1.Text = "13/45/1987";
+        using (var d = new Dialogs { Answer = "OK" })
+        {
+            f.btn_submit.PerformClick();
+            Assert.EndsWith("Record could not be added, Try Again", d.Messages.Single(m => m.Contains("Try Again")));
+        }
+        Assert.Equal(0L, Convert.ToInt64(Db.Scalar("SELECT COUNT(*) FROM service_data WHERE file_id = 701")));
     }
 
     /// <summary>A date box's Leave handler, with the box as sender as WinForms calls it.</summary>
