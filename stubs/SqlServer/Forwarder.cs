@@ -25,13 +25,17 @@ sealed class Forwarder
         var o = new TdsOut(s);
         var r = new RpcReader(body);
         string name = CleanName(r.ReadProcName());
+        void Fail(int number, string msg)
+        {
+            o.Error(number, msg);
+            o.Done(Tds.DONEPROC, Tds.DONE_ERROR, 0);
+            o.End();
+        }
         Dictionary<string, object> args;
         try { args = r.ReadParams(); }
         catch (Exception e)
         {
-            o.Error(50000, $"{name}: {e.Message}");
-            o.Done(Tds.DONEPROC, Tds.DONE_ERROR, 0);
-            o.End();
+            Fail(50000, $"{name}: {e.Message}");
             return;
         }
         MySqlCommand cmd;
@@ -43,9 +47,7 @@ sealed class Forwarder
             string extra = decl == null ? null : args.Keys.FirstOrDefault(k => !decl.Any(d => string.Equals(d.name, k, StringComparison.OrdinalIgnoreCase)));
             if (extra != null)
             {
-                o.Error(8145, $"@{extra} is not a parameter for procedure {name}.");
-                o.Done(Tds.DONEPROC, Tds.DONE_ERROR, 0);
-                o.End();
+                Fail(8145, $"@{extra} is not a parameter for procedure {name}.");
                 return;
             }
             decl ??= Array.Empty<(string, string)>();
@@ -66,9 +68,7 @@ sealed class Forwarder
         }
         catch (MySqlException e)
         {
-            o.Error(50000, e.Message);
-            o.Done(Tds.DONEPROC, Tds.DONE_ERROR, 0);
-            o.End();
+            Fail(50000, e.Message);
             return;
         }
         Run(s, o, cmd, true);
