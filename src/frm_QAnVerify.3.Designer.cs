@@ -349,7 +349,7 @@ namespace Service_Order_DRATAVIO {
                     depth_of_main = txtDepthMain.Text;
                     tested_with = cmbMedium.Text;
                     psig_for_minutes = txt_length1.Text;
-                    remark = Strings.Replace(txt_Remarks.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_Remarks.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_200b_premiseno.Text;
