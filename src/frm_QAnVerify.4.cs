@@ -106,7 +106,9 @@ namespace Service_Order_DRATAVIO
                 {
                     ProjectData.SetProjectError(exception1);
                     Exception exception = exception1;
+                    Interaction.MsgBox(exception.Message, MsgBoxStyle.Critical, "Data Check");
                     ProjectData.ClearProjectError();
+                    return;
                 }
                 finally
                 {
@@ -192,7 +194,13 @@ namespace Service_Order_DRATAVIO
                 {
                     ProjectData.SetProjectError(exception1);
                     Exception exception = exception1;
+                    Interaction.MsgBox(exception.Message, MsgBoxStyle.Critical, "Data Check");
                     ProjectData.ClearProjectError();
+                    if (this.conn.State == ConnectionState.Open)
+                    {
+                        this.conn.Close();
+                    }
+                    return;
                 }
                 if (this.rbt_qa.Checked)
                 {
