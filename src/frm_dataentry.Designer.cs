@@ -215,6 +215,8 @@ namespace Service_Order_DRATAVIO
 
                 added_by = "Update_Data";
 
+                try
+                {
                 int file_id = Conversions.ToInteger(txt_fileid.Text.Trim());
 
                 if ((cmb_formtype.Text == "FORM-100BLK"))
@@ -369,7 +371,7 @@ namespace Service_Order_DRATAVIO
                     depth_of_main = txtDepthMain.Text;
                     tested_with = cmbMedium.Text;
                     psig_for_minutes = txt_length1.Text;
-                    remark = Strings.Replace(txt_Remarks.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    remark = txt_Remarks.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_200b_premiseno.Text;
@@ -1266,8 +1268,6 @@ namespace Service_Order_DRATAVIO
 
 
 
-                try
-                {
                     SqlCommand dcmd = new SqlCommand(added_by, conn);
                     dcmd.CommandType = CommandType.StoredProcedure;
                     dcmd.Parameters.AddWithValue("@file_id", file_id);
