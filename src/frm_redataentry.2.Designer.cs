@@ -18,6 +18,7 @@ private void getfiledata(int file_id)
 			cmd.CommandType = CommandType.StoredProcedure;
 			cmd.Parameters.AddWithValue("@fileid", file_id);
 			dr = cmd.ExecuteReader(CommandBehavior.CloseConnection);
+			try {
 			_notconn = dr.Read();
 			if (_notconn) {
 				btn_submit.Text = "UPDATE";
@@ -483,7 +484,9 @@ private void getfiledata(int file_id)
 				btn_submit.Text = "SUBMIT";
 				resetfiledata();
 			}
-			dr.Close();
+			} finally {
+				dr.Close();
+			}
 	}
 }
 }
