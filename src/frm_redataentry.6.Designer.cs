@@ -24,7 +24,7 @@ namespace Service_Order_DRATAVIO
 				cmd = new System.Data.SqlClient.SqlCommand("SO_FrmReDataentry_Rewind", conn);
 				cmd.CommandType = CommandType.StoredProcedure;
 				cmd.Parameters.AddWithValue("@fileid", prev_fileid);
-				rs = cmd.ExecuteReader(CommandBehavior.CloseConnection);
+				using (rs = cmd.ExecuteReader(CommandBehavior.CloseConnection))
 				if (rs.Read())
 				{
 					cmb_formtype.Text = rs[2].ToString();
