@@ -214,21 +214,21 @@ namespace Service_Order_DRATAVIO {
                     city = cmb_100b_city.Text;
                     date_installed = txt_100b_dated.Text;
                     DATE_ABANDON = txt_100b_dateabandon.Text;
-                    pipe_size = Strings.Replace(cmb_100b_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_100b_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_100b_pipekind.Text;
                     pressure = cmb_100b_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_100b_tapsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmb_100b_tapsize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_100b_mainln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_100b_propln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_100b_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    size_of_main = Strings.Replace(cmb_100b_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_100b_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_100b_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_100b_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_100b_deptmain.Text;
@@ -247,10 +247,10 @@ namespace Service_Order_DRATAVIO {
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                     main_year_installed = txt_100b_installedyear.Text;
@@ -273,21 +273,21 @@ namespace Service_Order_DRATAVIO {
                     city = cmb_100b_m_city.Text;
                     date_installed = txt_100b_m_dated.Text;
                     DATE_ABANDON = txt_100b_m_dateabandon.Text;
-                    pipe_size = Strings.Replace(cmb_100b_m_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_100b_m_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_100b_m_pipekind.Text;
                     pressure = cmb_100b_m_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_100b_m_tapsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmb_100b_m_tapsize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_100b_m_mainln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_100b_m_propln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_100b_m_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    size_of_main = Strings.Replace(cmb_100b_m_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_100b_m_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_100b_m_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_100b_m_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_100b_m_deptmain.Text;
@@ -306,10 +306,10 @@ namespace Service_Order_DRATAVIO {
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                     main_year_installed = txt_100b_m_installedyear.Text;
@@ -332,18 +332,18 @@ namespace Service_Order_DRATAVIO {
                     city = cmb_200b_city.Text;
                     date_installed = txtDate1.Text;
                     DATE_ABANDON = txt_Retired_date.Text;
-                    pipe_size = Strings.Replace(cmb_pipe_size.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_pipe_size.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_typeofservice.Text;
                     tested_to = cmbPressure.Text;
-                    size_of_main = Strings.Replace(cmb_main_size.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_main_size.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_main_type.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_main_type.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    size_of_tap = Strings.Replace(cmbTapSize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmbTapSize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     depth_of_main = txtDepthMain.Text;
@@ -369,10 +369,10 @@ namespace Service_Order_DRATAVIO {
                     UnitsRetired = txtUnitsRetired.Text;
                     LengthRetired = txtLengthRetired.Text;
                     RetiredQty = txtRetiredQnty.Text;
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -389,24 +389,24 @@ namespace Service_Order_DRATAVIO {
                     city = cmb_200b_city_m.Text;
                     date_installed = txtDate_m.Text;
                     DATE_ABANDON = txt_Retired_date_m.Text;
-                    pipe_size = Strings.Replace(cmb_pipe_size_m.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_pipe_size_m.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_typeofservice_m.Text;
                     tested_to = cmbPressure_m.Text;
-                    size_of_main = Strings.Replace(cmb_main_size_m.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_main_size_m.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_main_type_m.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_main_type_m.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    size_of_tap = Strings.Replace(cmbTapSize_m.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmbTapSize_m.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     depth_of_main = txtDepthMain_m.Text;
                     tested_with = cmbMedium_m.Text;
                     psig_for_minutes = txt_length1_m.Text;
-                    remark = Strings.Replace(txt_Remarks_m.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_Remarks_m.Text;
                     if (remark == null)
                         remark = "";
                     f2LbSystem = Conversions.ToBoolean(chk2lbSystem_m.Checked.ToString());
@@ -426,10 +426,10 @@ namespace Service_Order_DRATAVIO {
                     UnitsRetired = txtUnitsRetired_m.Text;
                     LengthRetired = txtLengthRetired_m.Text;
                     RetiredQty = txtRetiredQnty_m.Text;
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -445,24 +445,24 @@ namespace Service_Order_DRATAVIO {
                     city = cmb_200b_city_p1.Text;
                     date_installed = txtDate_p1.Text;
                     DATE_ABANDON = txt_Retired_date_p1.Text;
-                    pipe_size = Strings.Replace(cmb_pipe_size_p1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_pipe_size_p1.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_typeofservice_p1.Text;
                     tested_to = cmbPressure_p1.Text;
-                    size_of_main = Strings.Replace(cmb_main_size_p1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_main_size_p1.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_main_type_p1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_main_type_p1.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    size_of_tap = Strings.Replace(cmbTapSize_p1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmbTapSize_p1.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     depth_of_main = txtDepthMain_p1.Text;
                     tested_with = cmbMedium_p1.Text;
                     psig_for_minutes = txt_length1_p1.Text;
-                    remark = Strings.Replace(txt_Remarks_p1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_Remarks_p1.Text;
                     if (remark == null)
                         remark = "";
                     f2LbSystem = Conversions.ToBoolean(chk2lbSystem_p1.Checked.ToString());
@@ -482,10 +482,10 @@ namespace Service_Order_DRATAVIO {
                     UnitsRetired = txtUnitsRetired_p1.Text;
                     LengthRetired = txtLengthRetired_p1.Text;
                     RetiredQty = txtRetiredQnty_p1.Text;
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -503,12 +503,12 @@ namespace Service_Order_DRATAVIO {
                     city = cmb_y_city.Text;
                     subdivision = txt_y_subdiv.Text;
                     service_wo_no = txt_y_serno.Text;
-                    pipe_size = Strings.Replace(cmb_y_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_y_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_y_pipekind.Text;
                     pressure = cmb_y_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_y_tapzize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmb_y_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txt_y_ser_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
@@ -519,10 +519,10 @@ namespace Service_Order_DRATAVIO {
                     length_main_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_y_mainln_in.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_y_propln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_property_line_to_meter_in = Conversions.ToInteger(Strings.Replace(txt_y_propln_in.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    size_of_main = Strings.Replace(cmb_y_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_y_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_y_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_y_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_y_deptmain.Text;
@@ -531,7 +531,7 @@ namespace Service_Order_DRATAVIO {
                     psig_for_minutes = txt_y_psigmin.Text;
                     installed_by_contractor = txt_y_installedby.Text;
                     foreman = txt_y_foreman.Text;
-                    remark = Strings.Replace(txt_y_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_y_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_y_premiseno.Text;
@@ -543,10 +543,10 @@ namespace Service_Order_DRATAVIO {
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -562,20 +562,20 @@ namespace Service_Order_DRATAVIO {
                     street_suffix_cd = cmb_q_add4.Text;
                     date_installed = txt_q_dated.Text;
                     city = cmb_q_city.Text;
-                    pipe_size = Strings.Replace(cmb_q_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_q_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_q_pipekind.Text;
-                    size_of_main = Strings.Replace(cmb_q_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_q_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_q_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_q_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     tested_with = cmb_q_testedwith.Text;
                     tested_to = cmb_q_testedto.Text;
                     psig_for_minutes = txt_q_psigmin.Text;
-                    remark = Strings.Replace(txt_q_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_q_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_q_premiseno.Text;
@@ -587,7 +587,7 @@ namespace Service_Order_DRATAVIO {
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    coating_as_found = Strings.Replace(cmb_q_coating.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    coating_as_found = cmb_q_coating.Text;
                     if (coating_as_found == null)
                         coating_as_found = "";
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_q_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
@@ -599,24 +599,24 @@ namespace Service_Order_DRATAVIO {
                     f_tee = Conversions.ToBoolean(chk_q_tee.Checked.ToString());
                     f_taptee = Conversions.ToBoolean(chk_q_taptee.Checked.ToString());
                     f_galvanized = Conversions.ToBoolean(chk_q_galvanized.Checked.ToString());
-                    tap_t_size = Strings.Replace(txt_q_ttsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    tap_t_size = txt_q_ttsize.Text;
                     if (tap_t_size == null)
                         tap_t_size = "";
-                    tap_t_inlet = Strings.Replace(txt_q_ttinlet.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    tap_t_inlet = txt_q_ttinlet.Text;
                     if (tap_t_inlet == null)
                         tap_t_inlet = "";
-                    tap_t_outlet = Strings.Replace(txt_q_ttoutlet.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    tap_t_outlet = txt_q_ttoutlet.Text;
                     if (tap_t_outlet == null)
                         tap_t_outlet = "";
                     f_insulated = Conversions.ToBoolean(chk_q_insulated.Checked.ToString());
                     f_anoderiser = Conversions.ToBoolean(chk_q_anoderiser.Checked.ToString());
-                    otheranode_lbs = Strings.Replace(txt_q_otheranode.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    otheranode_lbs = txt_q_otheranode.Text;
                     if (otheranode_lbs == null)
                         otheranode_lbs = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -631,7 +631,7 @@ namespace Service_Order_DRATAVIO {
                     add_suffix = cmb_l_add4_1.Text;
                     street_suffix_cd = cmb_l_add4.Text;
                     city = cmb_l_city.Text;
-                    remark = Strings.Replace(txt_l_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_l_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_l_premiseno.Text;
@@ -644,10 +644,10 @@ namespace Service_Order_DRATAVIO {
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     misc_card_type = cmb_l_misCtype.Text;
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -663,20 +663,20 @@ namespace Service_Order_DRATAVIO {
                     street_suffix_cd = cmb_r_add4.Text;
                     date_installed = txt_r_dated.Text;
                     city = cmb_r_city.Text;
-                    pipe_size = Strings.Replace(cmb_r_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_r_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_r_pipekind.Text;
-                    size_of_main = Strings.Replace(cmb_r_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_r_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_r_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_r_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     tested_with = cmb_r_testedwith.Text;
                     tested_to = cmb_r_testedto.Text;
                     psig_for_minutes = txt_r_psigmin.Text;
-                    remark = Strings.Replace(txt_r_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_r_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_r_premiseno.Text;
@@ -693,27 +693,27 @@ namespace Service_Order_DRATAVIO {
                     f_defcoatcor = Conversions.ToBoolean(chk_r_defcoatcor.Checked.ToString());
                     f_serstop = Conversions.ToBoolean(chk_r_serstop.Checked.ToString());
                     f_cathodpro = Conversions.ToBoolean(chk_r_cathodpro.Checked.ToString());
-                    tap_t_size = Strings.Replace(txt_r_ttsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    tap_t_size = txt_r_ttsize.Text;
                     if (tap_t_size == null)
                         tap_t_size = "";
-                    tap_t_inlet = Strings.Replace(txt_r_ttinlet.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    tap_t_inlet = txt_r_ttinlet.Text;
                     if (tap_t_inlet == null)
                         tap_t_inlet = "";
-                    tap_t_outlet = Strings.Replace(txt_r_ttoutlet.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    tap_t_outlet = txt_r_ttoutlet.Text;
                     if (tap_t_outlet == null)
                         tap_t_outlet = "";
                     f_insulated = Conversions.ToBoolean(chk_r_insulated.Checked.ToString());
                     f_anoderiser = Conversions.ToBoolean(chk_r_anoderiser.Checked.ToString());
-                    otheranode_lbs = Strings.Replace(txt_r_otheranode.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    otheranode_lbs = txt_r_otheranode.Text;
                     if (otheranode_lbs == null)
                         otheranode_lbs = "";
-                    connection_data = Strings.Replace(cmb_r_connection_data.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    connection_data = cmb_r_connection_data.Text;
                     if (connection_data == null)
                         connection_data = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -728,16 +728,16 @@ namespace Service_Order_DRATAVIO {
                     add_suffix = cmb_a_add4_1.Text;
                     street_suffix_cd = cmb_a_add4.Text;
                     city = cmb_a_city.Text;
-                    size_of_main = Strings.Replace(cmb_a_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_a_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_a_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_a_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_y_deptmain.Text;
                     tested_with = cmb_a_testedwith.Text;
                     installed_by_contractor = txt_a_installedby.Text;
-                    remark = Strings.Replace(txt_a_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_a_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_a_premiseno.Text;
@@ -755,13 +755,13 @@ namespace Service_Order_DRATAVIO {
                     f_tappingtee = Conversions.ToBoolean(chk_a_tappingtee.Checked.ToString());
                     f_linesealed = Conversions.ToBoolean(chk_a_linesealed.Checked.ToString());
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_a_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    reason_of_abandon = Strings.Replace(cmb_a_reasonabandon.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    reason_of_abandon = cmb_a_reasonabandon.Text;
                     if (reason_of_abandon == null)
                         reason_of_abandon = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -776,7 +776,7 @@ namespace Service_Order_DRATAVIO {
                     street_suffix_cd = cmb_x_add4.Text;
                     date_installed = txt_x_dated.Text;
                     city = cmb_x_city.Text;
-                    pipe_size = Strings.Replace(cmb_x_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_x_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_x_pipekind.Text;
@@ -784,16 +784,16 @@ namespace Service_Order_DRATAVIO {
                     length_main_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_x_mainln_in.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_x_propln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_property_line_to_meter_in = Conversions.ToInteger(Strings.Replace(txt_x_propln_in.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    size_of_main = Strings.Replace(cmb_x_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_x_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_x_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_x_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     tested_with = cmb_x_testedwith.Text;
                     tested_to = cmb_x_testedto.Text;
                     installed_by_contractor = txt_x_installedby.Text;
-                    remark = Strings.Replace(txt_x_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_x_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_x_premiseno.Text;
@@ -805,14 +805,14 @@ namespace Service_Order_DRATAVIO {
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    coating_as_found = Strings.Replace(cmb_x_coating.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    coating_as_found = cmb_x_coating.Text;
                     if (coating_as_found == null)
                         coating_as_found = "";
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_x_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -829,21 +829,21 @@ namespace Service_Order_DRATAVIO {
                     date_installed = txt_9_dated.Text;
                     city = cmb_9_city.Text;
                     service_wo_no = txt_9_serno.Text;
-                    pipe_size = Strings.Replace(cmb_9_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_9_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_9_pipekind.Text;
-                    size_of_tap = Strings.Replace(cmb_9_tapzize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmb_9_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
-                    size_of_main = Strings.Replace(cmb_9_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_9_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_9_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_9_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     foreman = txt_9_foreman.Text;
-                    remark = Strings.Replace(txt_9_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_9_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_9_premiseno.Text;
@@ -856,13 +856,13 @@ namespace Service_Order_DRATAVIO {
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_9_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    coating_as_found = Strings.Replace(cmb_9_coating.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    coating_as_found = cmb_9_coating.Text;
                     if (coating_as_found == null)
                         coating_as_found = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -878,22 +878,22 @@ namespace Service_Order_DRATAVIO {
                     street_suffix_cd = cmb_7_add4.Text;
                     date_installed = txt_7_dated.Text;
                     city = cmb_7_city.Text;
-                    pipe_size = Strings.Replace(cmb_7_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_7_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_7_pipekind.Text;
-                    size_of_tap = Strings.Replace(cmb_7_tapzize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmb_7_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_7_mainln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_main_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_7_mainln_in.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    size_of_main = Strings.Replace(cmb_7_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_7_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_7_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_7_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    remark = Strings.Replace(txt_7_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_7_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_7_premiseno.Text;
@@ -906,28 +906,28 @@ namespace Service_Order_DRATAVIO {
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_7_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    nature_of_work = Strings.Replace(cmb_7_naturework.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    nature_of_work = cmb_7_naturework.Text;
                     if (nature_of_work == null)
                         nature_of_work = "";
-                    kind_of_joint = Strings.Replace(cmb_7_kindjoint.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    kind_of_joint = cmb_7_kindjoint.Text;
                     if (kind_of_joint == null)
                         kind_of_joint = "";
-                    split_sleeve = Strings.Replace(txt_7_splitsleeve.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    split_sleeve = txt_7_splitsleeve.Text;
                     if (split_sleeve == null)
                         split_sleeve = "";
-                    loc_of_cock = Strings.Replace(txt_7_loccock.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    loc_of_cock = txt_7_loccock.Text;
                     if (loc_of_cock == null)
                         loc_of_cock = "";
-                    kind_of_box = Strings.Replace(txt_7_kindbox.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    kind_of_box = txt_7_kindbox.Text;
                     if (kind_of_box == null)
                         kind_of_box = "";
-                    coating_as_found = Strings.Replace(cmb_7_coating.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    coating_as_found = cmb_7_coating.Text;
                     if (coating_as_found == null)
                         coating_as_found = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -945,28 +945,28 @@ namespace Service_Order_DRATAVIO {
                     city = cmb_3_city.Text;
                     date_installed = txt_3_dated.Text;
                     service_wo_no = txt_3_serno.Text;
-                    pipe_size = Strings.Replace(cmb_3_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_3_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
-                    pipe_type = Strings.Replace(cmb_3_pipekind.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_type = cmb_3_pipekind.Text;
                     if (pipe_type == null)
                         pipe_type = "";
                     pressure = cmb_3_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_3_tapzize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmb_3_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txt_3_ser_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_3_depser_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_3_mainln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_3_propln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    size_of_main = Strings.Replace(cmb_3_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_3_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_3_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_3_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     installed_by_contractor = txt_3_installedby.Text;
-                    remark = Strings.Replace(txt_3_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_3_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_3_premiseno.Text;
@@ -978,10 +978,10 @@ namespace Service_Order_DRATAVIO {
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -999,26 +999,26 @@ namespace Service_Order_DRATAVIO {
                     city = cmb_w_city.Text;
                     subdivision = txt_w_subdiv.Text;
                     service_wo_no = txt_w_serno.Text;
-                    pipe_size = Strings.Replace(cmb_w_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_w_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
-                    pipe_type = Strings.Replace(cmb_w_pipekind.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_type = cmb_w_pipekind.Text;
                     if (pipe_type == null)
                         pipe_type = "";
                     pressure = cmb_w_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_w_tapzize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_tap = cmb_w_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txt_w_ser_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_main_to_curb_valve_in = Conversions.ToInteger(Strings.Replace(txt_w_ser_in.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_w_depser_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    size_of_main = Strings.Replace(cmb_w_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_w_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_w_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_w_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    depth_of_main = Strings.Replace(txt_w_deptmain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    depth_of_main = txt_w_deptmain.Text;
                     if (depth_of_main == null)
                         depth_of_main = "";
                     tested_with = cmb_w_testedwith.Text;
@@ -1026,7 +1026,7 @@ namespace Service_Order_DRATAVIO {
                     psig_for_minutes = txt_w_psigmin.Text;
                     installed_by_contractor = txt_w_installedby.Text;
                     foreman = txt_w_foreman.Text;
-                    remark = Strings.Replace(txt_w_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_w_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_w_premiseno.Text;
@@ -1038,10 +1038,10 @@ namespace Service_Order_DRATAVIO {
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -1057,15 +1057,15 @@ namespace Service_Order_DRATAVIO {
                     street_suffix_cd = cmb_4_add4.Text;
                     date_installed = txt_4_dated.Text;
                     city = cmb_4_city.Text;
-                    pipe_size = Strings.Replace(cmb_4_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_4_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_4_pipekind.Text;
                     pressure = cmb_4_pressure.Text;
-                    size_of_main = Strings.Replace(cmb_4_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_4_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_4_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_4_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_4_deptmain.Text;
@@ -1074,7 +1074,7 @@ namespace Service_Order_DRATAVIO {
                     psig_for_minutes = txt_4_psigmin.Text;
                     installed_by_contractor = txt_4_installedby.Text;
                     foreman = txt_4_foreman.Text;
-                    remark = Strings.Replace(txt_4_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_4_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_4_premiseno.Text;
@@ -1086,17 +1086,17 @@ namespace Service_Order_DRATAVIO {
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    pipe_condition = Strings.Replace(cmb_4_condition.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_condition = cmb_4_condition.Text;
                     if (pipe_condition == null)
                         pipe_condition = "";
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_4_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    sceginspect = Strings.Replace(txt_4_sceginspect.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    sceginspect = txt_4_sceginspect.Text;
                     if (sceginspect == null)
                         sceginspect = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -1113,14 +1113,14 @@ namespace Service_Order_DRATAVIO {
                     date_installed = txt_5_dated.Text;
                     city = cmb_5_city.Text;
                     service_wo_no = txt_5_serno.Text;
-                    pipe_size = Strings.Replace(cmb_5_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_5_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_5_pipekind.Text;
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txt_5_ser_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_5_depser_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_5_propln_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    remark = Strings.Replace(txt_5_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_5_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_5_premiseno.Text;
@@ -1132,10 +1132,10 @@ namespace Service_Order_DRATAVIO {
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -1151,7 +1151,7 @@ namespace Service_Order_DRATAVIO {
                     street_suffix_cd = cmb_6_add4.Text;
                     date_installed = txt_6_dated.Text;
                     city = cmb_6_city.Text;
-                    pipe_size = Strings.Replace(cmb_6_pipesize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    pipe_size = cmb_6_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_6_pipekind.Text;
@@ -1159,17 +1159,17 @@ namespace Service_Order_DRATAVIO {
                     length_main_to_curb_valve_in = Conversions.ToInteger(Strings.Replace(txt_6_ser_in.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_6_depser_ft.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_curb_valve_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_6_depser_in.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    size_of_main = Strings.Replace(cmb_6_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_6_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_6_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_6_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_6_deptmain.Text;
                     tested_with = cmb_6_testedwith.Text;
                     tested_to = cmb_6_testedto.Text;
                     psig_for_minutes = txt_6_psigmin.Text;
-                    remark = Strings.Replace(txt_6_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_6_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_6_premiseno.Text;
@@ -1182,10 +1182,10 @@ namespace Service_Order_DRATAVIO {
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_6_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -1201,13 +1201,13 @@ namespace Service_Order_DRATAVIO {
                     street_suffix_cd = cmb_8_add4.Text;
                     date_installed = txt_8_dated.Text;
                     city = cmb_8_city.Text;
-                    size_of_main = Strings.Replace(cmb_8_mainsize.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    size_of_main = cmb_8_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_8_maintype.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    type_of_main = cmb_8_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    remark = Strings.Replace(txt_8_remark.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    remark = txt_8_remark.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_8_premiseno.Text;
@@ -1220,13 +1220,13 @@ namespace Service_Order_DRATAVIO {
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     DATE_ABANDON = txt_8_dateabandon.Text;
-                    coating_as_found = Strings.Replace(cmb_8_coating.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    coating_as_found = cmb_8_coating.Text;
                     if (coating_as_found == null)
                         coating_as_found = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, Constants.vbBinaryCompare);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }

@@ -6,25 +6,6 @@ namespace Service_Order_DRATAVIO {
     public partial class frm_dataentry : System.Windows.Forms.Form
     {
         /// <summary>
-        /// Doubles every single quote in the text, so O'Neil becomes O''Neil and a size such as
-        /// 3/4' becomes 3/4''. The escaped text is what gets sent to the stored procedure and
-        /// stored.
-        /// </summary>
-        private static string EscapeQuotes(string value)
-        {
-            // The arguments are start 1, count -1 (replace every occurrence) and a binary compare,
-            // so case and culture play no part.
-            string escaped = Microsoft.VisualBasic.Strings.Replace(value, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary);
-            // Strings.Replace can return null when the input is empty, and an empty or null box
-            // must still reach the procedure as an empty string.
-            if (escaped == null)
-            {
-                escaped = "";
-            }
-            return escaped;
-        }
-
-        /// <summary>
         /// Reads the panel that matches the selected card type and saves it through AddNew_Data or
         /// Update_Data. Returns a boxed bool: true only when ExecuteNonQuery finishes without an
         /// exception. Any failure, from a bad number in a box to a database error, is shown to the
@@ -222,13 +203,10 @@ namespace Service_Order_DRATAVIO {
                     str_city = cmb_100b_city.Text;
                     str_filedated = txt_100b_dated.Text;
                     str_abandondate = txt_100b_dateabandon.Text;
-                    // Size and type values are run through EscapeQuotes because they can hold inch
-                    // and foot marks. Plain text fields such as the city are passed through
-                    // unchanged.
-                    str_pipesize = EscapeQuotes(cmb_100b_pipesize.Text);
+                    str_pipesize = cmb_100b_pipesize.Text;
                     str_pipetype = cmb_100b_pipekind.Text;
                     str_pressure = cmb_100b_pressure.Text;
-                    str_tapsize = EscapeQuotes(cmb_100b_tapsize.Text);
+                    str_tapsize = cmb_100b_tapsize.Text;
                     // The replace runs before the conversion, so a box holding a quote fails to
                     // convert and aborts the whole save. ToInteger also throws on an empty box, so
                     // every length box on this card must hold a number. A decimal is rounded to
@@ -236,14 +214,13 @@ namespace Service_Order_DRATAVIO {
                     int_distmaintopropty = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_100b_mainln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distproptmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_100b_propln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_lenmainmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_100b_lenmtrtomain.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_mainsize = EscapeQuotes(cmb_100b_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_100b_maintype.Text);
+                    str_mainsize = cmb_100b_mainsize.Text;
+                    str_maintype = cmb_100b_maintype.Text;
                     str_dptofmain = txt_100b_deptmain.Text;
                     str_testedwith = cmb_100b_testedwith.Text;
                     str_testedto = cmb_100b_testedto.Text;
                     str_psigmin = txt_100b_psigmin.Text;
                     // The null check keeps the remark an empty string even if the box yields null.
-                    // On the 100BLK cards the remark is not quote-escaped.
                     str_remark = txt_100b_remark.Text;
                     if (str_remark == null)
                     {
@@ -261,8 +238,8 @@ namespace Service_Order_DRATAVIO {
                     b_replace = chk_replace.Checked;
                     // The two street location codes also come from shared controls, not from the
                     // card panel.
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                     // Only the 100BLK cards fill the main install year, the anode totals, the lr
                     // value and inches of water column. Every other card sends these as empty
                     // strings.
@@ -286,15 +263,15 @@ namespace Service_Order_DRATAVIO {
                     str_city = cmb_100b_m_city.Text;
                     str_filedated = txt_100b_m_dated.Text;
                     str_abandondate = txt_100b_m_dateabandon.Text;
-                    str_pipesize = EscapeQuotes(cmb_100b_m_pipesize.Text);
+                    str_pipesize = cmb_100b_m_pipesize.Text;
                     str_pipetype = cmb_100b_m_pipekind.Text;
                     str_pressure = cmb_100b_m_pressure.Text;
-                    str_tapsize = EscapeQuotes(cmb_100b_m_tapsize.Text);
+                    str_tapsize = cmb_100b_m_tapsize.Text;
                     int_distmaintopropty = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_100b_m_mainln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distproptmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_100b_m_propln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_lenmainmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_100b_m_lenmtrtomain.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_mainsize = EscapeQuotes(cmb_100b_m_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_100b_m_maintype.Text);
+                    str_mainsize = cmb_100b_m_mainsize.Text;
+                    str_maintype = cmb_100b_m_maintype.Text;
                     str_dptofmain = txt_100b_m_deptmain.Text;
                     str_testedwith = cmb_100b_m_testedwith.Text;
                     str_testedto = cmb_100b_m_testedto.Text;
@@ -312,8 +289,8 @@ namespace Service_Order_DRATAVIO {
                     b_split = chk_split.Checked;
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                     mainyear = txt_100b_m_installedyear.Text;
                     str_a_ps_reading = txt_100b_m_a_ps_reading.Text;
                     str_a_1 = txt_100b_m_tot_anodes_1.Text;
@@ -337,19 +314,18 @@ namespace Service_Order_DRATAVIO {
                     str_city = cmb_200b_city.Text;
                     str_filedated = txtDate1.Text;
                     str_abandondate = txt_Retired_date.Text;
-                    str_pipesize = EscapeQuotes(cmb_pipe_size.Text);
+                    str_pipesize = cmb_pipe_size.Text;
                     str_pipetype = cmb_typeofservice.Text;
                     // Pressure stays empty for 200BLK cards; the selected pressure travels only in
                     // tested_to.
                     str_testedto = cmbPressure.Text;
-                    str_mainsize = EscapeQuotes(cmb_main_size.Text);
-                    str_maintype = EscapeQuotes(cmb_main_type.Text);
-                    str_tapsize = EscapeQuotes(cmbTapSize.Text);
+                    str_mainsize = cmb_main_size.Text;
+                    str_maintype = cmb_main_type.Text;
+                    str_tapsize = cmbTapSize.Text;
                     str_dptofmain = txtDepthMain.Text;
                     str_testedwith = cmbMedium.Text;
                     str_psigmin = txt_length1.Text;
-                    // Unlike most other cards, the 200BLK cards escape the remark.
-                    str_remark = EscapeQuotes(txt_Remarks.Text);
+                    str_remark = txt_Remarks.Text;
                     // Only the three 200BLK variants set the 2 lb system flag and the retired
                     // size, units, length and quantity fields.
                     b_2lb = chk2lbSystem.Checked;
@@ -371,8 +347,8 @@ namespace Service_Order_DRATAVIO {
                     str_200units = txtUnitsRetired.Text;
                     str_200length = txtLengthRetired.Text;
                     str_200qty = txtRetiredQnty.Text;
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
                 else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text, "FORM-200BLK-MISC", false) == 0)
                 {
@@ -387,16 +363,16 @@ namespace Service_Order_DRATAVIO {
                     str_city = cmb_200b_city_m.Text;
                     str_filedated = txtDate_m.Text;
                     str_abandondate = txt_Retired_date_m.Text;
-                    str_pipesize = EscapeQuotes(cmb_pipe_size_m.Text);
+                    str_pipesize = cmb_pipe_size_m.Text;
                     str_pipetype = cmb_typeofservice_m.Text;
                     str_testedto = cmbPressure_m.Text;
-                    str_mainsize = EscapeQuotes(cmb_main_size_m.Text);
-                    str_maintype = EscapeQuotes(cmb_main_type_m.Text);
-                    str_tapsize = EscapeQuotes(cmbTapSize_m.Text);
+                    str_mainsize = cmb_main_size_m.Text;
+                    str_maintype = cmb_main_type_m.Text;
+                    str_tapsize = cmbTapSize_m.Text;
                     str_dptofmain = txtDepthMain_m.Text;
                     str_testedwith = cmbMedium_m.Text;
                     str_psigmin = txt_length1_m.Text;
-                    str_remark = EscapeQuotes(txt_Remarks_m.Text);
+                    str_remark = txt_Remarks_m.Text;
                     b_2lb = chk2lbSystem_m.Checked;
                     str_premiseno = txt_200b_premiseno_m.Text;
                     b_stub = chk_stub.Checked;
@@ -413,8 +389,8 @@ namespace Service_Order_DRATAVIO {
                     str_200units = txtUnitsRetired_m.Text;
                     str_200length = txtLengthRetired_m.Text;
                     str_200qty = txtRetiredQnty_m.Text;
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
                 else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text, "FORM-200BLK-PAGE1", false) == 0)
                 {
@@ -429,16 +405,16 @@ namespace Service_Order_DRATAVIO {
                     str_city = cmb_200b_city_p1.Text;
                     str_filedated = txtDate_p1.Text;
                     str_abandondate = txt_Retired_date_p1.Text;
-                    str_pipesize = EscapeQuotes(cmb_pipe_size_p1.Text);
+                    str_pipesize = cmb_pipe_size_p1.Text;
                     str_pipetype = cmb_typeofservice_p1.Text;
                     str_testedto = cmbPressure_p1.Text;
-                    str_mainsize = EscapeQuotes(cmb_main_size_p1.Text);
-                    str_maintype = EscapeQuotes(cmb_main_type_p1.Text);
-                    str_tapsize = EscapeQuotes(cmbTapSize_p1.Text);
+                    str_mainsize = cmb_main_size_p1.Text;
+                    str_maintype = cmb_main_type_p1.Text;
+                    str_tapsize = cmbTapSize_p1.Text;
                     str_dptofmain = txtDepthMain_p1.Text;
                     str_testedwith = cmbMedium_p1.Text;
                     str_psigmin = txt_length1_p1.Text;
-                    str_remark = EscapeQuotes(txt_Remarks_p1.Text);
+                    str_remark = txt_Remarks_p1.Text;
                     b_2lb = chk2lbSystem_p1.Checked;
                     str_premiseno = txt_200b_premiseno_p1.Text;
                     b_stub = chk_stub.Checked;
@@ -455,8 +431,8 @@ namespace Service_Order_DRATAVIO {
                     str_200units = txtUnitsRetired_p1.Text;
                     str_200length = txtLengthRetired_p1.Text;
                     str_200qty = txtRetiredQnty_p1.Text;
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
                 else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text, "Yellow", false) == 0)
                 {
@@ -474,10 +450,10 @@ namespace Service_Order_DRATAVIO {
                     str_yellowsubdiv = txt_y_subdiv.Text;
                     // The serial number box goes to the service_wo_no parameter.
                     str_firstinsertdate = txt_y_serno.Text;
-                    str_pipesize = EscapeQuotes(cmb_y_pipesize.Text);
+                    str_pipesize = cmb_y_pipesize.Text;
                     str_pipetype = cmb_y_pipekind.Text;
                     str_pressure = cmb_y_pressure.Text;
-                    str_tapsize = EscapeQuotes(cmb_y_tapzize.Text);
+                    str_tapsize = cmb_y_tapzize.Text;
                     int_distmaintocurb = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_y_ser_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     // The second service box is sent as the main to curb valve inches. The two
                     // depth boxes are sent as the curb valve to property line feet and inches.
@@ -488,8 +464,8 @@ namespace Service_Order_DRATAVIO {
                     int_distmaintopropty_in = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_y_mainln_in.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distproptmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_y_propln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distproptmeter_in = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_y_propln_in.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_mainsize = EscapeQuotes(cmb_y_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_y_maintype.Text);
+                    str_mainsize = cmb_y_mainsize.Text;
+                    str_maintype = cmb_y_maintype.Text;
                     str_dptofmain = txt_y_deptmain.Text;
                     str_testedwith = cmb_y_testedwith.Text;
                     str_testedto = cmb_y_testedto.Text;
@@ -509,8 +485,8 @@ namespace Service_Order_DRATAVIO {
                     b_split = chk_split.Checked;
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // From here on, each card type is tested with a separate if instead of else-if.
@@ -529,10 +505,10 @@ namespace Service_Order_DRATAVIO {
                     str_add4 = cmb_q_add4.Text;
                     str_filedated = txt_q_dated.Text;
                     str_city = cmb_q_city.Text;
-                    str_pipesize = EscapeQuotes(cmb_q_pipesize.Text);
+                    str_pipesize = cmb_q_pipesize.Text;
                     str_pipetype = cmb_q_pipekind.Text;
-                    str_mainsize = EscapeQuotes(cmb_q_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_q_maintype.Text);
+                    str_mainsize = cmb_q_mainsize.Text;
+                    str_maintype = cmb_q_maintype.Text;
                     str_testedwith = cmb_q_testedwith.Text;
                     str_testedto = cmb_q_testedto.Text;
                     str_psigmin = txt_q_psigmin.Text;
@@ -549,9 +525,7 @@ namespace Service_Order_DRATAVIO {
                     b_split = chk_split.Checked;
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
-                    // ORIGINAL and the later cards that take a coating escape it, because a
-                    // coating name can contain quotes.
-                    str_d_coate = EscapeQuotes(cmb_q_coating.Text);
+                    str_d_coate = cmb_q_coating.Text;
                     int_lenmainmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_q_lenmtrtomain.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     b_notblow = chk_q_noblow.Checked;
                     b_defect = chk_q_defcoatcor.Checked;
@@ -566,14 +540,14 @@ namespace Service_Order_DRATAVIO {
                     b_tee = chk_q_tee.Checked;
                     b_tp_t = chk_q_taptee.Checked;
                     b_galvanized = chk_q_galvanized.Checked;
-                    str_qttsize = EscapeQuotes(txt_q_ttsize.Text);
-                    str_d_tee_inlet = EscapeQuotes(txt_q_ttinlet.Text);
-                    str_d_tee_outlet = EscapeQuotes(txt_q_ttoutlet.Text);
+                    str_qttsize = txt_q_ttsize.Text;
+                    str_d_tee_inlet = txt_q_ttinlet.Text;
+                    str_d_tee_outlet = txt_q_ttoutlet.Text;
                     b_insulated = chk_q_insulated.Checked;
                     b_anoderiser = chk_q_anoderiser.Checked;
-                    str_d_anode_lbs = EscapeQuotes(txt_q_otheranode.Text);
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_d_anode_lbs = txt_q_otheranode.Text;
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // MISC cards carry only an address, remark, premise number, flags and the misc
@@ -605,8 +579,8 @@ namespace Service_Order_DRATAVIO {
                     b_replace = chk_replace.Checked;
                     // misc_card_type is filled only here.
                     str_300misc_cardtype = cmb_l_misCtype.Text;
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // ORIGINAL-R reads the same detail boxes as ORIGINAL from the _r panel. It adds
@@ -624,10 +598,10 @@ namespace Service_Order_DRATAVIO {
                     str_add4 = cmb_r_add4.Text;
                     str_filedated = txt_r_dated.Text;
                     str_city = cmb_r_city.Text;
-                    str_pipesize = EscapeQuotes(cmb_r_pipesize.Text);
+                    str_pipesize = cmb_r_pipesize.Text;
                     str_pipetype = cmb_r_pipekind.Text;
-                    str_mainsize = EscapeQuotes(cmb_r_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_r_maintype.Text);
+                    str_mainsize = cmb_r_mainsize.Text;
+                    str_maintype = cmb_r_maintype.Text;
                     str_testedwith = cmb_r_testedwith.Text;
                     str_testedto = cmb_r_testedto.Text;
                     str_psigmin = txt_r_psigmin.Text;
@@ -649,15 +623,15 @@ namespace Service_Order_DRATAVIO {
                     b_defect = chk_r_defcoatcor.Checked;
                     b_serstop = chk_r_serstop.Checked;
                     b_cpcs = chk_r_cathodpro.Checked;
-                    str_qttsize = EscapeQuotes(txt_r_ttsize.Text);
-                    str_d_tee_inlet = EscapeQuotes(txt_r_ttinlet.Text);
-                    str_d_tee_outlet = EscapeQuotes(txt_r_ttoutlet.Text);
+                    str_qttsize = txt_r_ttsize.Text;
+                    str_d_tee_inlet = txt_r_ttinlet.Text;
+                    str_d_tee_outlet = txt_r_ttoutlet.Text;
                     b_insulated = chk_r_insulated.Checked;
                     b_anoderiser = chk_r_anoderiser.Checked;
-                    str_d_anode_lbs = EscapeQuotes(txt_r_otheranode.Text);
-                    str_connectiondata = EscapeQuotes(cmb_r_connection_data.Text);
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_d_anode_lbs = txt_r_otheranode.Text;
+                    str_connectiondata = cmb_r_connection_data.Text;
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // ABANDON-II is the only card that sets the gas source, tapping tee and line
@@ -674,8 +648,8 @@ namespace Service_Order_DRATAVIO {
                     str_add4_1 = cmb_a_add4_1.Text;
                     str_add4 = cmb_a_add4.Text;
                     str_city = cmb_a_city.Text;
-                    str_mainsize = EscapeQuotes(cmb_a_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_a_maintype.Text);
+                    str_mainsize = cmb_a_mainsize.Text;
+                    str_maintype = cmb_a_maintype.Text;
                     // Depth of main is read from the Yellow panel's depth box, not from an _a
                     // control.
                     str_dptofmain = txt_y_deptmain.Text;
@@ -702,9 +676,9 @@ namespace Service_Order_DRATAVIO {
                     // The meter-to-main length must be a whole number even though no other length
                     // is read for this card.
                     int_lenmainmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_a_lenmtrtomain.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_reasonabndon = EscapeQuotes(cmb_a_reasonabandon.Text);
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_reasonabndon = cmb_a_reasonabandon.Text;
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // Form-X records feet and inches for the main-to-property and property-to-meter
@@ -722,14 +696,14 @@ namespace Service_Order_DRATAVIO {
                     str_add4 = cmb_x_add4.Text;
                     str_filedated = txt_x_dated.Text;
                     str_city = cmb_x_city.Text;
-                    str_pipesize = EscapeQuotes(cmb_x_pipesize.Text);
+                    str_pipesize = cmb_x_pipesize.Text;
                     str_pipetype = cmb_x_pipekind.Text;
                     int_distmaintopropty = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_x_mainln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distmaintopropty_in = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_x_mainln_in.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distproptmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_x_propln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distproptmeter_in = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_x_propln_in.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_mainsize = EscapeQuotes(cmb_x_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_x_maintype.Text);
+                    str_mainsize = cmb_x_mainsize.Text;
+                    str_maintype = cmb_x_maintype.Text;
                     str_testedwith = cmb_x_testedwith.Text;
                     str_testedto = cmb_x_testedto.Text;
                     str_installedby_cntrctr = txt_x_installedby.Text;
@@ -746,10 +720,10 @@ namespace Service_Order_DRATAVIO {
                     b_split = chk_split.Checked;
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
-                    str_d_coate = EscapeQuotes(cmb_x_coating.Text);
+                    str_d_coate = cmb_x_coating.Text;
                     int_lenmainmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_x_lenmtrtomain.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // FORM-IX reads no test or pressure fields, so tested_with, tested_to and
@@ -768,11 +742,11 @@ namespace Service_Order_DRATAVIO {
                     str_filedated = txt_9_dated.Text;
                     str_city = cmb_9_city.Text;
                     str_firstinsertdate = txt_9_serno.Text;
-                    str_pipesize = EscapeQuotes(cmb_9_pipesize.Text);
+                    str_pipesize = cmb_9_pipesize.Text;
                     str_pipetype = cmb_9_pipekind.Text;
-                    str_tapsize = EscapeQuotes(cmb_9_tapzize.Text);
-                    str_mainsize = EscapeQuotes(cmb_9_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_9_maintype.Text);
+                    str_tapsize = cmb_9_tapzize.Text;
+                    str_mainsize = cmb_9_mainsize.Text;
+                    str_maintype = cmb_9_maintype.Text;
                     str_foreman = txt_9_foreman.Text;
                     str_remark = txt_9_remark.Text;
                     if (str_remark == null)
@@ -788,9 +762,9 @@ namespace Service_Order_DRATAVIO {
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
                     int_lenmainmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_9_lenmtrtomain.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_d_coate = EscapeQuotes(cmb_9_coating.Text);
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_d_coate = cmb_9_coating.Text;
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // This check and the ABANDON-I check trim the combo text before comparing; the
@@ -809,13 +783,13 @@ namespace Service_Order_DRATAVIO {
                     str_add4 = cmb_7_add4.Text;
                     str_filedated = txt_7_dated.Text;
                     str_city = cmb_7_city.Text;
-                    str_pipesize = EscapeQuotes(cmb_7_pipesize.Text);
+                    str_pipesize = cmb_7_pipesize.Text;
                     str_pipetype = cmb_7_pipekind.Text;
-                    str_tapsize = EscapeQuotes(cmb_7_tapzize.Text);
+                    str_tapsize = cmb_7_tapzize.Text;
                     int_distmaintopropty = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_7_mainln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distmaintopropty_in = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_7_mainln_in.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_mainsize = EscapeQuotes(cmb_7_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_7_maintype.Text);
+                    str_mainsize = cmb_7_mainsize.Text;
+                    str_maintype = cmb_7_maintype.Text;
                     str_remark = txt_7_remark.Text;
                     if (str_remark == null)
                     {
@@ -832,14 +806,14 @@ namespace Service_Order_DRATAVIO {
                     int_lenmainmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_7_lenmtrtomain.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     // The nature of work, joint kind, split sleeve, cock location and box kind
                     // fields are sent only from Form-954.
-                    str_d_wrk_nat = EscapeQuotes(cmb_7_naturework.Text);
-                    str_d_kind = EscapeQuotes(cmb_7_kindjoint.Text);
-                    str_d_split = EscapeQuotes(txt_7_splitsleeve.Text);
-                    str_d_lock = EscapeQuotes(txt_7_loccock.Text);
-                    str_d_box = EscapeQuotes(txt_7_kindbox.Text);
-                    str_d_coate = EscapeQuotes(cmb_7_coating.Text);
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_d_wrk_nat = cmb_7_naturework.Text;
+                    str_d_kind = cmb_7_kindjoint.Text;
+                    str_d_split = txt_7_splitsleeve.Text;
+                    str_d_lock = txt_7_loccock.Text;
+                    str_d_box = txt_7_kindbox.Text;
+                    str_d_coate = cmb_7_coating.Text;
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // Orange has no second prefix box, so add_prefix_2 stays empty for this card.
@@ -857,17 +831,16 @@ namespace Service_Order_DRATAVIO {
                     str_city = cmb_3_city.Text;
                     str_filedated = txt_3_dated.Text;
                     str_firstinsertdate = txt_3_serno.Text;
-                    str_pipesize = EscapeQuotes(cmb_3_pipesize.Text);
-                    // Orange and White are the cards that quote-escape the pipe kind.
-                    str_pipetype = EscapeQuotes(cmb_3_pipekind.Text);
+                    str_pipesize = cmb_3_pipesize.Text;
+                    str_pipetype = cmb_3_pipekind.Text;
                     str_pressure = cmb_3_pressure.Text;
-                    str_tapsize = EscapeQuotes(cmb_3_tapzize.Text);
+                    str_tapsize = cmb_3_tapzize.Text;
                     int_distmaintocurb = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_3_ser_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_deptsrvline = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_3_depser_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distmaintopropty = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_3_mainln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_distproptmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_3_propln_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_mainsize = EscapeQuotes(cmb_3_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_3_maintype.Text);
+                    str_mainsize = cmb_3_mainsize.Text;
+                    str_maintype = cmb_3_maintype.Text;
                     str_installedby_cntrctr = txt_3_installedby.Text;
                     str_remark = txt_3_remark.Text;
                     if (str_remark == null)
@@ -882,8 +855,8 @@ namespace Service_Order_DRATAVIO {
                     b_split = chk_split.Checked;
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 bool b8 = Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text, "White", false) == 0;
@@ -901,17 +874,16 @@ namespace Service_Order_DRATAVIO {
                     str_city = cmb_w_city.Text;
                     str_yellowsubdiv = txt_w_subdiv.Text;
                     str_firstinsertdate = txt_w_serno.Text;
-                    str_pipesize = EscapeQuotes(cmb_w_pipesize.Text);
-                    str_pipetype = EscapeQuotes(cmb_w_pipekind.Text);
+                    str_pipesize = cmb_w_pipesize.Text;
+                    str_pipetype = cmb_w_pipekind.Text;
                     str_pressure = cmb_w_pressure.Text;
-                    str_tapsize = EscapeQuotes(cmb_w_tapzize.Text);
+                    str_tapsize = cmb_w_tapzize.Text;
                     int_distmaintocurb = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_w_ser_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_de_in = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_w_ser_in.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_deptsrvline = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_w_depser_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_mainsize = EscapeQuotes(cmb_w_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_w_maintype.Text);
-                    // White alone escapes the depth of main.
-                    str_dptofmain = EscapeQuotes(txt_w_deptmain.Text);
+                    str_mainsize = cmb_w_mainsize.Text;
+                    str_maintype = cmb_w_maintype.Text;
+                    str_dptofmain = txt_w_deptmain.Text;
                     str_testedwith = cmb_w_testedwith.Text;
                     str_testedto = cmb_w_testedto.Text;
                     str_psigmin = txt_w_psigmin.Text;
@@ -930,8 +902,8 @@ namespace Service_Order_DRATAVIO {
                     b_split = chk_split.Checked;
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // Pipe condition and the inspection field are filled only by this card.
@@ -948,11 +920,11 @@ namespace Service_Order_DRATAVIO {
                     str_add4 = cmb_4_add4.Text;
                     str_filedated = txt_4_dated.Text;
                     str_city = cmb_4_city.Text;
-                    str_pipesize = EscapeQuotes(cmb_4_pipesize.Text);
+                    str_pipesize = cmb_4_pipesize.Text;
                     str_pipetype = cmb_4_pipekind.Text;
                     str_pressure = cmb_4_pressure.Text;
-                    str_mainsize = EscapeQuotes(cmb_4_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_4_maintype.Text);
+                    str_mainsize = cmb_4_mainsize.Text;
+                    str_maintype = cmb_4_maintype.Text;
                     str_dptofmain = txt_4_deptmain.Text;
                     str_testedwith = cmb_4_testedwith.Text;
                     str_testedto = cmb_4_testedto.Text;
@@ -972,11 +944,11 @@ namespace Service_Order_DRATAVIO {
                     b_split = chk_split.Checked;
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
-                    str_pipecondition = EscapeQuotes(cmb_4_condition.Text);
+                    str_pipecondition = cmb_4_condition.Text;
                     int_lenmainmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_4_lenmtrtomain.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_selectinspect = EscapeQuotes(txt_4_sceginspect.Text);
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_selectinspect = txt_4_sceginspect.Text;
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // OD-9-6-38 records service feet, service depth feet and property-to-meter feet.
@@ -995,7 +967,7 @@ namespace Service_Order_DRATAVIO {
                     str_filedated = txt_5_dated.Text;
                     str_city = cmb_5_city.Text;
                     str_firstinsertdate = txt_5_serno.Text;
-                    str_pipesize = EscapeQuotes(cmb_5_pipesize.Text);
+                    str_pipesize = cmb_5_pipesize.Text;
                     str_pipetype = cmb_5_pipekind.Text;
                     int_distmaintocurb = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_5_ser_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_deptsrvline = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_5_depser_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
@@ -1013,8 +985,8 @@ namespace Service_Order_DRATAVIO {
                     b_split = chk_split.Checked;
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // Form-80I reads feet and inches for the service length and depth, plus the
@@ -1032,14 +1004,14 @@ namespace Service_Order_DRATAVIO {
                     str_add4 = cmb_6_add4.Text;
                     str_filedated = txt_6_dated.Text;
                     str_city = cmb_6_city.Text;
-                    str_pipesize = EscapeQuotes(cmb_6_pipesize.Text);
+                    str_pipesize = cmb_6_pipesize.Text;
                     str_pipetype = cmb_6_pipekind.Text;
                     int_distmaintocurb = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_6_ser_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_de_in = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_6_ser_in.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_deptsrvline = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_6_depser_ft.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
                     int_depmain_in = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_6_depser_in.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_mainsize = EscapeQuotes(cmb_6_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_6_maintype.Text);
+                    str_mainsize = cmb_6_mainsize.Text;
+                    str_maintype = cmb_6_maintype.Text;
                     str_dptofmain = txt_6_deptmain.Text;
                     str_testedwith = cmb_6_testedwith.Text;
                     str_testedto = cmb_6_testedto.Text;
@@ -1058,8 +1030,8 @@ namespace Service_Order_DRATAVIO {
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
                     int_lenmainmeter = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(Microsoft.VisualBasic.Strings.Replace(txt_6_lenmtrtomain.Text, "'", "''", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary));
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // ABANDON-I records an abandon date and coating but no pipe or tap details.
@@ -1076,8 +1048,8 @@ namespace Service_Order_DRATAVIO {
                     str_add4 = cmb_8_add4.Text;
                     str_filedated = txt_8_dated.Text;
                     str_city = cmb_8_city.Text;
-                    str_mainsize = EscapeQuotes(cmb_8_mainsize.Text);
-                    str_maintype = EscapeQuotes(cmb_8_maintype.Text);
+                    str_mainsize = cmb_8_mainsize.Text;
+                    str_maintype = cmb_8_maintype.Text;
                     str_remark = txt_8_remark.Text;
                     if (str_remark == null)
                     {
@@ -1092,9 +1064,9 @@ namespace Service_Order_DRATAVIO {
                     b_relocate = chk_relocate.Checked;
                     b_replace = chk_replace.Checked;
                     str_abandondate = txt_8_dateabandon.Text;
-                    str_d_coate = EscapeQuotes(cmb_8_coating.Text);
-                    str_loccd1 = EscapeQuotes(cmb_loccd_1.Text);
-                    str_loccd2 = EscapeQuotes(txt_loccd_2.Text);
+                    str_d_coate = cmb_8_coating.Text;
+                    str_loccd1 = cmb_loccd_1.Text;
+                    str_loccd2 = txt_loccd_2.Text;
                 }
 
                 // The submit button's caption selects the mode. Exactly "SUBMIT" inserts a new

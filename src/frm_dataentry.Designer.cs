@@ -232,21 +232,21 @@ namespace Service_Order_DRATAVIO
                     city = cmb_100b_city.Text;
                     date_installed = txt_100b_dated.Text;
                     DATE_ABANDON = txt_100b_dateabandon.Text;
-                    pipe_size = Strings.Replace(cmb_100b_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_100b_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_100b_pipekind.Text;
                     pressure = cmb_100b_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_100b_tapsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmb_100b_tapsize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_100b_mainln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_100b_propln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_100b_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    size_of_main = Strings.Replace(cmb_100b_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_100b_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_100b_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_100b_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_100b_deptmain.Text;
@@ -264,10 +264,10 @@ namespace Service_Order_DRATAVIO
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                     main_year_installed = txt_100b_installedyear.Text;
@@ -294,21 +294,21 @@ namespace Service_Order_DRATAVIO
                     city = cmb_100b_m_city.Text;
                     date_installed = txt_100b_m_dated.Text;
                     DATE_ABANDON = txt_100b_m_dateabandon.Text;
-                    pipe_size = Strings.Replace(cmb_100b_m_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_100b_m_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_100b_m_pipekind.Text;
                     pressure = cmb_100b_m_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_100b_m_tapsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmb_100b_m_tapsize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_100b_m_mainln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_100b_m_propln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_100b_m_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    size_of_main = Strings.Replace(cmb_100b_m_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_100b_m_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_100b_m_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_100b_m_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_100b_m_deptmain.Text;
@@ -326,10 +326,10 @@ namespace Service_Order_DRATAVIO
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                     main_year_installed = txt_100b_m_installedyear.Text;
@@ -354,18 +354,18 @@ namespace Service_Order_DRATAVIO
                     city = cmb_200b_city.Text;
                     date_installed = txtDate1.Text;
                     DATE_ABANDON = txt_Retired_date.Text;
-                    pipe_size = Strings.Replace(cmb_pipe_size.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_pipe_size.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_typeofservice.Text;
                     tested_to = cmbPressure.Text;
-                    size_of_main = Strings.Replace(cmb_main_size.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_main_size.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_main_type.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_main_type.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    size_of_tap = Strings.Replace(cmbTapSize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmbTapSize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     depth_of_main = txtDepthMain.Text;
@@ -390,10 +390,10 @@ namespace Service_Order_DRATAVIO
                     UnitsRetired = txtUnitsRetired.Text;
                     LengthRetired = txtLengthRetired.Text;
                     RetiredQty = txtRetiredQnty.Text;
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
 
@@ -412,24 +412,24 @@ namespace Service_Order_DRATAVIO
                     city = cmb_200b_city_m.Text;
                     date_installed = txtDate_m.Text;
                     DATE_ABANDON = txt_Retired_date_m.Text;
-                    pipe_size = Strings.Replace(cmb_pipe_size_m.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_pipe_size_m.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_typeofservice_m.Text;
                     tested_to = cmbPressure_m.Text;
-                    size_of_main = Strings.Replace(cmb_main_size_m.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_main_size_m.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_main_type_m.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_main_type_m.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    size_of_tap = Strings.Replace(cmbTapSize_m.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmbTapSize_m.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     depth_of_main = txtDepthMain_m.Text;
                     tested_with = cmbMedium_m.Text;
                     psig_for_minutes = txt_length1_m.Text;
-                    remark = Strings.Replace(txt_Remarks_m.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    remark = txt_Remarks_m.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_200b_premiseno_m.Text;
@@ -448,10 +448,10 @@ namespace Service_Order_DRATAVIO
                     UnitsRetired = txtUnitsRetired_m.Text;
                     LengthRetired = txtLengthRetired_m.Text;
                     RetiredQty = txtRetiredQnty_m.Text;
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
 
@@ -470,24 +470,24 @@ namespace Service_Order_DRATAVIO
                     city = cmb_200b_city_p1.Text;
                     date_installed = txtDate_p1.Text;
                     DATE_ABANDON = txt_Retired_date_p1.Text;
-                    pipe_size = Strings.Replace(cmb_pipe_size_p1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_pipe_size_p1.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_typeofservice_p1.Text;
                     tested_to = cmbPressure_p1.Text;
-                    size_of_main = Strings.Replace(cmb_main_size_p1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_main_size_p1.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_main_type_p1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_main_type_p1.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    size_of_tap = Strings.Replace(cmbTapSize_p1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmbTapSize_p1.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     depth_of_main = txtDepthMain_p1.Text;
                     tested_with = cmbMedium_p1.Text;
                     psig_for_minutes = txt_length1_p1.Text;
-                    remark = Strings.Replace(txt_Remarks_p1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    remark = txt_Remarks_p1.Text;
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_200b_premiseno_p1.Text;
@@ -506,10 +506,10 @@ namespace Service_Order_DRATAVIO
                     UnitsRetired = txtUnitsRetired_p1.Text;
                     LengthRetired = txtLengthRetired_p1.Text;
                     RetiredQty = txtRetiredQnty_p1.Text;
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
 
@@ -529,12 +529,12 @@ namespace Service_Order_DRATAVIO
                     city = cmb_y_city.Text;
                     subdivision = txt_y_subdiv.Text;
                     service_wo_no = txt_y_serno.Text;
-                    pipe_size = Strings.Replace(cmb_y_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_y_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_y_pipekind.Text;
                     pressure = cmb_y_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_y_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmb_y_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txt_y_ser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
@@ -545,10 +545,10 @@ namespace Service_Order_DRATAVIO
                     length_main_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_y_mainln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_y_propln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_property_line_to_meter_in = Conversions.ToInteger(Strings.Replace(txt_y_propln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    size_of_main = Strings.Replace(cmb_y_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_y_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_y_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_y_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_y_deptmain.Text;
@@ -568,10 +568,10 @@ namespace Service_Order_DRATAVIO
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
 
@@ -589,14 +589,14 @@ namespace Service_Order_DRATAVIO
                     street_suffix_cd = cmb_q_add4.Text;
                     date_installed = txt_q_dated.Text;
                     city = cmb_q_city.Text;
-                    pipe_size = Strings.Replace(cmb_q_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_q_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_q_pipekind.Text;
-                    size_of_main = Strings.Replace(cmb_q_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_q_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_q_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_q_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     tested_with = cmb_q_testedwith.Text;
@@ -613,7 +613,7 @@ namespace Service_Order_DRATAVIO
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    type_coating = Strings.Replace(cmb_q_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_coating = cmb_q_coating.Text;
                     if (type_coating == null)
                         type_coating = "";
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_q_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
@@ -625,24 +625,24 @@ namespace Service_Order_DRATAVIO
                     f_tee = Conversions.ToBoolean(chk_q_tee.Checked.ToString());
                     f_taptee = Conversions.ToBoolean(chk_q_taptee.Checked.ToString());
                     f_galvanized = Conversions.ToBoolean(chk_q_galvanized.Checked.ToString());
-                    tap_t_size = Strings.Replace(txt_q_ttsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tap_t_size = txt_q_ttsize.Text;
                     if (tap_t_size == null)
                         tap_t_size = "";
-                    tap_t_inlet = Strings.Replace(txt_q_ttinlet.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tap_t_inlet = txt_q_ttinlet.Text;
                     if (tap_t_inlet == null)
                         tap_t_inlet = "";
-                    tap_t_outlet = Strings.Replace(txt_q_ttoutlet.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tap_t_outlet = txt_q_ttoutlet.Text;
                     if (tap_t_outlet == null)
                         tap_t_outlet = "";
                     f_insulated = Conversions.ToBoolean(chk_q_insulated.Checked.ToString());
                     f_anoderiser = Conversions.ToBoolean(chk_q_anoderiser.Checked.ToString());
-                    otheranode_lbs = Strings.Replace(txt_q_otheranode.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    otheranode_lbs = txt_q_otheranode.Text;
                     if (otheranode_lbs == null)
                         otheranode_lbs = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
 
@@ -671,10 +671,10 @@ namespace Service_Order_DRATAVIO
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     misc_card_type = cmb_l_misCtype.Text;
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
 
@@ -692,14 +692,14 @@ namespace Service_Order_DRATAVIO
                     street_suffix_cd = cmb_r_add4.Text;
                     date_installed = txt_r_dated.Text;
                     city = cmb_r_city.Text;
-                    pipe_size = Strings.Replace(cmb_r_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_r_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_r_pipekind.Text;
-                    size_of_main = Strings.Replace(cmb_r_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_r_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_r_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_r_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     tested_with = cmb_r_testedwith.Text;
@@ -721,27 +721,27 @@ namespace Service_Order_DRATAVIO
                     f_defcoatcor = Conversions.ToBoolean(chk_r_defcoatcor.Checked.ToString());
                     f_serstop = Conversions.ToBoolean(chk_r_serstop.Checked.ToString());
                     f_cathodpro = Conversions.ToBoolean(chk_r_cathodpro.Checked.ToString());
-                    tap_t_size = Strings.Replace(txt_r_ttsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tap_t_size = txt_r_ttsize.Text;
                     if (tap_t_size == null)
                         tap_t_size = "";
-                    tap_t_inlet = Strings.Replace(txt_r_ttinlet.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tap_t_inlet = txt_r_ttinlet.Text;
                     if (tap_t_inlet == null)
                         tap_t_inlet = "";
-                    tap_t_outlet = Strings.Replace(txt_r_ttoutlet.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tap_t_outlet = txt_r_ttoutlet.Text;
                     if (tap_t_outlet == null)
                         tap_t_outlet = "";
                     f_insulated = Conversions.ToBoolean(chk_r_insulated.Checked.ToString());
                     f_anoderiser = Conversions.ToBoolean(chk_r_anoderiser.Checked.ToString());
-                    otheranode_lbs = Strings.Replace(txt_r_otheranode.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    otheranode_lbs = txt_r_otheranode.Text;
                     if (otheranode_lbs == null)
                         otheranode_lbs = "";
-                    connection_data = Strings.Replace(cmb_r_connection_data.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    connection_data = cmb_r_connection_data.Text;
                     if (connection_data == null)
                         connection_data = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
 
@@ -760,10 +760,10 @@ namespace Service_Order_DRATAVIO
                     add_suffix = cmb_a_add4_1.Text;
                     street_suffix_cd = cmb_a_add4.Text;
                     city = cmb_a_city.Text;
-                    size_of_main = Strings.Replace(cmb_a_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_a_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_a_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_a_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_y_deptmain.Text;
@@ -786,13 +786,13 @@ namespace Service_Order_DRATAVIO
                     f_tappingtee = Conversions.ToBoolean(chk_a_tappingtee.Checked.ToString());
                     f_linesealed = Conversions.ToBoolean(chk_a_linesealed.Checked.ToString());
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_a_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    reason_of_abandon = Strings.Replace(cmb_a_reasonabandon.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    reason_of_abandon = cmb_a_reasonabandon.Text;
                     if (reason_of_abandon == null)
                         reason_of_abandon = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -809,7 +809,7 @@ namespace Service_Order_DRATAVIO
                     street_suffix_cd = cmb_x_add4.Text;
                     date_installed = txt_x_dated.Text;
                     city = cmb_x_city.Text;
-                    pipe_size = Strings.Replace(cmb_x_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_x_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_x_pipekind.Text;
@@ -817,10 +817,10 @@ namespace Service_Order_DRATAVIO
                     length_main_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_x_mainln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_x_propln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_property_line_to_meter_in = Conversions.ToInteger(Strings.Replace(txt_x_propln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    size_of_main = Strings.Replace(cmb_x_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_x_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_x_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_x_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     tested_with = cmb_x_testedwith.Text;
@@ -837,14 +837,14 @@ namespace Service_Order_DRATAVIO
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    type_coating = Strings.Replace(cmb_x_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_coating = cmb_x_coating.Text;
                     if (type_coating == null)
                         type_coating = "";
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_x_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -862,17 +862,17 @@ namespace Service_Order_DRATAVIO
                     date_installed = txt_9_dated.Text;
                     city = cmb_9_city.Text;
                     service_wo_no = txt_9_serno.Text;
-                    pipe_size = Strings.Replace(cmb_9_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_9_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_9_pipekind.Text;
-                    size_of_tap = Strings.Replace(cmb_9_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmb_9_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
-                    size_of_main = Strings.Replace(cmb_9_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_9_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_9_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_9_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     foreman = txt_9_foreman.Text;
@@ -888,13 +888,13 @@ namespace Service_Order_DRATAVIO
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_9_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    type_coating = Strings.Replace(cmb_9_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_coating = cmb_9_coating.Text;
                     if (type_coating == null)
                         type_coating = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
 
@@ -914,19 +914,19 @@ namespace Service_Order_DRATAVIO
                     street_suffix_cd = cmb_7_add4.Text;
                     date_installed = txt_7_dated.Text;
                     city = cmb_7_city.Text;
-                    pipe_size = Strings.Replace(cmb_7_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_7_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_7_pipekind.Text;
-                    size_of_tap = Strings.Replace(cmb_7_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmb_7_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_7_mainln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_main_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_7_mainln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    size_of_main = Strings.Replace(cmb_7_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_7_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_7_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_7_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     remark = txt_7_remark.Text;
@@ -941,28 +941,28 @@ namespace Service_Order_DRATAVIO
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_7_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    nature_of_work = Strings.Replace(cmb_7_naturework.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    nature_of_work = cmb_7_naturework.Text;
                     if (nature_of_work == null)
                         nature_of_work = "";
-                    kind_of_joint = Strings.Replace(cmb_7_kindjoint.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    kind_of_joint = cmb_7_kindjoint.Text;
                     if (kind_of_joint == null)
                         kind_of_joint = "";
-                    split_sleeve = Strings.Replace(txt_7_splitsleeve.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    split_sleeve = txt_7_splitsleeve.Text;
                     if (split_sleeve == null)
                         split_sleeve = "";
-                    loc_of_cock = Strings.Replace(txt_7_loccock.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    loc_of_cock = txt_7_loccock.Text;
                     if (loc_of_cock == null)
                         loc_of_cock = "";
-                    kind_of_box = Strings.Replace(txt_7_kindbox.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    kind_of_box = txt_7_kindbox.Text;
                     if (kind_of_box == null)
                         kind_of_box = "";
-                    type_coating = Strings.Replace(cmb_7_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_coating = cmb_7_coating.Text;
                     if (type_coating == null)
                         type_coating = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -979,24 +979,24 @@ namespace Service_Order_DRATAVIO
                     city = cmb_3_city.Text;
                     date_installed = txt_3_dated.Text;
                     service_wo_no = txt_3_serno.Text;
-                    pipe_size = Strings.Replace(cmb_3_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_3_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
-                    pipe_type = Strings.Replace(cmb_3_pipekind.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_type = cmb_3_pipekind.Text;
                     if (pipe_type == null)
                         pipe_type = "";
                     pressure = cmb_3_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_3_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmb_3_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txt_3_ser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_3_depser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_3_mainln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_3_propln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    size_of_main = Strings.Replace(cmb_3_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_3_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_3_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_3_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     installed_by_contractor = txt_3_installedby.Text;
@@ -1011,10 +1011,10 @@ namespace Service_Order_DRATAVIO
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -1033,26 +1033,26 @@ namespace Service_Order_DRATAVIO
                     city = cmb_w_city.Text;
                     subdivision = txt_w_subdiv.Text;
                     service_wo_no = txt_w_serno.Text;
-                    pipe_size = Strings.Replace(cmb_w_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_w_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
-                    pipe_type = Strings.Replace(cmb_w_pipekind.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_type = cmb_w_pipekind.Text;
                     if (pipe_type == null)
                         pipe_type = "";
                     pressure = cmb_w_pressure.Text;
-                    size_of_tap = Strings.Replace(cmb_w_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_tap = cmb_w_tapzize.Text;
                     if (size_of_tap == null)
                         size_of_tap = "";
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txt_w_ser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_main_to_curb_valve_in = Conversions.ToInteger(Strings.Replace(txt_w_ser_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_w_depser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    size_of_main = Strings.Replace(cmb_w_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_w_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_w_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_w_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
-                    depth_of_main = Strings.Replace(txt_w_deptmain.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    depth_of_main = txt_w_deptmain.Text;
                     if (depth_of_main == null)
                         depth_of_main = "";
                     tested_with = cmb_w_testedwith.Text;
@@ -1071,10 +1071,10 @@ namespace Service_Order_DRATAVIO
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -1091,15 +1091,15 @@ namespace Service_Order_DRATAVIO
                     street_suffix_cd = cmb_4_add4.Text;
                     date_installed = txt_4_dated.Text;
                     city = cmb_4_city.Text;
-                    pipe_size = Strings.Replace(cmb_4_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_4_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_4_pipekind.Text;
                     pressure = cmb_4_pressure.Text;
-                    size_of_main = Strings.Replace(cmb_4_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_4_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_4_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_4_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_4_deptmain.Text;
@@ -1119,17 +1119,17 @@ namespace Service_Order_DRATAVIO
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    pipe_condition = Strings.Replace(cmb_4_condition.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_condition = cmb_4_condition.Text;
                     if (pipe_condition == null)
                         pipe_condition = "";
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_4_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    secinspected = Strings.Replace(txt_4_sceginspect.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    secinspected = txt_4_sceginspect.Text;
                     if (secinspected == null)
                         secinspected = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -1147,7 +1147,7 @@ namespace Service_Order_DRATAVIO
                     date_installed = txt_5_dated.Text;
                     city = cmb_5_city.Text;
                     service_wo_no = txt_5_serno.Text;
-                    pipe_size = Strings.Replace(cmb_5_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_5_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_5_pipekind.Text;
@@ -1165,10 +1165,10 @@ namespace Service_Order_DRATAVIO
                     f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -1185,7 +1185,7 @@ namespace Service_Order_DRATAVIO
                     street_suffix_cd = cmb_6_add4.Text;
                     date_installed = txt_6_dated.Text;
                     city = cmb_6_city.Text;
-                    pipe_size = Strings.Replace(cmb_6_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipe_size = cmb_6_pipesize.Text;
                     if (pipe_size == null)
                         pipe_size = "";
                     pipe_type = cmb_6_pipekind.Text;
@@ -1193,10 +1193,10 @@ namespace Service_Order_DRATAVIO
                     length_main_to_curb_valve_in = Conversions.ToInteger(Strings.Replace(txt_6_ser_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_6_depser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     length_curb_valve_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_6_depser_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    size_of_main = Strings.Replace(cmb_6_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_6_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_6_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_6_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     depth_of_main = txt_6_deptmain.Text;
@@ -1215,10 +1215,10 @@ namespace Service_Order_DRATAVIO
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_6_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
                 }
@@ -1235,10 +1235,10 @@ namespace Service_Order_DRATAVIO
                     street_suffix_cd = cmb_8_add4.Text;
                     date_installed = txt_8_dated.Text;
                     city = cmb_8_city.Text;
-                    size_of_main = Strings.Replace(cmb_8_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    size_of_main = cmb_8_mainsize.Text;
                     if (size_of_main == null)
                         size_of_main = "";
-                    type_of_main = Strings.Replace(cmb_8_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_of_main = cmb_8_maintype.Text;
                     if (type_of_main == null)
                         type_of_main = "";
                     remark = txt_8_remark.Text;
@@ -1253,13 +1253,13 @@ namespace Service_Order_DRATAVIO
                     f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
                     f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
                     DATE_ABANDON = txt_8_dateabandon.Text;
-                    type_coating = Strings.Replace(cmb_8_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    type_coating = cmb_8_coating.Text;
                     if (type_coating == null)
                         type_coating = "";
-                    STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
-                    STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (STREET_LOCATION_2_CD == null)
                         STREET_LOCATION_2_CD = "";
 

@@ -206,19 +206,14 @@ namespace Service_Order_DRATAVIO
                     city = cmb_y_city.Text;
                     subdivision = txt_y_subdiv.Text;
                     serviceWoNo = txt_y_serno.Text;
-                    // Strings.Replace returns Nothing when its input is empty. The null check
-                    // after each such call turns that back into "". For example, an empty pipe
-                    // size combo yields null here and "" after the check. Each apostrophe in the
-                    // text becomes two apostrophes before the value is passed as a parameter, so
-                    // 3/4' arrives as 3/4''.
-                    pipeSize = Strings.Replace(cmb_y_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_y_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
                     }
                     pipeType = cmb_y_pipekind.Text;
                     pressure = cmb_y_pressure.Text;
-                    sizeOfTap = Strings.Replace(cmb_y_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfTap = cmb_y_tapzize.Text;
                     if (sizeOfTap == null)
                     {
                         sizeOfTap = "";
@@ -236,12 +231,12 @@ namespace Service_Order_DRATAVIO
                     mainToPropertyLineIn = Conversions.ToInteger(Strings.Replace(txt_y_mainln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     propertyLineToMeterFt = Conversions.ToInteger(Strings.Replace(txt_y_propln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     propertyLineToMeterIn = Conversions.ToInteger(Strings.Replace(txt_y_propln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    sizeOfMain = Strings.Replace(cmb_y_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_y_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_y_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_y_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -270,12 +265,12 @@ namespace Service_Order_DRATAVIO
                     // The two street location controls are shared by all card types and are read
                     // in every branch. A location entered while another card type was shown is
                     // therefore saved with this one.
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -296,18 +291,18 @@ namespace Service_Order_DRATAVIO
                     streetSuffixCd = cmb_q_add4.Text;
                     dateInstalled = txt_q_dated.Text;
                     city = cmb_q_city.Text;
-                    pipeSize = Strings.Replace(cmb_q_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_q_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
                     }
                     pipeType = cmb_q_pipekind.Text;
-                    sizeOfMain = Strings.Replace(cmb_q_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_q_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_q_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_q_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -328,7 +323,7 @@ namespace Service_Order_DRATAVIO
                     fSplit = chk_split.Checked.ToString();
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
-                    typeCoating = Strings.Replace(cmb_q_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeCoating = cmb_q_coating.Text;
                     if (typeCoating == null)
                     {
                         typeCoating = "";
@@ -345,34 +340,34 @@ namespace Service_Order_DRATAVIO
                     fTee = chk_q_tee.Checked.ToString();
                     fTapTee = chk_q_taptee.Checked.ToString();
                     fGalvanized = chk_q_galvanized.Checked.ToString();
-                    tapTSize = Strings.Replace(txt_q_ttsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tapTSize = txt_q_ttsize.Text;
                     if (tapTSize == null)
                     {
                         tapTSize = "";
                     }
-                    tapTInlet = Strings.Replace(txt_q_ttinlet.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tapTInlet = txt_q_ttinlet.Text;
                     if (tapTInlet == null)
                     {
                         tapTInlet = "";
                     }
-                    tapTOutlet = Strings.Replace(txt_q_ttoutlet.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tapTOutlet = txt_q_ttoutlet.Text;
                     if (tapTOutlet == null)
                     {
                         tapTOutlet = "";
                     }
                     fInsulated = chk_q_insulated.Checked.ToString();
                     fAnodeRiser = chk_q_anoderiser.Checked.ToString();
-                    otherAnodeLbs = Strings.Replace(txt_q_otheranode.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    otherAnodeLbs = txt_q_otheranode.Text;
                     if (otherAnodeLbs == null)
                     {
                         otherAnodeLbs = "";
                     }
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -406,12 +401,12 @@ namespace Service_Order_DRATAVIO
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
                     miscCardType = cmb_l_misCtype.Text;
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -431,18 +426,18 @@ namespace Service_Order_DRATAVIO
                     streetSuffixCd = cmb_r_add4.Text;
                     dateInstalled = txt_r_dated.Text;
                     city = cmb_r_city.Text;
-                    pipeSize = Strings.Replace(cmb_r_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_r_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
                     }
                     pipeType = cmb_r_pipekind.Text;
-                    sizeOfMain = Strings.Replace(cmb_r_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_r_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_r_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_r_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -468,40 +463,40 @@ namespace Service_Order_DRATAVIO
                     fDefCoatCor = chk_r_defcoatcor.Checked.ToString();
                     fSerStop = chk_r_serstop.Checked.ToString();
                     fCathodPro = chk_r_cathodpro.Checked.ToString();
-                    tapTSize = Strings.Replace(txt_r_ttsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tapTSize = txt_r_ttsize.Text;
                     if (tapTSize == null)
                     {
                         tapTSize = "";
                     }
-                    tapTInlet = Strings.Replace(txt_r_ttinlet.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tapTInlet = txt_r_ttinlet.Text;
                     if (tapTInlet == null)
                     {
                         tapTInlet = "";
                     }
-                    tapTOutlet = Strings.Replace(txt_r_ttoutlet.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    tapTOutlet = txt_r_ttoutlet.Text;
                     if (tapTOutlet == null)
                     {
                         tapTOutlet = "";
                     }
                     fInsulated = chk_r_insulated.Checked.ToString();
                     fAnodeRiser = chk_r_anoderiser.Checked.ToString();
-                    otherAnodeLbs = Strings.Replace(txt_r_otheranode.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    otherAnodeLbs = txt_r_otheranode.Text;
                     if (otherAnodeLbs == null)
                     {
                         otherAnodeLbs = "";
                     }
                     // connectionData is filled only for ORIGINAL-R.
-                    connectionData = Strings.Replace(cmb_r_connection_data.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    connectionData = cmb_r_connection_data.Text;
                     if (connectionData == null)
                     {
                         connectionData = "";
                     }
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -521,12 +516,12 @@ namespace Service_Order_DRATAVIO
                     suffix = cmb_a_add4_1.Text;
                     streetSuffixCd = cmb_a_add4.Text;
                     city = cmb_a_city.Text;
-                    sizeOfMain = Strings.Replace(cmb_a_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_a_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_a_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_a_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -558,17 +553,17 @@ namespace Service_Order_DRATAVIO
                     // record is not saved.
                     lenMtrToMain = Conversions.ToInteger(Strings.Replace(txt_a_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     // reasonOfAbandon is set only by this card type.
-                    reasonOfAbandon = Strings.Replace(cmb_a_reasonabandon.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    reasonOfAbandon = cmb_a_reasonabandon.Text;
                     if (reasonOfAbandon == null)
                     {
                         reasonOfAbandon = "";
                     }
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -588,7 +583,7 @@ namespace Service_Order_DRATAVIO
                     streetSuffixCd = cmb_x_add4.Text;
                     dateInstalled = txt_x_dated.Text;
                     city = cmb_x_city.Text;
-                    pipeSize = Strings.Replace(cmb_x_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_x_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
@@ -598,12 +593,12 @@ namespace Service_Order_DRATAVIO
                     mainToPropertyLineIn = Conversions.ToInteger(Strings.Replace(txt_x_mainln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     propertyLineToMeterFt = Conversions.ToInteger(Strings.Replace(txt_x_propln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     propertyLineToMeterIn = Conversions.ToInteger(Strings.Replace(txt_x_propln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    sizeOfMain = Strings.Replace(cmb_x_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_x_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_x_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_x_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -624,18 +619,18 @@ namespace Service_Order_DRATAVIO
                     fSplit = chk_split.Checked.ToString();
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
-                    typeCoating = Strings.Replace(cmb_x_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeCoating = cmb_x_coating.Text;
                     if (typeCoating == null)
                     {
                         typeCoating = "";
                     }
                     lenMtrToMain = Conversions.ToInteger(Strings.Replace(txt_x_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -655,23 +650,23 @@ namespace Service_Order_DRATAVIO
                     dateInstalled = txt_9_dated.Text;
                     city = cmb_9_city.Text;
                     serviceWoNo = txt_9_serno.Text;
-                    pipeSize = Strings.Replace(cmb_9_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_9_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
                     }
                     pipeType = cmb_9_pipekind.Text;
-                    sizeOfTap = Strings.Replace(cmb_9_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfTap = cmb_9_tapzize.Text;
                     if (sizeOfTap == null)
                     {
                         sizeOfTap = "";
                     }
-                    sizeOfMain = Strings.Replace(cmb_9_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_9_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_9_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_9_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -691,17 +686,17 @@ namespace Service_Order_DRATAVIO
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
                     lenMtrToMain = Conversions.ToInteger(Strings.Replace(txt_9_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    typeCoating = Strings.Replace(cmb_9_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeCoating = cmb_9_coating.Text;
                     if (typeCoating == null)
                     {
                         typeCoating = "";
                     }
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -721,25 +716,25 @@ namespace Service_Order_DRATAVIO
                     streetSuffixCd = cmb_7_add4.Text;
                     dateInstalled = txt_7_dated.Text;
                     city = cmb_7_city.Text;
-                    pipeSize = Strings.Replace(cmb_7_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_7_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
                     }
                     pipeType = cmb_7_pipekind.Text;
-                    sizeOfTap = Strings.Replace(cmb_7_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfTap = cmb_7_tapzize.Text;
                     if (sizeOfTap == null)
                     {
                         sizeOfTap = "";
                     }
                     mainToPropertyLineFt = Conversions.ToInteger(Strings.Replace(txt_7_mainln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     mainToPropertyLineIn = Conversions.ToInteger(Strings.Replace(txt_7_mainln_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    sizeOfMain = Strings.Replace(cmb_7_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_7_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_7_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_7_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -760,42 +755,42 @@ namespace Service_Order_DRATAVIO
                     lenMtrToMain = Conversions.ToInteger(Strings.Replace(txt_7_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     // The nature of work, kind of joint, split sleeve, location of cock and kind
                     // of box are filled only by Form-954.
-                    natureOfWork = Strings.Replace(cmb_7_naturework.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    natureOfWork = cmb_7_naturework.Text;
                     if (natureOfWork == null)
                     {
                         natureOfWork = "";
                     }
-                    kindOfJoint = Strings.Replace(cmb_7_kindjoint.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    kindOfJoint = cmb_7_kindjoint.Text;
                     if (kindOfJoint == null)
                     {
                         kindOfJoint = "";
                     }
-                    splitSleeve = Strings.Replace(txt_7_splitsleeve.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    splitSleeve = txt_7_splitsleeve.Text;
                     if (splitSleeve == null)
                     {
                         splitSleeve = "";
                     }
-                    locOfCock = Strings.Replace(txt_7_loccock.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    locOfCock = txt_7_loccock.Text;
                     if (locOfCock == null)
                     {
                         locOfCock = "";
                     }
-                    kindOfBox = Strings.Replace(txt_7_kindbox.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    kindOfBox = txt_7_kindbox.Text;
                     if (kindOfBox == null)
                     {
                         kindOfBox = "";
                     }
-                    typeCoating = Strings.Replace(cmb_7_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeCoating = cmb_7_coating.Text;
                     if (typeCoating == null)
                     {
                         typeCoating = "";
                     }
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -816,18 +811,18 @@ namespace Service_Order_DRATAVIO
                     city = cmb_3_city.Text;
                     dateInstalled = txt_3_dated.Text;
                     serviceWoNo = txt_3_serno.Text;
-                    pipeSize = Strings.Replace(cmb_3_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_3_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
                     }
-                    pipeType = Strings.Replace(cmb_3_pipekind.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeType = cmb_3_pipekind.Text;
                     if (pipeType == null)
                     {
                         pipeType = "";
                     }
                     pressure = cmb_3_pressure.Text;
-                    sizeOfTap = Strings.Replace(cmb_3_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfTap = cmb_3_tapzize.Text;
                     if (sizeOfTap == null)
                     {
                         sizeOfTap = "";
@@ -836,12 +831,12 @@ namespace Service_Order_DRATAVIO
                     curbValveToPropertyLineFt = Conversions.ToInteger(Strings.Replace(txt_3_depser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     mainToPropertyLineFt = Conversions.ToInteger(Strings.Replace(txt_3_mainln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     propertyLineToMeterFt = Conversions.ToInteger(Strings.Replace(txt_3_propln_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    sizeOfMain = Strings.Replace(cmb_3_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_3_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_3_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_3_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -860,12 +855,12 @@ namespace Service_Order_DRATAVIO
                     fSplit = chk_split.Checked.ToString();
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -888,18 +883,18 @@ namespace Service_Order_DRATAVIO
                     city = cmb_w_city.Text;
                     subdivision = txt_w_subdiv.Text;
                     serviceWoNo = txt_w_serno.Text;
-                    pipeSize = Strings.Replace(cmb_w_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_w_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
                     }
-                    pipeType = Strings.Replace(cmb_w_pipekind.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeType = cmb_w_pipekind.Text;
                     if (pipeType == null)
                     {
                         pipeType = "";
                     }
                     pressure = cmb_w_pressure.Text;
-                    sizeOfTap = Strings.Replace(cmb_w_tapzize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfTap = cmb_w_tapzize.Text;
                     if (sizeOfTap == null)
                     {
                         sizeOfTap = "";
@@ -907,17 +902,17 @@ namespace Service_Order_DRATAVIO
                     mainToCurbValveFt = Conversions.ToInteger(Strings.Replace(txt_w_ser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     mainToCurbValveIn = Conversions.ToInteger(Strings.Replace(txt_w_ser_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     curbValveToPropertyLineFt = Conversions.ToInteger(Strings.Replace(txt_w_depser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    sizeOfMain = Strings.Replace(cmb_w_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_w_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_w_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_w_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
                     }
-                    depthOfMain = Strings.Replace(txt_w_deptmain.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    depthOfMain = txt_w_deptmain.Text;
                     if (depthOfMain == null)
                     {
                         depthOfMain = "";
@@ -940,12 +935,12 @@ namespace Service_Order_DRATAVIO
                     fSplit = chk_split.Checked.ToString();
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -964,19 +959,19 @@ namespace Service_Order_DRATAVIO
                     streetSuffixCd = cmb_4_add4.Text;
                     dateInstalled = txt_4_dated.Text;
                     city = cmb_4_city.Text;
-                    pipeSize = Strings.Replace(cmb_4_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_4_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
                     }
                     pipeType = cmb_4_pipekind.Text;
                     pressure = cmb_4_pressure.Text;
-                    sizeOfMain = Strings.Replace(cmb_4_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_4_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_4_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_4_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -1000,23 +995,23 @@ namespace Service_Order_DRATAVIO
                     fSplit = chk_split.Checked.ToString();
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
-                    pipeCondition = Strings.Replace(cmb_4_condition.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeCondition = cmb_4_condition.Text;
                     if (pipeCondition == null)
                     {
                         pipeCondition = "";
                     }
                     lenMtrToMain = Conversions.ToInteger(Strings.Replace(txt_4_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    scegInspect = Strings.Replace(txt_4_sceginspect.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    scegInspect = txt_4_sceginspect.Text;
                     if (scegInspect == null)
                     {
                         scegInspect = "";
                     }
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -1037,7 +1032,7 @@ namespace Service_Order_DRATAVIO
                     dateInstalled = txt_5_dated.Text;
                     city = cmb_5_city.Text;
                     serviceWoNo = txt_5_serno.Text;
-                    pipeSize = Strings.Replace(cmb_5_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_5_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
@@ -1059,12 +1054,12 @@ namespace Service_Order_DRATAVIO
                     fSplit = chk_split.Checked.ToString();
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -1084,7 +1079,7 @@ namespace Service_Order_DRATAVIO
                     streetSuffixCd = cmb_6_add4.Text;
                     dateInstalled = txt_6_dated.Text;
                     city = cmb_6_city.Text;
-                    pipeSize = Strings.Replace(cmb_6_pipesize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    pipeSize = cmb_6_pipesize.Text;
                     if (pipeSize == null)
                     {
                         pipeSize = "";
@@ -1094,12 +1089,12 @@ namespace Service_Order_DRATAVIO
                     mainToCurbValveIn = Conversions.ToInteger(Strings.Replace(txt_6_ser_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     curbValveToPropertyLineFt = Conversions.ToInteger(Strings.Replace(txt_6_depser_ft.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     curbValveToPropertyLineIn = Conversions.ToInteger(Strings.Replace(txt_6_depser_in.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    sizeOfMain = Strings.Replace(cmb_6_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_6_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_6_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_6_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -1122,12 +1117,12 @@ namespace Service_Order_DRATAVIO
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
                     lenMtrToMain = Conversions.ToInteger(Strings.Replace(txt_6_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";
@@ -1147,12 +1142,12 @@ namespace Service_Order_DRATAVIO
                     streetSuffixCd = cmb_8_add4.Text;
                     dateInstalled = txt_8_dated.Text;
                     city = cmb_8_city.Text;
-                    sizeOfMain = Strings.Replace(cmb_8_mainsize.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    sizeOfMain = cmb_8_mainsize.Text;
                     if (sizeOfMain == null)
                     {
                         sizeOfMain = "";
                     }
-                    typeOfMain = Strings.Replace(cmb_8_maintype.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeOfMain = cmb_8_maintype.Text;
                     if (typeOfMain == null)
                     {
                         typeOfMain = "";
@@ -1171,17 +1166,17 @@ namespace Service_Order_DRATAVIO
                     fRelocate = chk_relocate.Checked.ToString();
                     fReplace = chk_replace.Checked.ToString();
                     dateAbandon = txt_8_dateabandon.Text;
-                    typeCoating = Strings.Replace(cmb_8_coating.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    typeCoating = cmb_8_coating.Text;
                     if (typeCoating == null)
                     {
                         typeCoating = "";
                     }
-                    streetLocation1 = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation1 = cmb_loccd_1.Text;
                     if (streetLocation1 == null)
                     {
                         streetLocation1 = "";
                     }
-                    streetLocation2 = Strings.Replace(txt_loccd_2.Text, "'", "''", 1, -1, CompareMethod.Binary);
+                    streetLocation2 = txt_loccd_2.Text;
                     if (streetLocation2 == null)
                     {
                         streetLocation2 = "";

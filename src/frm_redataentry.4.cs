@@ -134,14 +134,11 @@ namespace Service_Order_DRATAVIO
                     str_city = cmb_y_city.Text;
                     str_subdivision = txt_y_subdiv.Text;
                     str_service_wo_no = txt_y_serno.Text;
-                    // Strings.Replace returns null rather than an empty string when its input is
-                    // empty, so each replaced value gets a null check. The count of 1 doubles only
-                    // the first apostrophe: 3/4' becomes 3/4'', but 1'2' becomes 1''2'.
-                    str_pipe_size = Strings.Replace(cmb_y_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_y_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
                     str_pipe_type = cmb_y_pipekind.Text;
                     str_pressure = cmb_y_pressure.Text;
-                    str_size_of_tap = Strings.Replace(cmb_y_tapzize.Text, "'", "''", 1);
+                    str_size_of_tap = cmb_y_tapzize.Text;
                     if (str_size_of_tap == null) str_size_of_tap = "";
                     // Conversions.ToInteger throws on blank or non-numeric text. These reads run
                     // before the try block below, so a blank length box ends the handler here
@@ -155,9 +152,9 @@ namespace Service_Order_DRATAVIO
                     int_length_main_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_y_mainln_in.Text, "'", "''", 1));
                     int_length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_y_propln_ft.Text, "'", "''", 1));
                     int_length_property_line_to_meter_in = Conversions.ToInteger(Strings.Replace(txt_y_propln_in.Text, "'", "''", 1));
-                    str_size_of_main = Strings.Replace(cmb_y_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_y_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_y_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_y_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_depth_of_main = txt_y_deptmain.Text;
                     str_tested_with = cmb_y_testedwith.Text;
@@ -179,9 +176,9 @@ namespace Service_Order_DRATAVIO
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
                     // Both street-location codes are read from shared controls, the same ones in
                     // every layout.
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -200,12 +197,12 @@ namespace Service_Order_DRATAVIO
                     str_street_suffix_cd = cmb_q_add4.Text;
                     str_date_installed = txt_q_dated.Text;
                     str_city = cmb_q_city.Text;
-                    str_pipe_size = Strings.Replace(cmb_q_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_q_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
                     str_pipe_type = cmb_q_pipekind.Text;
-                    str_size_of_main = Strings.Replace(cmb_q_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_q_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_q_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_q_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_tested_with = cmb_q_testedwith.Text;
                     str_tested_to = cmb_q_testedto.Text;
@@ -220,7 +217,7 @@ namespace Service_Order_DRATAVIO
                     bool_split = Convert.ToBoolean(chk_split.Checked.ToString());
                     bool_relocate = Convert.ToBoolean(chk_relocate.Checked.ToString());
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
-                    str_type_coating = Strings.Replace(cmb_q_coating.Text, "'", "''", 1);
+                    str_type_coating = cmb_q_coating.Text;
                     if (str_type_coating == null) str_type_coating = "";
                     // int_lenmtrtomain follows the same integer rule: a blank box throws before
                     // the save.
@@ -235,19 +232,19 @@ namespace Service_Order_DRATAVIO
                     bool_tee = Convert.ToBoolean(chk_q_tee.Checked.ToString());
                     bool_taptee = Convert.ToBoolean(chk_q_taptee.Checked.ToString());
                     bool_galvanized = Convert.ToBoolean(chk_q_galvanized.Checked.ToString());
-                    str_tap_t_size = Strings.Replace(txt_q_ttsize.Text, "'", "''", 1);
+                    str_tap_t_size = txt_q_ttsize.Text;
                     if (str_tap_t_size == null) str_tap_t_size = "";
-                    str_tap_t_inlet = Strings.Replace(txt_q_ttinlet.Text, "'", "''", 1);
+                    str_tap_t_inlet = txt_q_ttinlet.Text;
                     if (str_tap_t_inlet == null) str_tap_t_inlet = "";
-                    str_tap_t_outlet = Strings.Replace(txt_q_ttoutlet.Text, "'", "''", 1);
+                    str_tap_t_outlet = txt_q_ttoutlet.Text;
                     if (str_tap_t_outlet == null) str_tap_t_outlet = "";
                     bool_insulated = Convert.ToBoolean(chk_q_insulated.Checked.ToString());
                     bool_anoderiser = Convert.ToBoolean(chk_q_anoderiser.Checked.ToString());
-                    str_NEXT_DAY_PROCEDURE = Strings.Replace(txt_q_otheranode.Text, "'", "''", 1);
+                    str_NEXT_DAY_PROCEDURE = txt_q_otheranode.Text;
                     if (str_NEXT_DAY_PROCEDURE == null) str_NEXT_DAY_PROCEDURE = "";
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -275,9 +272,9 @@ namespace Service_Order_DRATAVIO
                     // The misc card type is set only for MISC. Other layouts send "" for
                     // @misc_card_type.
                     str_misc_card_type = cmb_l_misCtype.Text;
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -293,12 +290,12 @@ namespace Service_Order_DRATAVIO
                     str_street_suffix_cd = cmb_r_add4.Text;
                     str_date_installed = txt_r_dated.Text;
                     str_city = cmb_r_city.Text;
-                    str_pipe_size = Strings.Replace(cmb_r_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_r_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
                     str_pipe_type = cmb_r_pipekind.Text;
-                    str_size_of_main = Strings.Replace(cmb_r_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_r_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_r_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_r_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_tested_with = cmb_r_testedwith.Text;
                     str_tested_to = cmb_r_testedto.Text;
@@ -318,22 +315,22 @@ namespace Service_Order_DRATAVIO
                     bool_defcoatcor = Convert.ToBoolean(chk_r_defcoatcor.Checked.ToString());
                     bool_serstop = Convert.ToBoolean(chk_r_serstop.Checked.ToString());
                     bool_cathodpro = Convert.ToBoolean(chk_r_cathodpro.Checked.ToString());
-                    str_tap_t_size = Strings.Replace(txt_r_ttsize.Text, "'", "''", 1);
+                    str_tap_t_size = txt_r_ttsize.Text;
                     if (str_tap_t_size == null) str_tap_t_size = "";
-                    str_tap_t_inlet = Strings.Replace(txt_r_ttinlet.Text, "'", "''", 1);
+                    str_tap_t_inlet = txt_r_ttinlet.Text;
                     if (str_tap_t_inlet == null) str_tap_t_inlet = "";
-                    str_tap_t_outlet = Strings.Replace(txt_r_ttoutlet.Text, "'", "''", 1);
+                    str_tap_t_outlet = txt_r_ttoutlet.Text;
                     if (str_tap_t_outlet == null) str_tap_t_outlet = "";
                     bool_insulated = Convert.ToBoolean(chk_r_insulated.Checked.ToString());
                     bool_anoderiser = Convert.ToBoolean(chk_r_anoderiser.Checked.ToString());
-                    str_NEXT_DAY_PROCEDURE = Strings.Replace(txt_r_otheranode.Text, "'", "''", 1);
+                    str_NEXT_DAY_PROCEDURE = txt_r_otheranode.Text;
                     if (str_NEXT_DAY_PROCEDURE == null) str_NEXT_DAY_PROCEDURE = "";
                     // Connection data is set only for ORIGINAL-R.
-                    str_connection_data = Strings.Replace(cmb_r_connection_data.Text, "'", "''", 1);
+                    str_connection_data = cmb_r_connection_data.Text;
                     if (str_connection_data == null) str_connection_data = "";
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -348,9 +345,9 @@ namespace Service_Order_DRATAVIO
                     str_add_suffix = cmb_a_add4_1.Text;
                     str_street_suffix_cd = cmb_a_add4.Text;
                     str_city = cmb_a_city.Text;
-                    str_size_of_main = Strings.Replace(cmb_a_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_a_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_a_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_a_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     // This reads the Yellow layout's depth-of-main box while the ABANDON-II layout
                     // is selected.
@@ -374,11 +371,11 @@ namespace Service_Order_DRATAVIO
                     bool_tappingtee = Convert.ToBoolean(chk_a_tappingtee.Checked.ToString());
                     bool_linesealed = Convert.ToBoolean(chk_a_linesealed.Checked.ToString());
                     int_lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_a_lenmtrtomain.Text, "'", "''", 1));
-                    str_string_output = Strings.Replace(cmb_a_reasonabandon.Text, "'", "''", 1);
+                    str_string_output = cmb_a_reasonabandon.Text;
                     if (str_string_output == null) str_string_output = "";
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -394,7 +391,7 @@ namespace Service_Order_DRATAVIO
                     str_street_suffix_cd = cmb_x_add4.Text;
                     str_date_installed = txt_x_dated.Text;
                     str_city = cmb_x_city.Text;
-                    str_pipe_size = Strings.Replace(cmb_x_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_x_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
                     str_pipe_type = cmb_x_pipekind.Text;
                     // Form-X sets only the main-to-property-line and property-line-to-meter
@@ -403,9 +400,9 @@ namespace Service_Order_DRATAVIO
                     int_length_main_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_x_mainln_in.Text, "'", "''", 1));
                     int_length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_x_propln_ft.Text, "'", "''", 1));
                     int_length_property_line_to_meter_in = Conversions.ToInteger(Strings.Replace(txt_x_propln_in.Text, "'", "''", 1));
-                    str_size_of_main = Strings.Replace(cmb_x_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_x_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_x_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_x_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_tested_with = cmb_x_testedwith.Text;
                     str_tested_to = cmb_x_testedto.Text;
@@ -420,12 +417,12 @@ namespace Service_Order_DRATAVIO
                     bool_split = Convert.ToBoolean(chk_split.Checked.ToString());
                     bool_relocate = Convert.ToBoolean(chk_relocate.Checked.ToString());
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
-                    str_type_coating = Strings.Replace(cmb_x_coating.Text, "'", "''", 1);
+                    str_type_coating = cmb_x_coating.Text;
                     if (str_type_coating == null) str_type_coating = "";
                     int_lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_x_lenmtrtomain.Text, "'", "''", 1));
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -442,14 +439,14 @@ namespace Service_Order_DRATAVIO
                     str_date_installed = txt_9_dated.Text;
                     str_city = cmb_9_city.Text;
                     str_service_wo_no = txt_9_serno.Text;
-                    str_pipe_size = Strings.Replace(cmb_9_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_9_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
                     str_pipe_type = cmb_9_pipekind.Text;
-                    str_size_of_tap = Strings.Replace(cmb_9_tapzize.Text, "'", "''", 1);
+                    str_size_of_tap = cmb_9_tapzize.Text;
                     if (str_size_of_tap == null) str_size_of_tap = "";
-                    str_size_of_main = Strings.Replace(cmb_9_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_9_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_9_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_9_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_foreman = txt_9_foreman.Text;
                     str_remark = txt_9_remark.Text;
@@ -463,11 +460,11 @@ namespace Service_Order_DRATAVIO
                     bool_relocate = Convert.ToBoolean(chk_relocate.Checked.ToString());
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
                     int_lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_9_lenmtrtomain.Text, "'", "''", 1));
-                    str_type_coating = Strings.Replace(cmb_9_coating.Text, "'", "''", 1);
+                    str_type_coating = cmb_9_coating.Text;
                     if (str_type_coating == null) str_type_coating = "";
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -484,17 +481,17 @@ namespace Service_Order_DRATAVIO
                     str_street_suffix_cd = cmb_7_add4.Text;
                     str_date_installed = txt_7_dated.Text;
                     str_city = cmb_7_city.Text;
-                    str_pipe_size = Strings.Replace(cmb_7_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_7_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
                     str_pipe_type = cmb_7_pipekind.Text;
-                    str_size_of_tap = Strings.Replace(cmb_7_tapzize.Text, "'", "''", 1);
+                    str_size_of_tap = cmb_7_tapzize.Text;
                     if (str_size_of_tap == null) str_size_of_tap = "";
                     // Form-954 sets only the main-to-property-line length, in feet and inches.
                     int_length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_7_mainln_ft.Text, "'", "''", 1));
                     int_length_main_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_7_mainln_in.Text, "'", "''", 1));
-                    str_size_of_main = Strings.Replace(cmb_7_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_7_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_7_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_7_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_remark = txt_7_remark.Text;
                     if (str_remark == null) str_remark = "";
@@ -509,21 +506,21 @@ namespace Service_Order_DRATAVIO
                     int_lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_7_lenmtrtomain.Text, "'", "''", 1));
                     // The nature-of-work, joint, sleeve, cock-location and box fields are filled
                     // only by Form-954.
-                    str_nature_of_work = Strings.Replace(cmb_7_naturework.Text, "'", "''", 1);
+                    str_nature_of_work = cmb_7_naturework.Text;
                     if (str_nature_of_work == null) str_nature_of_work = "";
-                    str_kind_of_joint = Strings.Replace(cmb_7_kindjoint.Text, "'", "''", 1);
+                    str_kind_of_joint = cmb_7_kindjoint.Text;
                     if (str_kind_of_joint == null) str_kind_of_joint = "";
-                    str_split_sleeve = Strings.Replace(txt_7_splitsleeve.Text, "'", "''", 1);
+                    str_split_sleeve = txt_7_splitsleeve.Text;
                     if (str_split_sleeve == null) str_split_sleeve = "";
-                    str_loc_of_cock = Strings.Replace(txt_7_loccock.Text, "'", "''", 1);
+                    str_loc_of_cock = txt_7_loccock.Text;
                     if (str_loc_of_cock == null) str_loc_of_cock = "";
-                    str_kind_of_box = Strings.Replace(txt_7_kindbox.Text, "'", "''", 1);
+                    str_kind_of_box = txt_7_kindbox.Text;
                     if (str_kind_of_box == null) str_kind_of_box = "";
-                    str_type_coating = Strings.Replace(cmb_7_coating.Text, "'", "''", 1);
+                    str_type_coating = cmb_7_coating.Text;
                     if (str_type_coating == null) str_type_coating = "";
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -541,12 +538,12 @@ namespace Service_Order_DRATAVIO
                     str_city = cmb_3_city.Text;
                     str_date_installed = txt_3_dated.Text;
                     str_service_wo_no = txt_3_serno.Text;
-                    str_pipe_size = Strings.Replace(cmb_3_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_3_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
-                    str_pipe_type = Strings.Replace(cmb_3_pipekind.Text, "'", "''", 1);
+                    str_pipe_type = cmb_3_pipekind.Text;
                     if (str_pipe_type == null) str_pipe_type = "";
                     str_pressure = cmb_3_pressure.Text;
-                    str_size_of_tap = Strings.Replace(cmb_3_tapzize.Text, "'", "''", 1);
+                    str_size_of_tap = cmb_3_tapzize.Text;
                     if (str_size_of_tap == null) str_size_of_tap = "";
                     // The Orange layout sets only the foot parts of the four lengths. The inch
                     // parts stay 0.
@@ -554,9 +551,9 @@ namespace Service_Order_DRATAVIO
                     int_length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_3_depser_ft.Text, "'", "''", 1));
                     int_length_main_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_3_mainln_ft.Text, "'", "''", 1));
                     int_length_property_line_to_meter_ft = Conversions.ToInteger(Strings.Replace(txt_3_propln_ft.Text, "'", "''", 1));
-                    str_size_of_main = Strings.Replace(cmb_3_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_3_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_3_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_3_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_installed_by_contractor = txt_3_installedby.Text;
                     str_remark = txt_3_remark.Text;
@@ -569,9 +566,9 @@ namespace Service_Order_DRATAVIO
                     bool_split = Convert.ToBoolean(chk_split.Checked.ToString());
                     bool_relocate = Convert.ToBoolean(chk_relocate.Checked.ToString());
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -589,23 +586,23 @@ namespace Service_Order_DRATAVIO
                     str_city = cmb_w_city.Text;
                     str_subdivision = txt_w_subdiv.Text;
                     str_service_wo_no = txt_w_serno.Text;
-                    str_pipe_size = Strings.Replace(cmb_w_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_w_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
-                    str_pipe_type = Strings.Replace(cmb_w_pipekind.Text, "'", "''", 1);
+                    str_pipe_type = cmb_w_pipekind.Text;
                     if (str_pipe_type == null) str_pipe_type = "";
                     str_pressure = cmb_w_pressure.Text;
-                    str_size_of_tap = Strings.Replace(cmb_w_tapzize.Text, "'", "''", 1);
+                    str_size_of_tap = cmb_w_tapzize.Text;
                     if (str_size_of_tap == null) str_size_of_tap = "";
                     // White sets the inch part for main-to-curb-valve but only the foot part for
                     // curb-valve-to-property-line.
                     int_length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txt_w_ser_ft.Text, "'", "''", 1));
                     int_length_main_to_curb_valve_in = Conversions.ToInteger(Strings.Replace(txt_w_ser_in.Text, "'", "''", 1));
                     int_length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_w_depser_ft.Text, "'", "''", 1));
-                    str_size_of_main = Strings.Replace(cmb_w_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_w_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_w_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_w_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
-                    str_depth_of_main = Strings.Replace(txt_w_deptmain.Text, "'", "''", 1);
+                    str_depth_of_main = txt_w_deptmain.Text;
                     if (str_depth_of_main == null) str_depth_of_main = "";
                     str_tested_with = cmb_w_testedwith.Text;
                     str_tested_to = cmb_w_testedto.Text;
@@ -622,9 +619,9 @@ namespace Service_Order_DRATAVIO
                     bool_split = Convert.ToBoolean(chk_split.Checked.ToString());
                     bool_relocate = Convert.ToBoolean(chk_relocate.Checked.ToString());
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -640,13 +637,13 @@ namespace Service_Order_DRATAVIO
                     str_street_suffix_cd = cmb_4_add4.Text;
                     str_date_installed = txt_4_dated.Text;
                     str_city = cmb_4_city.Text;
-                    str_pipe_size = Strings.Replace(cmb_4_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_4_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
                     str_pipe_type = cmb_4_pipekind.Text;
                     str_pressure = cmb_4_pressure.Text;
-                    str_size_of_main = Strings.Replace(cmb_4_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_4_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_4_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_4_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_depth_of_main = txt_4_deptmain.Text;
                     str_tested_with = cmb_4_testedwith.Text;
@@ -666,14 +663,14 @@ namespace Service_Order_DRATAVIO
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
                     // Pipe condition and the sceginspect text are sent only from this layout.
                     // Every other layout leaves them as "".
-                    str_pipe_condition = Strings.Replace(cmb_4_condition.Text, "'", "''", 1);
+                    str_pipe_condition = cmb_4_condition.Text;
                     if (str_pipe_condition == null) str_pipe_condition = "";
                     int_lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_4_lenmtrtomain.Text, "'", "''", 1));
-                    str_sceginspect = Strings.Replace(txt_4_sceginspect.Text, "'", "''", 1);
+                    str_sceginspect = txt_4_sceginspect.Text;
                     if (str_sceginspect == null) str_sceginspect = "";
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -690,7 +687,7 @@ namespace Service_Order_DRATAVIO
                     str_date_installed = txt_5_dated.Text;
                     str_city = cmb_5_city.Text;
                     str_service_wo_no = txt_5_serno.Text;
-                    str_pipe_size = Strings.Replace(cmb_5_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_5_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
                     str_pipe_type = cmb_5_pipekind.Text;
                     // This layout fills three foot lengths. All inch lengths and the
@@ -708,9 +705,9 @@ namespace Service_Order_DRATAVIO
                     bool_split = Convert.ToBoolean(chk_split.Checked.ToString());
                     bool_relocate = Convert.ToBoolean(chk_relocate.Checked.ToString());
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -726,7 +723,7 @@ namespace Service_Order_DRATAVIO
                     str_street_suffix_cd = cmb_6_add4.Text;
                     str_date_installed = txt_6_dated.Text;
                     str_city = cmb_6_city.Text;
-                    str_pipe_size = Strings.Replace(cmb_6_pipesize.Text, "'", "''", 1);
+                    str_pipe_size = cmb_6_pipesize.Text;
                     if (str_pipe_size == null) str_pipe_size = "";
                     str_pipe_type = cmb_6_pipekind.Text;
                     // Form-80I sets the main-to-curb-valve and curb-valve-to-property-line
@@ -735,9 +732,9 @@ namespace Service_Order_DRATAVIO
                     int_length_main_to_curb_valve_in = Conversions.ToInteger(Strings.Replace(txt_6_ser_in.Text, "'", "''", 1));
                     int_length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_6_depser_ft.Text, "'", "''", 1));
                     int_length_curb_valve_to_property_line_in = Conversions.ToInteger(Strings.Replace(txt_6_depser_in.Text, "'", "''", 1));
-                    str_size_of_main = Strings.Replace(cmb_6_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_6_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_6_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_6_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_depth_of_main = txt_6_deptmain.Text;
                     str_tested_with = cmb_6_testedwith.Text;
@@ -754,9 +751,9 @@ namespace Service_Order_DRATAVIO
                     bool_relocate = Convert.ToBoolean(chk_relocate.Checked.ToString());
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
                     int_lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_6_lenmtrtomain.Text, "'", "''", 1));
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
@@ -774,9 +771,9 @@ namespace Service_Order_DRATAVIO
                     str_street_suffix_cd = cmb_8_add4.Text;
                     str_date_installed = txt_8_dated.Text;
                     str_city = cmb_8_city.Text;
-                    str_size_of_main = Strings.Replace(cmb_8_mainsize.Text, "'", "''", 1);
+                    str_size_of_main = cmb_8_mainsize.Text;
                     if (str_size_of_main == null) str_size_of_main = "";
-                    str_type_of_main = Strings.Replace(cmb_8_maintype.Text, "'", "''", 1);
+                    str_type_of_main = cmb_8_maintype.Text;
                     if (str_type_of_main == null) str_type_of_main = "";
                     str_remark = txt_8_remark.Text;
                     if (str_remark == null) str_remark = "";
@@ -789,11 +786,11 @@ namespace Service_Order_DRATAVIO
                     bool_relocate = Convert.ToBoolean(chk_relocate.Checked.ToString());
                     bool_replace = Convert.ToBoolean(chk_replace.Checked.ToString());
                     str_date_abandon = txt_8_dateabandon.Text;
-                    str_type_coating = Strings.Replace(cmb_8_coating.Text, "'", "''", 1);
+                    str_type_coating = cmb_8_coating.Text;
                     if (str_type_coating == null) str_type_coating = "";
-                    str_STREET_LOCATION_1_CD = Strings.Replace(cmb_loccd_1.Text, "'", "''", 1);
+                    str_STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (str_STREET_LOCATION_1_CD == null) str_STREET_LOCATION_1_CD = "";
-                    str_STREET_LOCATION_2_CD = Strings.Replace(txt_loccd_2.Text, "'", "''", 1);
+                    str_STREET_LOCATION_2_CD = txt_loccd_2.Text;
                     if (str_STREET_LOCATION_2_CD == null) str_STREET_LOCATION_2_CD = "";
                 }
 
