@@ -128,6 +128,7 @@ namespace Service_Order_DRATAVIO {
                     cmn.ExecuteNonQuery();
                 }
 
+                try {
                 Query = "Update_Data";
                 file_name = "";
                 file_type = "";
@@ -1327,6 +1328,10 @@ namespace Service_Order_DRATAVIO {
                     getfiledetail(Conversions.ToInteger(getnext_fileid(Conversions.ToInteger(txt_fileid.Text.Trim()))));
                 else {
                     MessageBox.Show("No More image files available.", "Next Image", MessageBoxButtons.OK, MessageBoxIcon.Information);
+                }
+                } catch (Exception ex) {
+                    // A box that does not convert or a failed save: the card stays on screen.
+                    MessageBox.Show(ex.Message, "Data Entry", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 }
             }
 

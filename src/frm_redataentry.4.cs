@@ -111,8 +111,10 @@ namespace Service_Order_DRATAVIO
                 // This is the stored procedure name. It is passed as the command text with
                 // CommandType.StoredProcedure, so the parameters below are bound by name.
                 string strsql = "Update_ReData";
-                // The file id is parsed outside any try block. A blank or non-numeric id throws
-                // here and the update is not attempted.
+                // A blank or non-numeric id throws here, and the catch block below shows the
+                // error without attempting the update.
+                try
+                {
                 int_file_id = Conversions.ToInteger(txt_fileid.Text.Trim());
 
                 // The layout comparisons are ordinal, so they are case-sensitive and exact:
@@ -140,10 +142,9 @@ namespace Service_Order_DRATAVIO
                     str_pressure = cmb_y_pressure.Text;
                     str_size_of_tap = cmb_y_tapzize.Text;
                     if (str_size_of_tap == null) str_size_of_tap = "";
-                    // Conversions.ToInteger throws on blank or non-numeric text. These reads run
-                    // before the try block below, so a blank length box ends the handler here
-                    // without saving. The quote replacement runs first, so any apostrophe in the
-                    // box also causes a throw.
+                    // Conversions.ToInteger throws on blank or non-numeric text, and the catch
+                    // block below then shows the error without saving. The quote replacement runs
+                    // first, so any apostrophe in the box also causes a throw.
                     int_length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txt_y_ser_ft.Text, "'", "''", 1));
                     int_length_main_to_curb_valve_in = Conversions.ToInteger(Strings.Replace(txt_y_ser_in.Text, "'", "''", 1));
                     int_length_curb_valve_to_property_line_ft = Conversions.ToInteger(Strings.Replace(txt_y_depser_ft.Text, "'", "''", 1));
@@ -797,8 +798,6 @@ namespace Service_Order_DRATAVIO
                 // Every layout sends the same full parameter list. Fields a layout does not set
                 // keep their defaults ("" for text, 0 for lengths, false for flags), so
                 // Update_ReData receives those defaults for them.
-                try
-                {
                     SqlCommand sqlCommand = new SqlCommand(strsql, conn);
                     sqlCommand.CommandType = CommandType.StoredProcedure;
 
@@ -893,9 +892,9 @@ namespace Service_Order_DRATAVIO
                 }
                 catch (Exception ex2)
                 {
-                    // An error from the procedure call or the status update lands here. The form
-                    // keeps its entered values, so the user can correct them and press UPDATE
-                    // again.
+                    // An error from a box that does not convert, the procedure call or the status
+                    // update lands here. The form keeps its entered values, so the user can
+                    // correct them and press UPDATE again.
                     ex = ex2;
                     Interaction.MsgBox(ex.Message, MsgBoxStyle.OkOnly);
                 }
