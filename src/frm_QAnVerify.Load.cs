@@ -352,6 +352,8 @@ namespace Service_Order_DRATAVIO
             // With CloseConnection, closing the reader also closes conn, so the next call finds it
             // Closed and reopens it.
             rdr = cmd.ExecuteReader(System.Data.CommandBehavior.CloseConnection);
+            try
+            {
             // Only the first row is used; if no row comes back, the screen is set up for a new
             // entry in the else branch.
             if (rdr.Read())
@@ -1306,8 +1308,12 @@ namespace Service_Order_DRATAVIO
                 btn_submit.Text = "SUBMIT";
                 resetfiledata();
             }
-            // Closing the reader also closes conn because of CloseConnection.
-            rdr.Close();
+            }
+            finally
+            {
+                // Closing the reader also closes conn because of CloseConnection.
+                rdr.Close();
+            }
         }
     }
 }

@@ -25,6 +25,8 @@ namespace Service_Order_DRATAVIO
 				cmd.CommandType = System.Data.CommandType.StoredProcedure;
 				cmd.Parameters.AddWithValue("@fileid", prevFileId);
 				dr = cmd.ExecuteReader(System.Data.CommandBehavior.CloseConnection);
+				try
+				{
 				if (dr.Read())
 				{
 					cmb_formtype.Text = dr[2].ToString();
@@ -631,7 +633,11 @@ namespace Service_Order_DRATAVIO
 						txt_loccd_2.Text = dr[74].ToString();
 					}
 				}
-				dr.Close();
+				}
+				finally
+				{
+					dr.Close();
+				}
 			}
 		}
 	}
