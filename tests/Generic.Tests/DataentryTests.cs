@@ -113,6 +113,46 @@ public class DataentryTests : IDisposable
     }
 
     [Fact]
+    public void Apostrophes_AreStoredAsTypedAndFindTheirListItemAgain()
+    {
+        Db.Exec("INSERT INTO lookup_values (list_name, t_values) VALUES ('PIPE SIZE', @p0)", "T7 3/4'");
+        var f = Screens.Open<frm_dataentry>("Data Entry");
+        f.cmb_formtype.Text = "Yellow";
+        f.txt_y_add1.Text = "701";
+        f.cmb_y_pipesize.SelectedValue = "T7 3/4'";
+        f.txt_y_remark.Text = "O'Neil's yard";
+        using (new Dialogs { Answer = "OK" })
+            f.btn_submit.PerformClick();
+        Assert.Equal(new object[] { "T7 3/4'", "O'Neil's yard" }, Db.Rows("SELECT PIPE_SIZE, remark FROM service_data WHERE file_id = 701").Rows[0].ItemArray);
+        Screens.CloseAll();
+        Db.Exec("UPDATE files SET processed = 1 WHERE file_id IN (702, 703)");
+        f = Screens.Open<frm_dataentry>("Data Entry");
+        Assert.Equal("T7 3/4'", f.cmb_y_pipesize.SelectedValue);
+        using (new Dialogs { Answer = "OK" })
+            f.btn_submit.PerformClick();
+        Assert.Equal(new object[] { "T7 3/4'", "O'Neil's yard" }, Db.Rows("SELECT PIPE_SIZE, remark FROM service_data WHERE file_id = 701").Rows[0].ItemArray);
+    }
+
+    [Fact]
+    public void Update_WithALengthThatIsNoNumberShowsWhyAndKeepsTheCard()
+    {
+        KeyYellow(701, "15");
+        Db.Exec("UPDATE files SET processed = 1 WHERE file_id IN (702, 703)");
+        var f = Screens.Open<frm_dataentry>("Data Entry");
+        f.txt_y_add1.Text = "17";
+        f.txt_y_ser_ft.Text = "7a";
+        using (var d = new Dialogs { Answer = "OK" })
+        {
+            f.btn_submit.PerformClick();
+            Assert.Contains("7a", d.Last);
+            Assert.Equal("15", Db.Scalar("SELECT add_streetno FROM service_data WHERE file_id = 701"));
+            f.txt_y_ser_ft.Text = "8";
+            f.btn_submit.PerformClick();
+        }
+        Assert.Equal("17", Db.Scalar("SELECT add_streetno FROM service_data WHERE file_id = 701"));
+    }
+
+    [Fact]
     public void Update_RefusedOnceCardIsSubmittedToClient()
     {
         KeyYellow(701, "15");

@@ -296,6 +296,24 @@ public class QAnVerifyTests : IDisposable
     }
 
     [Fact]
+    public void Update_of_a_FORM_200BLK_card_refuses_a_length_that_is_no_number_and_stores_the_remark_as_typed()
+    {
+        Db.Exec("UPDATE service_data SET file_type = 'FORM-200BLK' WHERE file_id = 5901");
+        var f = Open();
+        f.txt_Remarks.Text = "QA's note";
+        f.txt_pipesize_length.Text = "2a";
+        using (var d = new Dialogs { Answer = "OK" })
+        {
+            f.btn_submit.PerformClick();
+            Assert.Contains("2a", d.Last);
+            Assert.Equal("5901", f.txt_fileid.Text);
+            f.txt_pipesize_length.Text = "2";
+            f.btn_submit.PerformClick();
+        }
+        Assert.Equal("QA's note", Db.Scalar("SELECT remark FROM service_data WHERE file_id = 5901"));
+    }
+
+    [Fact]
     public void Update_of_an_Orange_card_keeps_its_second_prefix()
     {
         Db.Exec("UPDATE service_data SET file_type = 'Orange', add_prefix_2 = 'N' WHERE file_id = 5901");
