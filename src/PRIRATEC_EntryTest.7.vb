@@ -45,11 +45,12 @@ Partial Public Class PRIRATEC_EntryTest
             cmd.Parameters.AddWithValue("@fileid", txt_fileid.Text.Trim)
             cmd.ExecuteNonQuery()
             ' The remark box is cleared only when ExecuteNonQuery returns. If the call throws,
-            ' control jumps to the empty Catch, this line is skipped and the remark stays in the
-            ' box, yet the form still moves on to the next image below.
+            ' the Catch shows why, and the card and its remark stay on screen.
             txt_passcomment.Text = ""
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Data Check")
+            conn.Close()
+            Exit Sub
         End Try
 
 
@@ -64,8 +65,7 @@ Partial Public Class PRIRATEC_EntryTest
             btn_submit.Text = "UPDATE"
         End If
 
-        ' The Catch above returns control to this point, so the connection is closed here whether
-        ' or not the pass succeeded.
+        ' After a pass the connection is closed here; a failed pass closed it in the Catch.
         If conn.State = ConnectionState.Open Then
             conn.Close()
         End If
