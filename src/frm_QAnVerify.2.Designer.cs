@@ -51,13 +51,13 @@ namespace Service_Order_DRATAVIO
                 }
                 if (Operators.CompareString(cmdText, "SO_FrmQagettownname", false) == 0)
                 {
-                    string housenumber, addrpre_1, addrpre_2, streetname, suffixcode, addrsuffix_2, division;
+                    string housenumber, addrpre_1, addrpre_2, streetname, addrsuffix, streetsuffix, division;
                     housenumber = "";
                     addrpre_1 = "";
                     addrpre_2 = "";
                     streetname = "";
-                    suffixcode = "";
-                    addrsuffix_2 = "";
+                    addrsuffix = "";
+                    streetsuffix = "";
                     division = "";
                     if (Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-100BLK", false) == 0)
                     {
@@ -65,8 +65,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_100b_add2.Text;
                         addrpre_2 = cmb_100b_add2_1.Text;
                         streetname = cmb_100b_add3.Text;
-                        suffixcode = cmb_100b_add4_1.Text;
-                        addrsuffix_2 = cmb_100b_add4.Text;
+                        addrsuffix = cmb_100b_add4_1.Text;
+                        streetsuffix = cmb_100b_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-100BLK-MISC", false) == 0)
@@ -75,8 +75,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_100b_m_add2.Text;
                         addrpre_2 = cmb_100b_m_add2_1.Text;
                         streetname = cmb_100b_m_add3.Text;
-                        suffixcode = cmb_100b_m_add4_1.Text;
-                        addrsuffix_2 = cmb_100b_m_add4.Text;
+                        addrsuffix = cmb_100b_m_add4_1.Text;
+                        streetsuffix = cmb_100b_m_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-200BLK", false) == 0)
@@ -85,8 +85,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmbPrefix11.Text;
                         addrpre_2 = cmbPrefix22.Text;
                         streetname = cmbStreetname1.Text;
-                        suffixcode = cmbsuffix12.Text;
-                        addrsuffix_2 = cmbsuffix22.Text;
+                        addrsuffix = cmbsuffix12.Text;
+                        streetsuffix = cmbsuffix22.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-200BLK-MISC", false) == 0)
@@ -95,8 +95,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmbPrefix1_m.Text;
                         addrpre_2 = cmbPrefix2_m.Text;
                         streetname = cmbStreetname_m.Text;
-                        suffixcode = cmbsuffix1_m.Text;
-                        addrsuffix_2 = cmbsuffix2_m.Text;
+                        addrsuffix = cmbsuffix1_m.Text;
+                        streetsuffix = cmbsuffix2_m.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-200BLK-PAGE1", false) == 0)
@@ -105,8 +105,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmbPrefix1.Text;
                         addrpre_2 = cmbPrefix2.Text;
                         streetname = cmbStreetname.Text;
-                        suffixcode = cmbsuffix1.Text;
-                        addrsuffix_2 = cmbsuffix2.Text;
+                        addrsuffix = cmbsuffix1.Text;
+                        streetsuffix = cmbsuffix2.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "Yellow", false) == 0)
@@ -115,8 +115,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_y_add2.Text;
                         addrpre_2 = cmb_y_add2_1.Text;
                         streetname = cmb_y_add3.Text;
-                        suffixcode = cmb_y_add4_1.Text;
-                        addrsuffix_2 = cmb_y_add4.Text;
+                        addrsuffix = cmb_y_add4_1.Text;
+                        streetsuffix = cmb_y_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "ORIGINAL", false) == 0)
@@ -125,8 +125,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_q_add2.Text;
                         addrpre_2 = cmb_q_add2_1.Text;
                         streetname = cmb_q_add3.Text;
-                        suffixcode = cmb_q_add4_1.Text;
-                        addrsuffix_2 = cmb_q_add4.Text;
+                        addrsuffix = cmb_q_add4_1.Text;
+                        streetsuffix = cmb_q_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "MISC", false) == 0)
@@ -135,8 +135,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_l_add2.Text;
                         addrpre_2 = cmb_l_add2_1.Text;
                         streetname = cmb_l_add3.Text;
-                        suffixcode = cmb_l_add4_1.Text;
-                        addrsuffix_2 = cmb_l_add4.Text;
+                        addrsuffix = cmb_l_add4_1.Text;
+                        streetsuffix = cmb_l_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "ORIGINAL-R", false) == 0)
@@ -145,8 +145,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_r_add2.Text;
                         addrpre_2 = cmb_r_add2_1.Text;
                         streetname = cmb_r_add3.Text;
-                        suffixcode = cmb_r_add4_1.Text;
-                        addrsuffix_2 = cmb_r_add4.Text;
+                        addrsuffix = cmb_r_add4_1.Text;
+                        streetsuffix = cmb_r_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "ABANDON-II", false) == 0)
@@ -155,8 +155,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_a_add2.Text;
                         addrpre_2 = cmb_a_add2_1.Text;
                         streetname = cmb_a_add3.Text;
-                        suffixcode = cmb_a_add4_1.Text;
-                        addrsuffix_2 = cmb_a_add4.Text;
+                        addrsuffix = cmb_a_add4_1.Text;
+                        streetsuffix = cmb_a_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "Form-X", false) == 0)
@@ -165,8 +165,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_x_add2.Text;
                         addrpre_2 = cmb_x_add2_1.Text;
                         streetname = cmb_x_add3.Text;
-                        suffixcode = cmb_x_add4_1.Text;
-                        addrsuffix_2 = cmb_x_add4.Text;
+                        addrsuffix = cmb_x_add4_1.Text;
+                        streetsuffix = cmb_x_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-IX", false) == 0)
@@ -175,8 +175,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_9_add2.Text;
                         addrpre_2 = cmb_9_add2_1.Text;
                         streetname = cmb_9_add3.Text;
-                        suffixcode = cmb_9_add4_1.Text;
-                        addrsuffix_2 = cmb_9_add4.Text;
+                        addrsuffix = cmb_9_add4_1.Text;
+                        streetsuffix = cmb_9_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "Form-954", false) == 0)
@@ -185,8 +185,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_7_add2.Text;
                         addrpre_2 = cmb_7_add2_1.Text;
                         streetname = cmb_7_add3.Text;
-                        suffixcode = cmb_7_add4_1.Text;
-                        addrsuffix_2 = cmb_7_add4.Text;
+                        addrsuffix = cmb_7_add4_1.Text;
+                        streetsuffix = cmb_7_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "ABANDON-I", false) == 0)
@@ -195,8 +195,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_8_add2.Text;
                         addrpre_2 = cmb_8_add2_1.Text;
                         streetname = cmb_8_add3.Text;
-                        suffixcode = cmb_8_add4_1.Text;
-                        addrsuffix_2 = cmb_8_add4.Text;
+                        addrsuffix = cmb_8_add4_1.Text;
+                        streetsuffix = cmb_8_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "Form-80I", false) == 0)
@@ -205,8 +205,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_6_add2.Text;
                         addrpre_2 = cmb_6_add2_1.Text;
                         streetname = cmb_6_add3.Text;
-                        suffixcode = cmb_6_add4_1.Text;
-                        addrsuffix_2 = cmb_6_add4.Text;
+                        addrsuffix = cmb_6_add4_1.Text;
+                        streetsuffix = cmb_6_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "OD-9-6-38", false) == 0)
@@ -215,8 +215,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_5_add2.Text;
                         addrpre_2 = cmb_5_add2_1.Text;
                         streetname = cmb_5_add3.Text;
-                        suffixcode = cmb_5_add4_1.Text;
-                        addrsuffix_2 = cmb_5_add4.Text;
+                        addrsuffix = cmb_5_add4_1.Text;
+                        streetsuffix = cmb_5_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "Form235-B-702", false) == 0)
@@ -225,8 +225,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_4_add2.Text;
                         addrpre_2 = cmb_4_add2_1.Text;
                         streetname = cmb_4_add3.Text;
-                        suffixcode = cmb_4_add4_1.Text;
-                        addrsuffix_2 = cmb_4_add4.Text;
+                        addrsuffix = cmb_4_add4_1.Text;
+                        streetsuffix = cmb_4_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "White", false) == 0)
@@ -235,8 +235,8 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_w_add2.Text;
                         addrpre_2 = cmb_w_add2_1.Text;
                         streetname = cmb_w_add3.Text;
-                        suffixcode = cmb_w_add4_1.Text;
-                        addrsuffix_2 = cmb_w_add4.Text;
+                        addrsuffix = cmb_w_add4_1.Text;
+                        streetsuffix = cmb_w_add4.Text;
                         division = txt_div.Text;
                     }
                     else if (Operators.CompareString(cmb_formtype.Text.Trim(), "Orange", false) == 0)
@@ -245,15 +245,15 @@ namespace Service_Order_DRATAVIO
                         addrpre_1 = cmb_3_add2.Text;
                         addrpre_2 = cmb_3_add2_1.Text;
                         streetname = cmb_3_add3.Text;
-                        suffixcode = cmb_3_add4_1.Text;
-                        addrsuffix_2 = cmb_3_add4.Text;
+                        addrsuffix = cmb_3_add4_1.Text;
+                        streetsuffix = cmb_3_add4.Text;
                         division = txt_div.Text;
                     }
                     cmd.Parameters.AddWithValue("@HOUSE_NO", housenumber);
                     cmd.Parameters.AddWithValue("@ADDR_PREFIX_1", addrpre_1);
                     cmd.Parameters.AddWithValue("@ADDR_PREFIX_2", addrpre_2);
                     cmd.Parameters.AddWithValue("@STREET_NM", streetname);
-                    cmd.Parameters.AddWithValue("@STREET_SUFFIX_CD", addrsuffix_2);
+                    cmd.Parameters.AddWithValue("@STREET_SUFFIX_CD", streetsuffix);
                     cmd.Parameters.AddWithValue("@divison", division);
                 }
                 if (conn1.State == ConnectionState.Closed)

@@ -104,216 +104,216 @@ namespace Service_Order_DRATAVIO
                 {
                     // These start empty so that a card type matching no branch still sends every
                     // parameter, each as an empty string.
-                    string value = "";
-                    string value2 = "";
-                    string value3 = "";
-                    string value4 = "";
-                    string value5 = "";
-                    string value6 = "";
-                    string value7 = "";
+                    string housenumber = "";
+                    string addrpre_1 = "";
+                    string addrpre_2 = "";
+                    string streetname = "";
+                    string addrsuffix = "";
+                    string streetsuffix = "";
+                    string division = "";
                     // The form type text is trimmed and then compared case-sensitively. "Yellow"
                     // and "yellow" are therefore different, and the strings must match the list
                     // items exactly.
                     if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-100BLK", false) == 0)
                     {
-                        value = this.txt_100b_add1.Text;
-                        value2 = this.cmb_100b_add2.Text;
-                        value3 = this.cmb_100b_add2_1.Text;
-                        value4 = this.cmb_100b_add3.Text;
-                        value5 = this.cmb_100b_add4_1.Text;
-                        value6 = this.cmb_100b_add4.Text;
+                        housenumber = this.txt_100b_add1.Text;
+                        addrpre_1 = this.cmb_100b_add2.Text;
+                        addrpre_2 = this.cmb_100b_add2_1.Text;
+                        streetname = this.cmb_100b_add3.Text;
+                        addrsuffix = this.cmb_100b_add4_1.Text;
+                        streetsuffix = this.cmb_100b_add4.Text;
                         // The division always comes from the shared txt_div box, whatever the card
                         // type.
-                        value7 = this.txt_div.Text;
+                        division = this.txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-100BLK-MISC", false) == 0)
                     {
-                        value = txt_100b_m_add1.Text;
-                        value2 = cmb_100b_m_add2.Text;
-                        value3 = cmb_100b_m_add2_1.Text;
-                        value4 = cmb_100b_m_add3.Text;
-                        value5 = cmb_100b_m_add4_1.Text;
-                        value6 = cmb_100b_m_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_100b_m_add1.Text;
+                        addrpre_1 = cmb_100b_m_add2.Text;
+                        addrpre_2 = cmb_100b_m_add2_1.Text;
+                        streetname = cmb_100b_m_add3.Text;
+                        addrsuffix = cmb_100b_m_add4_1.Text;
+                        streetsuffix = cmb_100b_m_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-200BLK", false) == 0)
                     {
-                        value = txthouseNo1.Text;
-                        value2 = cmbPrefix11.Text;
-                        value3 = cmbPrefix22.Text;
-                        value4 = cmbStreetname1.Text;
-                        value5 = cmbsuffix12.Text;
-                        value6 = cmbsuffix22.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txthouseNo1.Text;
+                        addrpre_1 = cmbPrefix11.Text;
+                        addrpre_2 = cmbPrefix22.Text;
+                        streetname = cmbStreetname1.Text;
+                        addrsuffix = cmbsuffix12.Text;
+                        streetsuffix = cmbsuffix22.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-200BLK-MISC", false) == 0)
                     {
-                        value = txthouseNo_m.Text;
-                        value2 = cmbPrefix1_m.Text;
-                        value3 = cmbPrefix2_m.Text;
-                        value4 = cmbStreetname_m.Text;
-                        value5 = cmbsuffix1_m.Text;
-                        value6 = cmbsuffix2_m.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txthouseNo_m.Text;
+                        addrpre_1 = cmbPrefix1_m.Text;
+                        addrpre_2 = cmbPrefix2_m.Text;
+                        streetname = cmbStreetname_m.Text;
+                        addrsuffix = cmbsuffix1_m.Text;
+                        streetsuffix = cmbsuffix2_m.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-200BLK-PAGE1", false) == 0)
                     {
-                        value = txthouseNo.Text;
-                        value2 = cmbPrefix1.Text;
-                        value3 = cmbPrefix2.Text;
-                        value4 = cmbStreetname.Text;
-                        value5 = cmbsuffix1.Text;
-                        value6 = cmbsuffix2.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txthouseNo.Text;
+                        addrpre_1 = cmbPrefix1.Text;
+                        addrpre_2 = cmbPrefix2.Text;
+                        streetname = cmbStreetname.Text;
+                        addrsuffix = cmbsuffix1.Text;
+                        streetsuffix = cmbsuffix2.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "Yellow", false) == 0)
                     {
-                        value = txt_y_add1.Text;
-                        value2 = cmb_y_add2.Text;
-                        value3 = cmb_y_add2_1.Text;
-                        value4 = cmb_y_add3.Text;
-                        value5 = cmb_y_add4_1.Text;
-                        value6 = cmb_y_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_y_add1.Text;
+                        addrpre_1 = cmb_y_add2.Text;
+                        addrpre_2 = cmb_y_add2_1.Text;
+                        streetname = cmb_y_add3.Text;
+                        addrsuffix = cmb_y_add4_1.Text;
+                        streetsuffix = cmb_y_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "ORIGINAL", false) == 0)
                     {
-                        value = txt_q_add1.Text;
-                        value2 = cmb_q_add2.Text;
-                        value3 = cmb_q_add2_1.Text;
-                        value4 = cmb_q_add3.Text;
-                        value5 = cmb_q_add4_1.Text;
-                        value6 = cmb_q_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_q_add1.Text;
+                        addrpre_1 = cmb_q_add2.Text;
+                        addrpre_2 = cmb_q_add2_1.Text;
+                        streetname = cmb_q_add3.Text;
+                        addrsuffix = cmb_q_add4_1.Text;
+                        streetsuffix = cmb_q_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "MISC", false) == 0)
                     {
-                        value = txt_l_add1.Text;
-                        value2 = cmb_l_add2.Text;
-                        value3 = cmb_l_add2_1.Text;
-                        value4 = cmb_l_add3.Text;
-                        value5 = cmb_l_add4_1.Text;
-                        value6 = cmb_l_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_l_add1.Text;
+                        addrpre_1 = cmb_l_add2.Text;
+                        addrpre_2 = cmb_l_add2_1.Text;
+                        streetname = cmb_l_add3.Text;
+                        addrsuffix = cmb_l_add4_1.Text;
+                        streetsuffix = cmb_l_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "ORIGINAL-R", false) == 0)
                     {
-                        value = txt_r_add1.Text;
-                        value2 = cmb_r_add2.Text;
-                        value3 = cmb_r_add2_1.Text;
-                        value4 = cmb_r_add3.Text;
-                        value5 = cmb_r_add4_1.Text;
-                        value6 = cmb_r_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_r_add1.Text;
+                        addrpre_1 = cmb_r_add2.Text;
+                        addrpre_2 = cmb_r_add2_1.Text;
+                        streetname = cmb_r_add3.Text;
+                        addrsuffix = cmb_r_add4_1.Text;
+                        streetsuffix = cmb_r_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "ABANDON-II", false) == 0)
                     {
-                        value = txt_a_add1.Text;
-                        value2 = cmb_a_add2.Text;
-                        value3 = cmb_a_add2_1.Text;
-                        value4 = cmb_a_add3.Text;
-                        value5 = cmb_a_add4_1.Text;
-                        value6 = cmb_a_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_a_add1.Text;
+                        addrpre_1 = cmb_a_add2.Text;
+                        addrpre_2 = cmb_a_add2_1.Text;
+                        streetname = cmb_a_add3.Text;
+                        addrsuffix = cmb_a_add4_1.Text;
+                        streetsuffix = cmb_a_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "Form-X", false) == 0)
                     {
-                        value = txt_x_add1.Text;
-                        value2 = cmb_x_add2.Text;
-                        value3 = cmb_x_add2_1.Text;
-                        value4 = cmb_x_add3.Text;
-                        value5 = cmb_x_add4_1.Text;
-                        value6 = cmb_x_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_x_add1.Text;
+                        addrpre_1 = cmb_x_add2.Text;
+                        addrpre_2 = cmb_x_add2_1.Text;
+                        streetname = cmb_x_add3.Text;
+                        addrsuffix = cmb_x_add4_1.Text;
+                        streetsuffix = cmb_x_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "FORM-IX", false) == 0)
                     {
-                        value = txt_9_add1.Text;
-                        value2 = cmb_9_add2.Text;
-                        value3 = cmb_9_add2_1.Text;
-                        value4 = cmb_9_add3.Text;
-                        value5 = cmb_9_add4_1.Text;
-                        value6 = cmb_9_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_9_add1.Text;
+                        addrpre_1 = cmb_9_add2.Text;
+                        addrpre_2 = cmb_9_add2_1.Text;
+                        streetname = cmb_9_add3.Text;
+                        addrsuffix = cmb_9_add4_1.Text;
+                        streetsuffix = cmb_9_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "Form-954", false) == 0)
                     {
-                        value = txt_7_add1.Text;
-                        value2 = cmb_7_add2.Text;
-                        value3 = cmb_7_add2_1.Text;
-                        value4 = cmb_7_add3.Text;
-                        value5 = cmb_7_add4_1.Text;
-                        value6 = cmb_7_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_7_add1.Text;
+                        addrpre_1 = cmb_7_add2.Text;
+                        addrpre_2 = cmb_7_add2_1.Text;
+                        streetname = cmb_7_add3.Text;
+                        addrsuffix = cmb_7_add4_1.Text;
+                        streetsuffix = cmb_7_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "ABANDON-I", false) == 0)
                     {
-                        value = txt_8_add1.Text;
-                        value2 = cmb_8_add2.Text;
-                        value3 = cmb_8_add2_1.Text;
-                        value4 = cmb_8_add3.Text;
-                        value5 = cmb_8_add4_1.Text;
-                        value6 = cmb_8_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_8_add1.Text;
+                        addrpre_1 = cmb_8_add2.Text;
+                        addrpre_2 = cmb_8_add2_1.Text;
+                        streetname = cmb_8_add3.Text;
+                        addrsuffix = cmb_8_add4_1.Text;
+                        streetsuffix = cmb_8_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "Form-80I", false) == 0)
                     {
-                        value = txt_6_add1.Text;
-                        value2 = cmb_6_add2.Text;
-                        value3 = cmb_6_add2_1.Text;
-                        value4 = cmb_6_add3.Text;
-                        value5 = cmb_6_add4_1.Text;
-                        value6 = cmb_6_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_6_add1.Text;
+                        addrpre_1 = cmb_6_add2.Text;
+                        addrpre_2 = cmb_6_add2_1.Text;
+                        streetname = cmb_6_add3.Text;
+                        addrsuffix = cmb_6_add4_1.Text;
+                        streetsuffix = cmb_6_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "OD-9-6-38", false) == 0)
                     {
-                        value = txt_5_add1.Text;
-                        value2 = cmb_5_add2.Text;
-                        value3 = cmb_5_add2_1.Text;
-                        value4 = cmb_5_add3.Text;
-                        value5 = cmb_5_add4_1.Text;
-                        value6 = cmb_5_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_5_add1.Text;
+                        addrpre_1 = cmb_5_add2.Text;
+                        addrpre_2 = cmb_5_add2_1.Text;
+                        streetname = cmb_5_add3.Text;
+                        addrsuffix = cmb_5_add4_1.Text;
+                        streetsuffix = cmb_5_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "Form235-B-702", false) == 0)
                     {
-                        value = txt_4_add1.Text;
-                        value2 = cmb_4_add2.Text;
-                        value3 = cmb_4_add2_1.Text;
-                        value4 = cmb_4_add3.Text;
-                        value5 = cmb_4_add4_1.Text;
-                        value6 = cmb_4_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_4_add1.Text;
+                        addrpre_1 = cmb_4_add2.Text;
+                        addrpre_2 = cmb_4_add2_1.Text;
+                        streetname = cmb_4_add3.Text;
+                        addrsuffix = cmb_4_add4_1.Text;
+                        streetsuffix = cmb_4_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "White", false) == 0)
                     {
-                        value = txt_w_add1.Text;
-                        value2 = cmb_w_add2.Text;
-                        value3 = cmb_w_add2_1.Text;
-                        value4 = cmb_w_add3.Text;
-                        value5 = cmb_w_add4_1.Text;
-                        value6 = cmb_w_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_w_add1.Text;
+                        addrpre_1 = cmb_w_add2.Text;
+                        addrpre_2 = cmb_w_add2_1.Text;
+                        streetname = cmb_w_add3.Text;
+                        addrsuffix = cmb_w_add4_1.Text;
+                        streetsuffix = cmb_w_add4.Text;
+                        division = txt_div.Text;
                     }
                     else if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(cmb_formtype.Text.Trim(), "Orange", false) == 0)
                     {
-                        value = txt_3_add1.Text;
-                        value2 = cmb_3_add2.Text;
-                        value3 = cmb_3_add2_1.Text;
-                        value4 = cmb_3_add3.Text;
-                        value5 = cmb_3_add4_1.Text;
-                        value6 = cmb_3_add4.Text;
-                        value7 = txt_div.Text;
+                        housenumber = txt_3_add1.Text;
+                        addrpre_1 = cmb_3_add2.Text;
+                        addrpre_2 = cmb_3_add2_1.Text;
+                        streetname = cmb_3_add3.Text;
+                        addrsuffix = cmb_3_add4_1.Text;
+                        streetsuffix = cmb_3_add4.Text;
+                        division = txt_div.Text;
                     }
                     // Parameters are bound by name, so the order of these calls does not matter to
                     // the procedure. The names must still match its declared parameters exactly.
-                    this.cmd.Parameters.AddWithValue("@HOUSE_NO", value);
-                    this.cmd.Parameters.AddWithValue("@ADDR_PREFIX_1", value2);
-                    this.cmd.Parameters.AddWithValue("@ADDR_PREFIX_2", value3);
-                    this.cmd.Parameters.AddWithValue("@STREET_NM", value4);
-                    this.cmd.Parameters.AddWithValue("@STREET_SUFFIX_CD", value6);
-                    this.cmd.Parameters.AddWithValue("@divison", value7);
+                    this.cmd.Parameters.AddWithValue("@HOUSE_NO", housenumber);
+                    this.cmd.Parameters.AddWithValue("@ADDR_PREFIX_1", addrpre_1);
+                    this.cmd.Parameters.AddWithValue("@ADDR_PREFIX_2", addrpre_2);
+                    this.cmd.Parameters.AddWithValue("@STREET_NM", streetname);
+                    this.cmd.Parameters.AddWithValue("@STREET_SUFFIX_CD", streetsuffix);
+                    this.cmd.Parameters.AddWithValue("@divison", division);
                 }
                 // Opened only when closed, so a connection already open is reused. The finally
                 // block below closes it on every path, so after this method returns the connection
