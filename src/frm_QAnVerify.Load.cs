@@ -380,14 +380,14 @@ namespace Service_Order_DRATAVIO
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[10].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txt_100b_dated.Text = "";
                     else
                     {
-                        txt_100b_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                        txt_100b_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     }
                     // Column 50 holds the abandon or retired date and uses the same 01/01/1900
                     // blank rule as column 10.
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[50].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txt_100b_dateabandon.Text = "";
                     else
                     {
-                        txt_100b_dateabandon.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy").ToString();
+                        txt_100b_dateabandon.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy");
                     }
                     cmb_100b_city.Text = rdr[11].ToString();
 
@@ -456,12 +456,12 @@ namespace Service_Order_DRATAVIO
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[10].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txt_100b_m_dated.Text = "";
                     else
                     {
-                        txt_100b_m_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                        txt_100b_m_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     }
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[50].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txt_100b_m_dateabandon.Text = "";
                     else
                     {
-                        txt_100b_m_dateabandon.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy").ToString();
+                        txt_100b_m_dateabandon.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy");
                     }
                     cmb_100b_m_city.Text = rdr[11].ToString();
 
@@ -518,12 +518,12 @@ namespace Service_Order_DRATAVIO
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[10].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txtDate1.Text = "";
                     else
                     {
-                        txtDate1.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                        txtDate1.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     }
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[50].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txt_Retired_date.Text = "";
                     else
                     {
-                        txt_Retired_date.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy").ToString();
+                        txt_Retired_date.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy");
                     }
                     cmb_200b_city.Text = rdr[11].ToString();
 
@@ -589,12 +589,12 @@ namespace Service_Order_DRATAVIO
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[10].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txtDate_m.Text = "";
                     else
                     {
-                        txtDate_m.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                        txtDate_m.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     }
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[50].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txt_Retired_date_m.Text = "";
                     else
                     {
-                        txt_Retired_date_m.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy").ToString();
+                        txt_Retired_date_m.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy");
                     }
                     cmb_200b_city_m.Text = rdr[11].ToString();
                     cmb_pipe_size_m.SelectedValue = rdr[14].ToString();
@@ -652,12 +652,12 @@ namespace Service_Order_DRATAVIO
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[10].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txtDate_p1.Text = "";
                     else
                     {
-                        txtDate_p1.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                        txtDate_p1.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     }
                     if (DateTime.Compare(Microsoft.VisualBasic.CompilerServices.Conversions.ToDate(rdr[50].ToString()), Microsoft.VisualBasic.CompilerServices.Conversions.ToDate("01/01/1900 0:00:00")) == 0) txt_Retired_date_p1.Text = "";
                     else
                     {
-                        txt_Retired_date_p1.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy").ToString();
+                        txt_Retired_date_p1.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy");
                     }
                     cmb_200b_city_p1.Text = rdr[11].ToString();
 
@@ -712,7 +712,7 @@ namespace Service_Order_DRATAVIO
                     cmb_y_add4.Text = rdr[8].ToString();
                     // From here on, the form types format column 10 without the 01/01/1900 check,
                     // so a stored 1900 date is shown as a date.
-                    txt_y_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_y_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_y_city.Text = rdr[11].ToString();
                     // Columns 12 (subdivision) and 13 (serial number) are read only by the form
                     // types that have those boxes.
@@ -763,7 +763,7 @@ namespace Service_Order_DRATAVIO
                     cmb_q_add3.Text = rdr[6].ToString();
                     cmb_q_add4_1.Text = rdr[7].ToString();
                     cmb_q_add4.Text = rdr[8].ToString();
-                    txt_q_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_q_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_q_city.Text = rdr[11].ToString();
 
 
@@ -851,7 +851,7 @@ namespace Service_Order_DRATAVIO
                     cmb_r_add3.Text = rdr[6].ToString();
                     cmb_r_add4_1.Text = rdr[7].ToString();
                     cmb_r_add4.Text = rdr[8].ToString();
-                    txt_r_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_r_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_r_city.Text = rdr[11].ToString();
 
                     cmb_r_pipesize.SelectedValue = rdr[14].ToString();
@@ -923,7 +923,7 @@ namespace Service_Order_DRATAVIO
 
                     // ABANDON-II shows the abandon date from column 50 without the 01/01/1900
                     // check, and the reason from column 51.
-                    txt_a_dateabandon.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy").ToString();
+                    txt_a_dateabandon.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy");
                     cmb_a_reasonabandon.SelectedValue = rdr[51].ToString();
 
                     chk_a_noblow.Checked = Conversions.ToBoolean(rdr[52].ToString());
@@ -944,7 +944,7 @@ namespace Service_Order_DRATAVIO
                     cmb_x_add3.Text = rdr[6].ToString();
                     cmb_x_add4_1.Text = rdr[7].ToString();
                     cmb_x_add4.Text = rdr[8].ToString();
-                    txt_x_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_x_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_x_city.Text = rdr[11].ToString();
 
                     cmb_x_pipesize.SelectedValue = rdr[14].ToString();
@@ -988,7 +988,7 @@ namespace Service_Order_DRATAVIO
                     cmb_9_add3.Text = rdr[6].ToString();
                     cmb_9_add4_1.Text = rdr[7].ToString();
                     cmb_9_add4.Text = rdr[8].ToString();
-                    txt_9_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_9_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_9_city.Text = rdr[11].ToString();
                     txt_9_serno.Text = rdr[13].ToString();
 
@@ -1027,7 +1027,7 @@ namespace Service_Order_DRATAVIO
                     cmb_7_add3.Text = rdr[6].ToString();
                     cmb_7_add4_1.Text = rdr[7].ToString();
                     cmb_7_add4.Text = rdr[8].ToString();
-                    txt_7_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_7_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_7_city.Text = rdr[11].ToString();
 
                     cmb_7_pipesize.SelectedValue = rdr[14].ToString();
@@ -1073,7 +1073,7 @@ namespace Service_Order_DRATAVIO
                     cmb_8_add3.Text = rdr[6].ToString();
                     cmb_8_add4_1.Text = rdr[7].ToString();
                     cmb_8_add4.Text = rdr[8].ToString();
-                    txt_8_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_8_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_8_city.Text = rdr[11].ToString();
 
                     cmb_8_mainsize.SelectedValue = rdr[26].ToString();
@@ -1091,7 +1091,7 @@ namespace Service_Order_DRATAVIO
                     // Column 50 is the abandon date on this form and is formatted without the 1900
                     // check.
                     cmb_8_coating.SelectedValue = rdr[49].ToString();
-                    txt_8_dateabandon.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy").ToString();
+                    txt_8_dateabandon.Text = Microsoft.VisualBasic.Strings.Format(rdr[50], "MM/dd/yyyy");
 
                     chk_relocate.Checked = Conversions.ToBoolean(rdr[71].ToString());
                     chk_replace.Checked = Conversions.ToBoolean(rdr[72].ToString());
@@ -1106,7 +1106,7 @@ namespace Service_Order_DRATAVIO
                     cmb_6_add3.Text = rdr[6].ToString();
                     cmb_6_add4_1.Text = rdr[7].ToString();
                     cmb_6_add4.Text = rdr[8].ToString();
-                    txt_6_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_6_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_6_city.Text = rdr[11].ToString();
 
                     cmb_6_pipesize.SelectedValue = rdr[14].ToString();
@@ -1147,7 +1147,7 @@ namespace Service_Order_DRATAVIO
                     cmb_5_add3.Text = rdr[6].ToString();
                     cmb_5_add4_1.Text = rdr[7].ToString();
                     cmb_5_add4.Text = rdr[8].ToString();
-                    txt_5_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_5_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_5_city.Text = rdr[11].ToString();
                     txt_5_serno.Text = rdr[13].ToString();
 
@@ -1180,7 +1180,7 @@ namespace Service_Order_DRATAVIO
                     cmb_4_add3.Text = rdr[6].ToString();
                     cmb_4_add4_1.Text = rdr[7].ToString();
                     cmb_4_add4.Text = rdr[8].ToString();
-                    txt_4_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_4_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_4_city.Text = rdr[11].ToString();
 
                     cmb_4_pipesize.SelectedValue = rdr[14].ToString();
@@ -1223,7 +1223,7 @@ namespace Service_Order_DRATAVIO
                     cmb_3_add3.Text = rdr[6].ToString();
                     cmb_3_add4_1.Text = rdr[7].ToString();
                     cmb_3_add4.Text = rdr[8].ToString();
-                    txt_3_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_3_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_3_city.Text = rdr[11].ToString();
 
                     txt_3_serno.Text = rdr[13].ToString();
@@ -1263,7 +1263,7 @@ namespace Service_Order_DRATAVIO
                     cmb_w_add3.Text = rdr[6].ToString();
                     cmb_w_add4_1.Text = rdr[7].ToString();
                     cmb_w_add4.Text = rdr[8].ToString();
-                    txt_w_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy").ToString();
+                    txt_w_dated.Text = Microsoft.VisualBasic.Strings.Format(rdr[10], "MM/dd/yyyy");
                     cmb_w_city.Text = rdr[11].ToString();
                     txt_w_subdiv.Text = rdr[12].ToString();
                     txt_w_serno.Text = rdr[13].ToString();

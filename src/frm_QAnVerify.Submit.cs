@@ -122,7 +122,7 @@ namespace Service_Order_DRATAVIO {
                     string sqlMissmatchStatusupdate = "SO_FrmQaMissmatchStatusupdate";
                     cmn = new SqlCommand(sqlMissmatchStatusupdate, conn);
                     cmn.CommandType = CommandType.StoredProcedure;
-                    cmn.Parameters.AddWithValue("@fileid", Conversions.ToString(txt_fileid.Text.Trim()));
+                    cmn.Parameters.AddWithValue("@fileid", txt_fileid.Text.Trim());
                     if (conn.State == ConnectionState.Closed)
                         conn.Open();
                     cmn.ExecuteNonQuery();
@@ -241,13 +241,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_100b_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -300,13 +300,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_100b_m_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -355,14 +355,14 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_200b_premiseno.Text;
 
-                    f2LbSystem = Conversions.ToBoolean(chk2lbSystem.Checked.ToString());
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f2LbSystem = chk2lbSystem.Checked;
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txtmainToBackOfCurb.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_pipesize_length.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     a_ps_reading = txtPS_Reading.Text;
@@ -410,16 +410,16 @@ namespace Service_Order_DRATAVIO {
                     remark = txt_Remarks_m.Text;
                     if (remark == null)
                         remark = "";
-                    f2LbSystem = Conversions.ToBoolean(chk2lbSystem_m.Checked.ToString());
+                    f2LbSystem = chk2lbSystem_m.Checked;
                     PREMISE_NO = txt_200b_premiseno_m.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txtmainToBackOfCurb_m.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_pipesize_length_m.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     a_ps_reading = txtPS_Reading_m.Text;
@@ -466,16 +466,16 @@ namespace Service_Order_DRATAVIO {
                     remark = txt_Remarks_p1.Text;
                     if (remark == null)
                         remark = "";
-                    f2LbSystem = Conversions.ToBoolean(chk2lbSystem_p1.Checked.ToString());
+                    f2LbSystem = chk2lbSystem_p1.Checked;
                     PREMISE_NO = txt_200b_premiseno_p1.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txtmainToBackOfCurb_p1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_pipesize_length_p1.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     a_ps_reading = txtPS_Reading_p1.Text;
@@ -537,13 +537,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_y_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -581,25 +581,25 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_q_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     coating_as_found = cmb_q_coating.Text;
                     if (coating_as_found == null)
                         coating_as_found = "";
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_q_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    noblow = Conversions.ToBoolean(chk_q_noblow.Checked.ToString());
-                    f_defcoatcor = Conversions.ToBoolean(chk_q_defcoatcor.Checked.ToString());
+                    noblow = chk_q_noblow.Checked;
+                    f_defcoatcor = chk_q_defcoatcor.Checked;
                     multimeter = chk_q_multimeter.Checked.ToString();
-                    f_serstop = Conversions.ToBoolean(chk_q_serstop.Checked.ToString());
-                    f_cathodpro = Conversions.ToBoolean(chk_q_cathodpro.Checked.ToString());
-                    f_tee = Conversions.ToBoolean(chk_q_tee.Checked.ToString());
-                    f_taptee = Conversions.ToBoolean(chk_q_taptee.Checked.ToString());
-                    f_galvanized = Conversions.ToBoolean(chk_q_galvanized.Checked.ToString());
+                    f_serstop = chk_q_serstop.Checked;
+                    f_cathodpro = chk_q_cathodpro.Checked;
+                    f_tee = chk_q_tee.Checked;
+                    f_taptee = chk_q_taptee.Checked;
+                    f_galvanized = chk_q_galvanized.Checked;
                     tap_t_size = txt_q_ttsize.Text;
                     if (tap_t_size == null)
                         tap_t_size = "";
@@ -609,8 +609,8 @@ namespace Service_Order_DRATAVIO {
                     tap_t_outlet = txt_q_ttoutlet.Text;
                     if (tap_t_outlet == null)
                         tap_t_outlet = "";
-                    f_insulated = Conversions.ToBoolean(chk_q_insulated.Checked.ToString());
-                    f_anoderiser = Conversions.ToBoolean(chk_q_anoderiser.Checked.ToString());
+                    f_insulated = chk_q_insulated.Checked;
+                    f_anoderiser = chk_q_anoderiser.Checked;
                     otheranode_lbs = txt_q_otheranode.Text;
                     if (otheranode_lbs == null)
                         otheranode_lbs = "";
@@ -637,13 +637,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_l_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     misc_card_type = cmb_l_misCtype.Text;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
@@ -682,18 +682,18 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_r_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_r_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
-                    noblow = Conversions.ToBoolean(chk_r_noblow.Checked.ToString());
-                    f_defcoatcor = Conversions.ToBoolean(chk_r_defcoatcor.Checked.ToString());
-                    f_serstop = Conversions.ToBoolean(chk_r_serstop.Checked.ToString());
-                    f_cathodpro = Conversions.ToBoolean(chk_r_cathodpro.Checked.ToString());
+                    noblow = chk_r_noblow.Checked;
+                    f_defcoatcor = chk_r_defcoatcor.Checked;
+                    f_serstop = chk_r_serstop.Checked;
+                    f_cathodpro = chk_r_cathodpro.Checked;
                     tap_t_size = txt_r_ttsize.Text;
                     if (tap_t_size == null)
                         tap_t_size = "";
@@ -703,8 +703,8 @@ namespace Service_Order_DRATAVIO {
                     tap_t_outlet = txt_r_ttoutlet.Text;
                     if (tap_t_outlet == null)
                         tap_t_outlet = "";
-                    f_insulated = Conversions.ToBoolean(chk_r_insulated.Checked.ToString());
-                    f_anoderiser = Conversions.ToBoolean(chk_r_anoderiser.Checked.ToString());
+                    f_insulated = chk_r_insulated.Checked;
+                    f_anoderiser = chk_r_anoderiser.Checked;
                     otheranode_lbs = txt_r_otheranode.Text;
                     if (otheranode_lbs == null)
                         otheranode_lbs = "";
@@ -743,18 +743,18 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_a_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     DATE_ABANDON = txt_a_dateabandon.Text;
-                    noblow = Conversions.ToBoolean(chk_a_noblow.Checked.ToString());
-                    f_gassource = Conversions.ToBoolean(chk_a_gassource.Checked.ToString());
-                    f_tappingtee = Conversions.ToBoolean(chk_a_tappingtee.Checked.ToString());
-                    f_linesealed = Conversions.ToBoolean(chk_a_linesealed.Checked.ToString());
+                    noblow = chk_a_noblow.Checked;
+                    f_gassource = chk_a_gassource.Checked;
+                    f_tappingtee = chk_a_tappingtee.Checked;
+                    f_linesealed = chk_a_linesealed.Checked;
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_a_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     reason_of_abandon = cmb_a_reasonabandon.Text;
                     if (reason_of_abandon == null)
@@ -799,13 +799,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_x_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     coating_as_found = cmb_x_coating.Text;
                     if (coating_as_found == null)
                         coating_as_found = "";
@@ -849,13 +849,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_9_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_9_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     coating_as_found = cmb_9_coating.Text;
                     if (coating_as_found == null)
@@ -899,13 +899,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_7_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_7_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     nature_of_work = cmb_7_naturework.Text;
                     if (nature_of_work == null)
@@ -972,13 +972,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_3_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -1032,13 +1032,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_w_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -1080,13 +1080,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_4_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     pipe_condition = cmb_4_condition.Text;
                     if (pipe_condition == null)
                         pipe_condition = "";
@@ -1126,13 +1126,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_5_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -1175,13 +1175,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_6_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_main = Conversions.ToInteger(Strings.Replace(txt_6_lenmtrtomain.Text, "'", "''", 1, -1, Constants.vbBinaryCompare));
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
@@ -1213,13 +1213,13 @@ namespace Service_Order_DRATAVIO {
                         remark = "";
                     PREMISE_NO = txt_8_premiseno.Text;
 
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     DATE_ABANDON = txt_8_dateabandon.Text;
                     coating_as_found = cmb_8_coating.Text;
                     if (coating_as_found == null)

@@ -43,13 +43,13 @@ namespace Service_Order_DRATAVIO
 							txt_100b_dated.Text = "";
 						else
 						{
-							txt_100b_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+							txt_100b_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						}
 						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_100b_dateabandon.Text = "";
 						else
 						{
-							txt_100b_dateabandon.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[50]), "MM/dd/yyyy").ToString();
+							txt_100b_dateabandon.Text = Strings.Format(dr[50], "MM/dd/yyyy");
 						}
 						cmb_100b_city.Text = dr[11].ToString();
 						cmb_100b_pipesize.SelectedValue = dr[14].ToString();
@@ -88,13 +88,13 @@ namespace Service_Order_DRATAVIO
 							txt_100b_m_dated.Text = "";
 						else
 						{
-							txt_100b_m_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+							txt_100b_m_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						}
 						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_100b_m_dateabandon.Text = "";
 						else
 						{
-							txt_100b_m_dateabandon.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[50]), "MM/dd/yyyy");
+							txt_100b_m_dateabandon.Text = Strings.Format(dr[50], "MM/dd/yyyy");
 						}
 						cmb_100b_m_city.Text = dr[11].ToString();
 						cmb_100b_m_pipesize.SelectedValue = dr[14].ToString();
@@ -132,13 +132,13 @@ namespace Service_Order_DRATAVIO
 							txtDate1.Text = "";
 						else
 						{
-							txtDate1.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+							txtDate1.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						}
 						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_Retired_date.Text = "";
 						else
 						{
-							txt_Retired_date.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[50]), "MM/dd/yyyy").ToString();
+							txt_Retired_date.Text = Strings.Format(dr[50], "MM/dd/yyyy");
 						}
 						cmb_200b_city.Text = dr[11].ToString();
 						cmb_pipe_size.SelectedValue = dr[14].ToString();
@@ -174,13 +174,13 @@ namespace Service_Order_DRATAVIO
 							txtDate_m.Text = "";
 						else
 						{
-							txtDate_m.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+							txtDate_m.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						}
 						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_Retired_date_m.Text = "";
 						else
 						{
-							txt_Retired_date_m.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[50]), "MM/dd/yyyy").ToString();
+							txt_Retired_date_m.Text = Strings.Format(dr[50], "MM/dd/yyyy");
 						}
 						cmb_200b_city_m.Text = dr[11].ToString();
 						cmb_pipe_size_m.SelectedValue = dr[14].ToString();
@@ -216,13 +216,13 @@ namespace Service_Order_DRATAVIO
 							txtDate_p1.Text = "";
 						else
 						{
-							txtDate_p1.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+							txtDate_p1.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						}
 						if ((DateTime.Compare(Conversions.ToDate(dr[50].ToString()), new System.DateTime(1900, 1, 1)) == 0))
 							txt_Retired_date_p1.Text = "";
 						else
 						{
-							txt_Retired_date_p1.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[50]), "MM/dd/yyyy").ToString();
+							txt_Retired_date_p1.Text = Strings.Format(dr[50], "MM/dd/yyyy");
 						}
 						cmb_200b_city_p1.Text = dr[11].ToString();
 						cmb_pipe_size_p1.SelectedValue = dr[14].ToString();
@@ -254,7 +254,7 @@ namespace Service_Order_DRATAVIO
 						cmb_y_add3.Text = dr[6].ToString();
 						cmb_y_add4_1.Text = dr[7].ToString();
 						cmb_y_add4.Text = dr[8].ToString();
-						txt_y_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_y_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_y_city.Text = dr[11].ToString();
 						txt_y_subdiv.Text = dr[12].ToString();
 						txt_y_serno.Text = dr[13].ToString();
@@ -291,7 +291,7 @@ namespace Service_Order_DRATAVIO
 						cmb_q_add3.Text = dr[6].ToString();
 						cmb_q_add4_1.Text = dr[7].ToString();
 						cmb_q_add4.Text = dr[8].ToString();
-						txt_q_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_q_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_q_city.Text = dr[11].ToString();
 						cmb_q_pipesize.SelectedValue = dr[14].ToString();
 						cmb_q_pipekind.SelectedValue = dr[15].ToString();
@@ -344,7 +344,7 @@ namespace Service_Order_DRATAVIO
 						cmb_r_add3.Text = dr[6].ToString();
 						cmb_r_add4_1.Text = dr[7].ToString();
 						cmb_r_add4.Text = dr[8].ToString();
-						txt_r_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_r_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_r_city.Text = dr[11].ToString();
 						cmb_r_pipesize.SelectedValue = dr[14].ToString();
 						cmb_r_pipekind.SelectedValue = dr[15].ToString();
@@ -386,7 +386,7 @@ namespace Service_Order_DRATAVIO
 						txt_a_remark.Text = dr[34].ToString();
 						txt_a_premiseno.Text = dr[35].ToString();
 						txt_a_lenmtrtomain.Text = dr[42].ToString();
-						txt_a_dateabandon.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[50]), "MM/dd/yyyy").ToString();
+						txt_a_dateabandon.Text = Strings.Format(dr[50], "MM/dd/yyyy");
 						cmb_a_reasonabandon.SelectedValue = dr[51].ToString();
 						chk_a_noblow.Checked = Conversions.ToBoolean(dr[52].ToString());
 						chk_a_gassource.Checked = Conversions.ToBoolean(dr[53].ToString());
@@ -403,7 +403,7 @@ namespace Service_Order_DRATAVIO
 						cmb_x_add3.Text = dr[6].ToString();
 						cmb_x_add4_1.Text = dr[7].ToString();
 						cmb_x_add4.Text = dr[8].ToString();
-						txt_x_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_x_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_x_city.Text = dr[11].ToString();
 						cmb_x_pipesize.SelectedValue = dr[14].ToString();
 						cmb_x_pipekind.SelectedValue = dr[15].ToString();
@@ -431,7 +431,7 @@ namespace Service_Order_DRATAVIO
 						cmb_9_add3.Text = dr[6].ToString();
 						cmb_9_add4_1.Text = dr[7].ToString();
 						cmb_9_add4.Text = dr[8].ToString();
-						txt_9_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_9_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_9_city.Text = dr[11].ToString();
 						txt_9_serno.Text = dr[13].ToString();
 						cmb_9_pipesize.SelectedValue = dr[14].ToString();
@@ -455,7 +455,7 @@ namespace Service_Order_DRATAVIO
 						cmb_7_add3.Text = dr[6].ToString();
 						cmb_7_add4_1.Text = dr[7].ToString();
 						cmb_7_add4.Text = dr[8].ToString();
-						txt_7_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_7_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_7_city.Text = dr[11].ToString();
 						cmb_7_pipesize.SelectedValue = dr[14].ToString();
 						cmb_7_pipekind.SelectedValue = dr[15].ToString();
@@ -484,14 +484,14 @@ namespace Service_Order_DRATAVIO
 						cmb_8_add3.Text = dr[6].ToString();
 						cmb_8_add4_1.Text = dr[7].ToString();
 						cmb_8_add4.Text = dr[8].ToString();
-						txt_8_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_8_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_8_city.Text = dr[11].ToString();
 						cmb_8_mainsize.SelectedValue = dr[26].ToString();
 						cmb_8_maintype.SelectedValue = dr[27].ToString();
 						txt_8_remark.Text = dr[34].ToString();
 						txt_8_premiseno.Text = dr[35].ToString();
 						cmb_8_coating.SelectedValue = dr[49].ToString();
-						txt_8_dateabandon.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[50]), "MM/dd/yyyy").ToString();
+						txt_8_dateabandon.Text = Strings.Format(dr[50], "MM/dd/yyyy");
 						cmb_loccd_1.Text = dr[73].ToString();
 						txt_loccd_2.Text = dr[74].ToString();
 					}
@@ -503,7 +503,7 @@ namespace Service_Order_DRATAVIO
 						cmb_6_add3.Text = dr[6].ToString();
 						cmb_6_add4_1.Text = dr[7].ToString();
 						cmb_6_add4.Text = dr[8].ToString();
-						txt_6_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_6_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_6_city.Text = dr[11].ToString();
 						cmb_6_pipesize.SelectedValue = dr[14].ToString();
 						cmb_6_pipekind.SelectedValue = dr[15].ToString();
@@ -531,7 +531,7 @@ namespace Service_Order_DRATAVIO
 						cmb_5_add3.Text = dr[6].ToString();
 						cmb_5_add4_1.Text = dr[7].ToString();
 						cmb_5_add4.Text = dr[8].ToString();
-						txt_5_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_5_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_5_city.Text = dr[11].ToString();
 						txt_5_serno.Text = dr[13].ToString();
 						cmb_5_pipesize.SelectedValue = dr[14].ToString();
@@ -552,7 +552,7 @@ namespace Service_Order_DRATAVIO
 						cmb_4_add3.Text = dr[6].ToString();
 						cmb_4_add4_1.Text = dr[7].ToString();
 						cmb_4_add4.Text = dr[8].ToString();
-						txt_4_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_4_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_4_city.Text = dr[11].ToString();
 						cmb_4_pipesize.SelectedValue = dr[14].ToString();
 						cmb_4_pipekind.SelectedValue = dr[15].ToString();
@@ -581,7 +581,7 @@ namespace Service_Order_DRATAVIO
 						cmb_3_add3.Text = dr[6].ToString();
 						cmb_3_add4_1.Text = dr[7].ToString();
 						cmb_3_add4.Text = dr[8].ToString();
-						txt_3_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_3_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_3_city.Text = dr[11].ToString();
 						txt_3_serno.Text = dr[13].ToString();
 						cmb_3_pipesize.SelectedValue = dr[14].ToString();
@@ -608,7 +608,7 @@ namespace Service_Order_DRATAVIO
 						cmb_w_add3.Text = dr[6].ToString();
 						cmb_w_add4_1.Text = dr[7].ToString();
 						cmb_w_add4.Text = dr[8].ToString();
-						txt_w_dated.Text = Strings.Format(RuntimeHelpers.GetObjectValue(dr[10]), "MM/dd/yyyy").ToString();
+						txt_w_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 						cmb_w_city.Text = dr[11].ToString();
 						txt_w_subdiv.Text = dr[12].ToString();
 						txt_w_serno.Text = dr[13].ToString();

@@ -257,13 +257,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_100b_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -319,13 +319,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_100b_m_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -375,14 +375,14 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_200b_premiseno.Text;
-                    f_2lbsystem = Conversions.ToBoolean(chk2lbSystem.Checked.ToString());
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_2lbsystem = chk2lbSystem.Checked;
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txtmainToBackOfCurb.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     lenmtrtomain = Conversions.ToInteger(txt_pipesize_length.Text);
                     a_ps_reading = txtPS_Reading.Text;
@@ -433,14 +433,14 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_200b_premiseno_m.Text;
-                    f_2lbsystem = Conversions.ToBoolean(chk2lbSystem_m.Checked.ToString());
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_2lbsystem = chk2lbSystem_m.Checked;
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txtmainToBackOfCurb_m.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     lenmtrtomain = Conversions.ToInteger(txt_pipesize_length_m.Text);
                     a_ps_reading = txtPS_Reading_m.Text;
@@ -491,14 +491,14 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_200b_premiseno_p1.Text;
-                    f_2lbsystem = Conversions.ToBoolean(chk2lbSystem_p1.Checked.ToString());
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_2lbsystem = chk2lbSystem_p1.Checked;
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     length_main_to_curb_valve_ft = Conversions.ToInteger(Strings.Replace(txtmainToBackOfCurb_p1.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     lenmtrtomain = Conversions.ToInteger(txt_pipesize_length_p1.Text);
                     a_ps_reading = txtPS_Reading_p1.Text;
@@ -561,13 +561,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_y_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -606,25 +606,25 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_q_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     type_coating = cmb_q_coating.Text;
                     if (type_coating == null)
                         type_coating = "";
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_q_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    f_noblow = Conversions.ToBoolean(chk_q_noblow.Checked.ToString());
-                    f_defcoatcor = Conversions.ToBoolean(chk_q_defcoatcor.Checked.ToString());
+                    f_noblow = chk_q_noblow.Checked;
+                    f_defcoatcor = chk_q_defcoatcor.Checked;
                     f_multimeter = chk_q_multimeter.Checked.ToString();
-                    f_serstop = Conversions.ToBoolean(chk_q_serstop.Checked.ToString());
-                    f_cathodpro = Conversions.ToBoolean(chk_q_cathodpro.Checked.ToString());
-                    f_tee = Conversions.ToBoolean(chk_q_tee.Checked.ToString());
-                    f_taptee = Conversions.ToBoolean(chk_q_taptee.Checked.ToString());
-                    f_galvanized = Conversions.ToBoolean(chk_q_galvanized.Checked.ToString());
+                    f_serstop = chk_q_serstop.Checked;
+                    f_cathodpro = chk_q_cathodpro.Checked;
+                    f_tee = chk_q_tee.Checked;
+                    f_taptee = chk_q_taptee.Checked;
+                    f_galvanized = chk_q_galvanized.Checked;
                     tap_t_size = txt_q_ttsize.Text;
                     if (tap_t_size == null)
                         tap_t_size = "";
@@ -634,8 +634,8 @@ namespace Service_Order_DRATAVIO
                     tap_t_outlet = txt_q_ttoutlet.Text;
                     if (tap_t_outlet == null)
                         tap_t_outlet = "";
-                    f_insulated = Conversions.ToBoolean(chk_q_insulated.Checked.ToString());
-                    f_anoderiser = Conversions.ToBoolean(chk_q_anoderiser.Checked.ToString());
+                    f_insulated = chk_q_insulated.Checked;
+                    f_anoderiser = chk_q_anoderiser.Checked;
                     otheranode_lbs = txt_q_otheranode.Text;
                     if (otheranode_lbs == null)
                         otheranode_lbs = "";
@@ -663,13 +663,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_l_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     misc_card_type = cmb_l_misCtype.Text;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
@@ -709,18 +709,18 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_r_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_r_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
-                    f_noblow = Conversions.ToBoolean(chk_r_noblow.Checked.ToString());
-                    f_defcoatcor = Conversions.ToBoolean(chk_r_defcoatcor.Checked.ToString());
-                    f_serstop = Conversions.ToBoolean(chk_r_serstop.Checked.ToString());
-                    f_cathodpro = Conversions.ToBoolean(chk_r_cathodpro.Checked.ToString());
+                    f_noblow = chk_r_noblow.Checked;
+                    f_defcoatcor = chk_r_defcoatcor.Checked;
+                    f_serstop = chk_r_serstop.Checked;
+                    f_cathodpro = chk_r_cathodpro.Checked;
                     tap_t_size = txt_r_ttsize.Text;
                     if (tap_t_size == null)
                         tap_t_size = "";
@@ -730,8 +730,8 @@ namespace Service_Order_DRATAVIO
                     tap_t_outlet = txt_r_ttoutlet.Text;
                     if (tap_t_outlet == null)
                         tap_t_outlet = "";
-                    f_insulated = Conversions.ToBoolean(chk_r_insulated.Checked.ToString());
-                    f_anoderiser = Conversions.ToBoolean(chk_r_anoderiser.Checked.ToString());
+                    f_insulated = chk_r_insulated.Checked;
+                    f_anoderiser = chk_r_anoderiser.Checked;
                     otheranode_lbs = txt_r_otheranode.Text;
                     if (otheranode_lbs == null)
                         otheranode_lbs = "";
@@ -773,18 +773,18 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_a_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     DATE_ABANDON = txt_a_dateabandon.Text;
-                    f_noblow = Conversions.ToBoolean(chk_a_noblow.Checked.ToString());
-                    f_gassource = Conversions.ToBoolean(chk_a_gassource.Checked.ToString());
-                    f_tappingtee = Conversions.ToBoolean(chk_a_tappingtee.Checked.ToString());
-                    f_linesealed = Conversions.ToBoolean(chk_a_linesealed.Checked.ToString());
+                    f_noblow = chk_a_noblow.Checked;
+                    f_gassource = chk_a_gassource.Checked;
+                    f_tappingtee = chk_a_tappingtee.Checked;
+                    f_linesealed = chk_a_linesealed.Checked;
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_a_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     reason_of_abandon = cmb_a_reasonabandon.Text;
                     if (reason_of_abandon == null)
@@ -830,13 +830,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_x_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     type_coating = cmb_x_coating.Text;
                     if (type_coating == null)
                         type_coating = "";
@@ -880,13 +880,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_9_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_9_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     type_coating = cmb_9_coating.Text;
                     if (type_coating == null)
@@ -933,13 +933,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_7_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_7_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     nature_of_work = cmb_7_naturework.Text;
                     if (nature_of_work == null)
@@ -1004,13 +1004,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_3_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -1064,13 +1064,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_w_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -1112,13 +1112,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_4_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     pipe_condition = cmb_4_condition.Text;
                     if (pipe_condition == null)
                         pipe_condition = "";
@@ -1158,13 +1158,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_5_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
                         STREET_LOCATION_1_CD = "";
@@ -1207,13 +1207,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_6_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     lenmtrtomain = Conversions.ToInteger(Strings.Replace(txt_6_lenmtrtomain.Text, "'", "''", 1, -1, CompareMethod.Binary));
                     STREET_LOCATION_1_CD = cmb_loccd_1.Text;
                     if (STREET_LOCATION_1_CD == null)
@@ -1245,13 +1245,13 @@ namespace Service_Order_DRATAVIO
                     if (remark == null)
                         remark = "";
                     PREMISE_NO = txt_8_premiseno.Text;
-                    f_stub = Conversions.ToBoolean(chk_stub.Checked.ToString());
-                    f_inserted = Conversions.ToBoolean(chk_inserted.Checked.ToString());
-                    f_retired = Conversions.ToBoolean(chk_retired.Checked.ToString());
-                    f_leak = Conversions.ToBoolean(ckh_leak.Checked.ToString());
-                    f_split = Conversions.ToBoolean(chk_split.Checked.ToString());
-                    f_relocate = Conversions.ToBoolean(chk_relocate.Checked.ToString());
-                    f_replace = Conversions.ToBoolean(chk_replace.Checked.ToString());
+                    f_stub = chk_stub.Checked;
+                    f_inserted = chk_inserted.Checked;
+                    f_retired = chk_retired.Checked;
+                    f_leak = ckh_leak.Checked;
+                    f_split = chk_split.Checked;
+                    f_relocate = chk_relocate.Checked;
+                    f_replace = chk_replace.Checked;
                     DATE_ABANDON = txt_8_dateabandon.Text;
                     type_coating = cmb_8_coating.Text;
                     if (type_coating == null)

@@ -30,7 +30,7 @@ private void getfiledata(int file_id)
 					cmb_y_add3.Text = dr[6].ToString();
 					cmb_y_add4_1.Text = dr[7].ToString();
 					cmb_y_add4.Text = dr[8].ToString();
-					txt_y_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_y_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_y_city.Text = dr[11].ToString();
 					txt_y_subdiv.Text = dr[12].ToString();
 					txt_y_serno.Text = dr[13].ToString();
@@ -72,7 +72,7 @@ private void getfiledata(int file_id)
 					cmb_q_add3.Text = dr[6].ToString();
 					cmb_q_add4_1.Text = dr[7].ToString();
 					cmb_q_add4.Text = dr[8].ToString();
-					txt_q_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_q_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_q_city.Text = dr[11].ToString();
 					cmb_q_pipesize.SelectedValue = dr[14].ToString();
 					cmb_q_pipekind.SelectedValue = dr[15].ToString();
@@ -135,7 +135,7 @@ private void getfiledata(int file_id)
 					cmb_r_add3.Text = dr[6].ToString();
 					cmb_r_add4_1.Text = dr[7].ToString();
 					cmb_r_add4.Text = dr[8].ToString();
-					txt_r_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_r_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_r_city.Text = dr[11].ToString();
 					cmb_r_pipesize.SelectedValue = dr[14].ToString();
 					cmb_r_pipekind.SelectedValue = dr[15].ToString();
@@ -187,7 +187,7 @@ private void getfiledata(int file_id)
 					ckh_leak.Checked = Conversions.ToBoolean(dr[39].ToString());
 					chk_split.Checked = Conversions.ToBoolean(dr[40].ToString());
 					txt_a_lenmtrtomain.Text = dr[42].ToString();
-					txt_a_dateabandon.Text = Strings.Format(dr[50], "MM/dd/yyyy").ToString();
+					txt_a_dateabandon.Text = Strings.Format(dr[50], "MM/dd/yyyy");
 					cmb_a_reasonabandon.SelectedValue = dr[51].ToString();
 					chk_a_noblow.Checked = Conversions.ToBoolean(dr[52].ToString());
 					chk_a_gassource.Checked = Conversions.ToBoolean(dr[53].ToString());
@@ -204,7 +204,7 @@ private void getfiledata(int file_id)
 					cmb_x_add3.Text = dr[6].ToString();
 					cmb_x_add4_1.Text = dr[7].ToString();
 					cmb_x_add4.Text = dr[8].ToString();
-					txt_x_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_x_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_x_city.Text = dr[11].ToString();
 					cmb_x_pipesize.SelectedValue = dr[14].ToString();
 					cmb_x_pipekind.SelectedValue = dr[15].ToString();
@@ -237,7 +237,7 @@ private void getfiledata(int file_id)
 					cmb_9_add3.Text = dr[6].ToString();
 					cmb_9_add4_1.Text = dr[7].ToString();
 					cmb_9_add4.Text = dr[8].ToString();
-					txt_9_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_9_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_9_city.Text = dr[11].ToString();
 					txt_9_serno.Text = dr[13].ToString();
 					cmb_9_pipesize.SelectedValue = dr[14].ToString();
@@ -266,7 +266,7 @@ private void getfiledata(int file_id)
 					cmb_7_add3.Text = dr[6].ToString();
 					cmb_7_add4_1.Text = dr[7].ToString();
 					cmb_7_add4.Text = dr[8].ToString();
-					txt_7_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_7_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_7_city.Text = dr[11].ToString();
 					cmb_7_pipesize.SelectedValue = dr[14].ToString();
 					cmb_7_pipekind.SelectedValue = dr[15].ToString();
@@ -300,7 +300,7 @@ private void getfiledata(int file_id)
 					cmb_8_add3.Text = dr[6].ToString();
 					cmb_8_add4_1.Text = dr[7].ToString();
 					cmb_8_add4.Text = dr[8].ToString();
-					txt_8_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_8_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_8_city.Text = dr[11].ToString();
 					cmb_8_mainsize.SelectedValue = dr[26].ToString();
 					cmb_8_maintype.SelectedValue = dr[27].ToString();
@@ -312,7 +312,7 @@ private void getfiledata(int file_id)
 					txt_8_remark.Text = dr[34].ToString();
 					txt_8_premiseno.Text = dr[35].ToString();
 					cmb_8_coating.SelectedValue = dr[49].ToString();
-					txt_8_dateabandon.Text = Strings.Format(dr[50], "MM/dd/yyyy").ToString();
+					txt_8_dateabandon.Text = Strings.Format(dr[50], "MM/dd/yyyy");
 					chk_relocate.Checked = Conversions.ToBoolean(dr[71].ToString());
 					chk_replace.Checked = Conversions.ToBoolean(dr[72].ToString());
 					cmb_loccd_1.Text = dr[73].ToString();
@@ -324,7 +324,7 @@ private void getfiledata(int file_id)
 					cmb_6_add3.Text = dr[6].ToString();
 					cmb_6_add4_1.Text = dr[7].ToString();
 					cmb_6_add4.Text = dr[8].ToString();
-					txt_6_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_6_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_6_city.Text = dr[11].ToString();
 					cmb_6_pipesize.SelectedValue = dr[14].ToString();
 					cmb_6_pipekind.SelectedValue = dr[15].ToString();
@@ -357,7 +357,7 @@ private void getfiledata(int file_id)
 					cmb_5_add3.Text = dr[6].ToString();
 					cmb_5_add4_1.Text = dr[7].ToString();
 					cmb_5_add4.Text = dr[8].ToString();
-					txt_5_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_5_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_5_city.Text = dr[11].ToString();
 					txt_5_serno.Text = dr[13].ToString();
 					cmb_5_pipesize.SelectedValue = dr[14].ToString();
@@ -383,7 +383,7 @@ private void getfiledata(int file_id)
 					cmb_4_add3.Text = dr[6].ToString();
 					cmb_4_add4_1.Text = dr[7].ToString();
 					cmb_4_add4.Text = dr[8].ToString();
-					txt_4_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_4_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_4_city.Text = dr[11].ToString();
 					cmb_4_pipesize.SelectedValue = dr[14].ToString();
 					cmb_4_pipekind.SelectedValue = dr[15].ToString();
@@ -417,7 +417,7 @@ private void getfiledata(int file_id)
 					cmb_3_add3.Text = dr[6].ToString();
 					cmb_3_add4_1.Text = dr[7].ToString();
 					cmb_3_add4.Text = dr[8].ToString();
-					txt_3_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_3_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_3_city.Text = dr[11].ToString();
 					txt_3_serno.Text = dr[13].ToString();
 					cmb_3_pipesize.SelectedValue = dr[14].ToString();
@@ -449,7 +449,7 @@ private void getfiledata(int file_id)
 					cmb_w_add3.Text = dr[6].ToString();
 					cmb_w_add4_1.Text = dr[7].ToString();
 					cmb_w_add4.Text = dr[8].ToString();
-					txt_w_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy").ToString();
+					txt_w_dated.Text = Strings.Format(dr[10], "MM/dd/yyyy");
 					cmb_w_city.Text = dr[11].ToString();
 					txt_w_subdiv.Text = dr[12].ToString();
 					txt_w_serno.Text = dr[13].ToString();

@@ -36,7 +36,7 @@ namespace Service_Order_DRATAVIO
 						cmb_y_add3.Text = rs[6].ToString();
 						cmb_y_add4_1.Text = rs[7].ToString();
 						cmb_y_add4.Text = rs[8].ToString();
-						txt_y_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_y_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_y_city.Text = rs[11].ToString();
 						txt_y_subdiv.Text = rs[12].ToString();
 						txt_y_serno.Text = rs[13].ToString();
@@ -73,7 +73,7 @@ namespace Service_Order_DRATAVIO
 						cmb_q_add3.Text = rs[6].ToString();
 						cmb_q_add4_1.Text = rs[7].ToString();
 						cmb_q_add4.Text = rs[8].ToString();
-						txt_q_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_q_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_q_city.Text = rs[11].ToString();
 						cmb_q_pipesize.SelectedValue = rs[14].ToString();
 						cmb_q_pipekind.SelectedValue = rs[15].ToString();
@@ -126,7 +126,7 @@ namespace Service_Order_DRATAVIO
 						cmb_r_add3.Text = rs[6].ToString();
 						cmb_r_add4_1.Text = rs[7].ToString();
 						cmb_r_add4.Text = rs[8].ToString();
-						txt_r_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_r_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_r_city.Text = rs[11].ToString();
 						cmb_r_pipesize.SelectedValue = rs[14].ToString();
 						cmb_r_pipekind.SelectedValue = rs[15].ToString();
@@ -168,7 +168,7 @@ namespace Service_Order_DRATAVIO
 						txt_a_remark.Text = rs[34].ToString();
 						txt_a_premiseno.Text = rs[35].ToString();
 						txt_a_lenmtrtomain.Text = rs[42].ToString();
-						txt_a_dateabandon.Text = Strings.Format(rs[50], "MM/dd/yyyy").ToString();
+						txt_a_dateabandon.Text = Strings.Format(rs[50], "MM/dd/yyyy");
 						cmb_a_reasonabandon.SelectedValue = rs[51].ToString();
 						chk_a_noblow.Checked = Conversions.ToBoolean(rs[52].ToString());
 						chk_a_gassource.Checked = Conversions.ToBoolean(rs[53].ToString());
@@ -185,7 +185,7 @@ namespace Service_Order_DRATAVIO
 						cmb_x_add3.Text = rs[6].ToString();
 						cmb_x_add4_1.Text = rs[7].ToString();
 						cmb_x_add4.Text = rs[8].ToString();
-						txt_x_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_x_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_x_city.Text = rs[11].ToString();
 						cmb_x_pipesize.SelectedValue = rs[14].ToString();
 						cmb_x_pipekind.SelectedValue = rs[15].ToString();
@@ -213,7 +213,7 @@ namespace Service_Order_DRATAVIO
 						cmb_9_add3.Text = rs[6].ToString();
 						cmb_9_add4_1.Text = rs[7].ToString();
 						cmb_9_add4.Text = rs[8].ToString();
-						txt_9_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_9_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_9_city.Text = rs[11].ToString();
 						txt_9_serno.Text = rs[13].ToString();
 						cmb_9_pipesize.SelectedValue = rs[14].ToString();
@@ -237,7 +237,7 @@ namespace Service_Order_DRATAVIO
 						cmb_7_add3.Text = rs[6].ToString();
 						cmb_7_add4_1.Text = rs[7].ToString();
 						cmb_7_add4.Text = rs[8].ToString();
-						txt_7_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_7_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_7_city.Text = rs[11].ToString();
 						cmb_7_pipesize.SelectedValue = rs[14].ToString();
 						cmb_7_pipekind.SelectedValue = rs[15].ToString();
@@ -266,14 +266,14 @@ namespace Service_Order_DRATAVIO
 						cmb_8_add3.Text = rs[6].ToString();
 						cmb_8_add4_1.Text = rs[7].ToString();
 						cmb_8_add4.Text = rs[8].ToString();
-						txt_8_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_8_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_8_city.Text = rs[11].ToString();
 						cmb_8_mainsize.SelectedValue = rs[26].ToString();
 						cmb_8_maintype.SelectedValue = rs[27].ToString();
 						txt_8_remark.Text = rs[34].ToString();
 						txt_8_premiseno.Text = rs[35].ToString();
 						cmb_8_coating.SelectedValue = rs[49].ToString();
-						txt_8_dateabandon.Text = Strings.Format(rs[50], "MM/dd/yyyy").ToString();
+						txt_8_dateabandon.Text = Strings.Format(rs[50], "MM/dd/yyyy");
 						cmb_loccd_1.Text = rs[73].ToString();
 						txt_loccd_2.Text = rs[74].ToString();
 					}
@@ -285,7 +285,7 @@ namespace Service_Order_DRATAVIO
 						cmb_6_add3.Text = rs[6].ToString();
 						cmb_6_add4_1.Text = rs[7].ToString();
 						cmb_6_add4.Text = rs[8].ToString();
-						txt_6_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_6_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_6_city.Text = rs[11].ToString();
 						cmb_6_pipesize.SelectedValue = rs[14].ToString();
 						cmb_6_pipekind.SelectedValue = rs[15].ToString();
@@ -313,7 +313,7 @@ namespace Service_Order_DRATAVIO
 						cmb_5_add3.Text = rs[6].ToString();
 						cmb_5_add4_1.Text = rs[7].ToString();
 						cmb_5_add4.Text = rs[8].ToString();
-						txt_5_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_5_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_5_city.Text = rs[11].ToString();
 						txt_5_serno.Text = rs[13].ToString();
 						cmb_5_pipesize.SelectedValue = rs[14].ToString();
@@ -334,7 +334,7 @@ namespace Service_Order_DRATAVIO
 						cmb_4_add3.Text = rs[6].ToString();
 						cmb_4_add4_1.Text = rs[7].ToString();
 						cmb_4_add4.Text = rs[8].ToString();
-						txt_4_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_4_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_4_city.Text = rs[11].ToString();
 						cmb_4_pipesize.SelectedValue = rs[14].ToString();
 						cmb_4_pipekind.SelectedValue = rs[15].ToString();
@@ -363,7 +363,7 @@ namespace Service_Order_DRATAVIO
 						cmb_3_add3.Text = rs[6].ToString();
 						cmb_3_add4_1.Text = rs[7].ToString();
 						cmb_3_add4.Text = rs[8].ToString();
-						txt_3_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_3_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_3_city.Text = rs[11].ToString();
 						txt_3_serno.Text = rs[13].ToString();
 						cmb_3_pipesize.SelectedValue = rs[14].ToString();
@@ -390,7 +390,7 @@ namespace Service_Order_DRATAVIO
 						cmb_w_add3.Text = rs[6].ToString();
 						cmb_w_add4_1.Text = rs[7].ToString();
 						cmb_w_add4.Text = rs[8].ToString();
-						txt_w_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy").ToString();
+						txt_w_dated.Text = Strings.Format(rs[10], "MM/dd/yyyy");
 						cmb_w_city.Text = rs[11].ToString();
 						txt_w_subdiv.Text = rs[12].ToString();
 						txt_w_serno.Text = rs[13].ToString();
