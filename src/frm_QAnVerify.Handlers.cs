@@ -17,19 +17,8 @@ namespace Service_Order_DRATAVIO
         /// </summary>
         private void update_fileid_status(string file_id)
         {
-            // Both radio-button branches assign the same value, and col_name is never read
-            // afterwards.
-            string col_name;
             SqlCommand command = null;
            
-            if (this.rbt_qa.Checked)
-            {
-                col_name = "C";
-            }
-            else
-            {
-                col_name = "C";
-            }
             try
             {
                 // No column or status is sent; the stored procedure decides what it writes.
