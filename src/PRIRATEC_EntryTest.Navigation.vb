@@ -33,6 +33,7 @@ Partial Public Class PRIRATEC_EntryTest
         If HOUSE_NO.Trim.Length = 0 Then
             MsgBox("Address does not matches. Check it again.", MsgBoxStyle.Information, "Address Exception")
             premise_no = ""
+            conn.Close()
             Return premise_no
         End If
         house = HOUSE_NO
@@ -122,22 +123,20 @@ Partial Public Class PRIRATEC_EntryTest
                     Exit Do
                 End If
             Loop
-            ' With two or more matching rows the premise number is cleared, but the city box keeps
-            ' the first row's city.
+            ' With two or more matching rows the premise number is cleared and the city list is
+            ' refilled for the user to choose from.
             If c > 1 Then
                 premise_no = ""
                 MsgBox("Multiple Address, Choose correct city .", MsgBoxStyle.Information, "Address Exception")
-                If dr.Read Then
-                    filter_cities(storedproc)
-                End If
+                dr.Close()
+                filter_cities(storedproc)
             End If
 
         Else
 
             premise_no = ""
-            If dr.Read Then
-                filter_cities("SO_frmQaGetcombovalue")
-            End If
+            dr.Close()
+            filter_cities("SO_frmQaGetcombovalue")
             MsgBox("Address does not matches. Check it again.", MsgBoxStyle.Information, "Address Exception")
 
 
@@ -256,6 +255,7 @@ Partial Public Class PRIRATEC_EntryTest
                 MessageBox.Show("No file assigned to you, Contact system admin !!! ")
                 txt_fileid.Text = ""
                 txt_filedesc.Text = ""
+                conn.Close()
                 Exit Sub
             End If
         Catch
@@ -322,11 +322,11 @@ Partial Public Class PRIRATEC_EntryTest
             file_id = dr(0).ToString
 
         Else
-            file_id = getminfile_processed()
+            file_id = 0
         End If
 
         dr.Close()
-        ' A returned id of 0 is treated the same as no row and also falls back to processed files.
+        ' No row, or a returned id of 0, falls back to processed files once the reader is closed.
         If file_id = 0 Then
             file_id = getminfile_processed()
         End If
@@ -368,8 +368,8 @@ Partial Public Class PRIRATEC_EntryTest
 
         ' The lookup runs twice, once to test and once to load, so each step makes two database
         ' round trips.
-        If getfirst_fileid(txt_fileid.Text.Trim) > 0 Then
-            getfiledetail(getfirst_fileid(txt_fileid.Text.Trim))
+        If getfirst_fileid(Val(txt_fileid.Text.Trim)) > 0 Then
+            getfiledetail(getfirst_fileid(Val(txt_fileid.Text.Trim)))
         Else
             MsgBox("No More image files available.", MsgBoxStyle.Information, "First Image")
             ' Running off either end of the list relabels the submit button to UPDATE.
@@ -379,8 +379,8 @@ Partial Public Class PRIRATEC_EntryTest
     End Sub
 
     Private Sub btn_prev_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_prev.Click
-        If getprev_fileid(txt_fileid.Text.Trim) > 0 Then
-            getfiledetail(getprev_fileid(txt_fileid.Text.Trim))
+        If getprev_fileid(Val(txt_fileid.Text.Trim)) > 0 Then
+            getfiledetail(getprev_fileid(Val(txt_fileid.Text.Trim)))
         Else
             MsgBox("No More image files available.", MsgBoxStyle.Information, "Previous Image")
             btn_submit.Text = "UPDATE"
@@ -399,8 +399,8 @@ Partial Public Class PRIRATEC_EntryTest
     End Sub
 
     Private Sub btn_next_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_next.Click
-        If getnext_fileid(txt_fileid.Text.Trim) > 0 Then
-            getfiledetail(getnext_fileid(txt_fileid.Text.Trim))
+        If getnext_fileid(Val(txt_fileid.Text.Trim)) > 0 Then
+            getfiledetail(getnext_fileid(Val(txt_fileid.Text.Trim)))
         Else
             MsgBox("No More image files available.", MsgBoxStyle.Information, "Next Image")
             btn_submit.Text = "UPDATE"
@@ -413,8 +413,8 @@ Partial Public Class PRIRATEC_EntryTest
         If dlgresult = DialogResult.Cancel Then
             Exit Sub
         End If
-        If getlast_fileid(txt_fileid.Text.Trim) > 0 Then
-            getfiledetail(getlast_fileid(txt_fileid.Text.Trim))
+        If getlast_fileid(Val(txt_fileid.Text.Trim)) > 0 Then
+            getfiledetail(getlast_fileid(Val(txt_fileid.Text.Trim)))
         Else
             MsgBox("No More image files available.", MsgBoxStyle.Information, "Last Image")
             btn_submit.Text = "UPDATE"
