@@ -260,13 +260,13 @@ Partial Public Class PRIRATEC_EntryTest
         ' Stays empty when there is no row or any exception occurs. The Catch does nothing, so the
         ' caller cannot tell a failure from "no mismatch".
         Dim id As String = ""
+        Dim reader As SqlDataReader = Nothing
         Try
             ' Only a Closed connection is opened. A connection in any other state is used as it
             ' is, and if ExecuteReader then fails, the result is an empty string.
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
-            Dim reader As SqlDataReader
             Dim cmd As SqlCommand = New SqlCommand
             cmd.CommandText = "Check_Mismatch_Data"
             cmd.CommandType = CommandType.StoredProcedure
@@ -326,6 +326,13 @@ Partial Public Class PRIRATEC_EntryTest
             End If
         Catch ex As Exception
 
+        Finally
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then
+                reader.Close()
+            End If
+            If conn.State <> ConnectionState.Closed Then
+                conn.Close()
+            End If
         End Try
         ' An empty string means no row, a NULL second column, or a swallowed exception. Callers
         ' should treat only non-empty values as a reported critical mismatch.
