@@ -301,29 +301,28 @@ Partial Public Class PRIRATEC_EntryTest
                     township = ddl_TownshipName.Text
                     subdivision = ddl_SubDiv.Text
                     premiseno = txt_PremiseNo.Text
-                    siteid = Replace(txt_SiteID.Text, "'", "''")
+                    siteid = txt_SiteID.Text
                     loa = ddl_LOA.Text
-                    linen = Replace(txt_LinenNo.Text, "'", "''")
+                    linen = txt_LinenNo.Text
                     mattype = ddl_MaterialType.Text
                     ridertype = ddl_RiserType.Text
                     gridcode = txt_GridCode.Text
                     typeservice = ddl_TypeService.Text
-                    install_Date = Replace(txt_SercviceDt.Text, "'", "''")
-                    ' VB's Replace returns Nothing for an empty input. This turns it back into "",
-                    ' because a parameter whose value is Nothing counts as not supplied to the
-                    ' procedure.
+                    install_Date = txt_SercviceDt.Text
+                    ' A value of Nothing is turned into "", because a parameter whose value is
+                    ' Nothing counts as not supplied to the procedure.
                     If install_Date Is Nothing Then
                         install_Date = ""
                     End If
 
                     statuss = ddl_Status.Text
 
-                    RegulatorDt = Replace(txt_RegulatorDt.Text, "'", "''")
+                    RegulatorDt = txt_RegulatorDt.Text
                     If RegulatorDt Is Nothing Then
                         RegulatorDt = ""
                     End If
 
-                    RetireDt = Replace(txt_RetireDt.Text, "'", "''")
+                    RetireDt = txt_RetireDt.Text
                     If RetireDt Is Nothing Then
                         RetireDt = ""
                     End If
@@ -368,26 +367,26 @@ Partial Public Class PRIRATEC_EntryTest
                     township = ddl_TownshipName2.Text
                     subdivision = ddl_SubDiv2.Text
                     premiseno = txt_PremiseNo2.Text
-                    siteid = Replace(txt_SiteID2.Text, "'", "''")
+                    siteid = txt_SiteID2.Text
                     loa = ddl_LOA2.Text
-                    linen = Replace(txt_LinenNo2.Text, "'", "''")
+                    linen = txt_LinenNo2.Text
                     mattype = ddl_MaterialType2.Text
                     ridertype = ddl_RiserType2.Text
                     gridcode = txt_GridCode2.Text
                     typeservice = ddl_TypeService2.Text
-                    install_Date = Replace(txt_SercviceDt2.Text, "'", "''")
+                    install_Date = txt_SercviceDt2.Text
                     If install_Date Is Nothing Then
                         install_Date = ""
                     End If
 
                     statuss = ddl_Status2.Text
 
-                    RegulatorDt = Replace(txt_RegulatorDt2.Text, "'", "''")
+                    RegulatorDt = txt_RegulatorDt2.Text
                     If RegulatorDt Is Nothing Then
                         RegulatorDt = ""
                     End If
 
-                    RetireDt = Replace(txt_RetireDt2.Text, "'", "''")
+                    RetireDt = txt_RetireDt2.Text
                     If RetireDt Is Nothing Then
                         RetireDt = ""
                     End If
