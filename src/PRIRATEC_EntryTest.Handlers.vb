@@ -7,7 +7,7 @@ Partial Public Class PRIRATEC_EntryTest
 
     Private Sub btn_GetAddress_Click(sender As Object, e As EventArgs) Handles btn_GetAddress.Click
         ' A previous file id of 0 means there is no earlier record, and nothing is queried.
-        Dim File_id As Integer = getprev_fileid(Me.txt_fileid.Text.Trim())
+        Dim File_id As Integer = getprev_fileid(Val(Me.txt_fileid.Text.Trim()))
         If (File_id = 0) Then
             MsgBox("No Previous Record available.", MsgBoxStyle.Information, "Rewind Data")
             Exit Sub
@@ -156,10 +156,21 @@ Partial Public Class PRIRATEC_EntryTest
 
     Private Sub btn_create_Click(sender As Object, e As EventArgs) Handles btn_create.Click
 
-        Dim max_duplicate As Integer = get_max_duplicate_records_allowed(txt_fileid.Text.Trim())
+        Dim fileIdValue As Integer
+        If Not Integer.TryParse(txt_fileid.Text.Trim(), fileIdValue) Then
+            MessageBox.Show("File ID or no of duplicate Numbers should be numeric.")
+            Exit Sub
+        End If
+        Dim max_duplicate As Integer = get_max_duplicate_records_allowed(fileIdValue)
         ' Empty text is reported the same way as a count below 1.
         If txt_nos.Text <> "" Then
-            If (CDbl(txt_nos.Text.Trim()) > max_duplicate Or CDbl(txt_nos.Text.Trim()) < 1) Then
+            Dim nosValue As Double
+            If Not Double.TryParse(txt_nos.Text.Trim(), nosValue) Then
+                MessageBox.Show("File ID or no of duplicate Numbers should be numeric.")
+                txt_nos.Focus()
+                Exit Sub
+            End If
+            If (nosValue > max_duplicate Or nosValue < 1) Then
                 MessageBox.Show("Duplicate image records could not be created less than 1 or more than " & max_duplicate & " nos")
                 txt_nos.Focus()
             Else
@@ -244,7 +255,7 @@ Partial Public Class PRIRATEC_EntryTest
                 ' The text is parsed under the current culture and rewritten as two-digit month
                 ' and day with a four-digit year. Empty text is skipped, so a cleared field is not
                 ' reported twice.
-                Dim newDate As Date = Format(CDate(txtbox.Text.Trim()), "MM/dd/yyyy")
+                Dim newDate As Date = CDate(txtbox.Text.Trim())
                 txtbox.Text = Format(newDate, "MM/dd/yyyy")
             Catch ex As Exception
                 MsgBox("Invalid Date Format.", MsgBoxStyle.Critical, "Date Exception")
@@ -384,7 +395,7 @@ Partial Public Class PRIRATEC_EntryTest
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         Finally
-            reader_MP.Close()
+            If reader_MP IsNot Nothing Then reader_MP.Close()
         End Try
 
         ' Reopen here because closing reader_MP in the Finally above also closed the connection
