@@ -145,6 +145,7 @@ Public Class ViewandGet_premise_PRIRATEC
         ' With no house number no search is run and the grid keeps its previous rows.
         If HOUSE_NO.Trim.Length = 0 Then
             Dim abc As String = ""
+            conn.Close()
             Exit Sub
         End If
         Dim reader As SqlDataReader = Nothing
@@ -180,6 +181,7 @@ Public Class ViewandGet_premise_PRIRATEC
             gdv_overall.Columns(8).Width = 60
             gdv_overall.Columns(9).Width = 60
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If conn.State <> ConnectionState.Closed Then
                 conn.Close()
