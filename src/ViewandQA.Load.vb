@@ -456,7 +456,7 @@ Partial Public Class ViewandQA
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
         ' Closing the reader also closes the connection, because the reader was opened with
@@ -480,7 +480,7 @@ Partial Public Class ViewandQA
 
     End Sub
     Private Function GeneratePreSignedURL(objectkey As String) As String
-        Dim s3 As Object, url As String = "", urlString As Object
+        Dim s3 As Object = Nothing, url As String = "", urlString As Object
         Try
 
 
@@ -495,8 +495,11 @@ Partial Public Class ViewandQA
 
             url = urlString
         Catch ex As Amazon.S3.AmazonS3Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If TypeOf s3 Is IDisposable Then DirectCast(s3, IDisposable).Dispose()
         End Try
         ' Returns an empty string when signing fails, so the browser is then asked to navigate to
         ' an empty address.
