@@ -27,6 +27,7 @@ Partial Public Class ViewandQA
         If (conn.State = ConnectionState.Closed) Then
             conn.Open()
         End If
+        Try
 
         Dim str As String = "SO_FrmQagetfiledata"
 
@@ -602,9 +603,11 @@ Partial Public Class ViewandQA
         ' The DataSet is released once the controls hold copies of its values, since no control is
         ' bound to it.
         ds.Dispose()
+        Finally
         If (conn.State = ConnectionState.Open) Then
             conn.Close()
         End If
+        End Try
     End Sub
 
 
