@@ -223,6 +223,7 @@ Public Class frm_Reassign_PRIRATEC
             rdr.Close()
 
         Catch ex As Exception
+            txt_cnt.Text = ""
         End Try
 
     End Sub
@@ -311,9 +312,9 @@ Public Class frm_Reassign_PRIRATEC
             cmd.Parameters.AddWithValue("@seq_no", ddl_drawer.SelectedValue)
             cmd.Parameters.AddWithValue("@assigned_user", ddl_AssignedTo.SelectedValue)
 
-            ' The trimmed text is sent as is. It is the same text that passed the range check
-            ' above.
-            cmd.Parameters.AddWithValue("@asscnt", txt_assignedcnt.Text.Trim)
+            ' The count converted above is sent. It is the same value that the range check
+            ' tested.
+            cmd.Parameters.AddWithValue("@asscnt", cnt)
             ' Records which logged-in user made the move.
             cmd.Parameters.AddWithValue("@assignby", commonUser.Common.uID)
             cmd.ExecuteNonQuery()
@@ -326,9 +327,10 @@ Public Class frm_Reassign_PRIRATEC
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            ' resetvalues may already have closed the connection, hence the state check.
+            If conn.State = ConnectionState.Open Then conn.Close()
         End Try
-        ' resetvalues may already have closed the connection, hence the state check.
-        If conn.State = ConnectionState.Open Then conn.Close()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
