@@ -77,6 +77,7 @@ Public Class frm_vwMsg
             grd_vwMsg.Columns(4).Width = 100
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         Finally
             ' Runs even when the fill fails, so conn is never left open.
