@@ -7,7 +7,7 @@ Partial Public Class ViewandQA
     ''' <summary>
     ''' Records the QA result for one file: the trimmed remark, the current user's ID and the file
     ''' ID. This method does not open conn, so the caller must open it before calling. Any exception
-    ''' is caught and dropped, and no message is shown.
+    ''' is caught and its message is shown to the user.
     ''' </summary>
     Private Sub update_fileid_status(ByVal file_id As String)
         Try
@@ -19,6 +19,7 @@ Partial Public Class ViewandQA
             cmd.Parameters.AddWithValue("@fileid", file_id)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
