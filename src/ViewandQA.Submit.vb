@@ -459,28 +459,27 @@ Partial Public Class ViewandQA
                 Township_Name = ddl_TownshipName.Text
                 subdivision = ddl_SubDiv.Text
                 PREMISE_NO = txt_PremiseNo.Text
-                Site_ID = Replace(txt_SiteID.Text, "'", "''")
+                Site_ID = txt_SiteID.Text
                 LOA = ddl_LOA.Text
-                Linen_Number = Replace(txt_LinenNo.Text, "'", "''")
+                Linen_Number = txt_LinenNo.Text
                 Material_Type = ddl_MaterialType.Text
                 Riser_Type = ddl_RiserType.Text
                 Grid_Code = txt_GridCode.Text
                 TypeOfService = ddl_TypeService.Text
-                date_installed = Replace(txt_SercviceDt.Text, "'", "''")
-                ' Replace returns Nothing for an empty box, and a parameter whose value is Nothing
-                ' is not sent, so the procedure would report it as missing. The Nothing check
-                ' sends an empty string instead.
+                date_installed = txt_SercviceDt.Text
+                ' A parameter whose value is Nothing is not sent, so the procedure would report it
+                ' as missing. The Nothing check sends an empty string instead.
                 If date_installed Is Nothing Then
                     date_installed = ""
                 End If
 
                 Status = ddl_Status.Text
-                Regulator_install_Dt = Replace(txt_RegulatorDt.Text, "'", "''")
+                Regulator_install_Dt = txt_RegulatorDt.Text
                 If Regulator_install_Dt Is Nothing Then
                     Regulator_install_Dt = ""
                 End If
 
-                DATE_ABANDON = Replace(txt_RetireDt.Text, "'", "''")
+                DATE_ABANDON = txt_RetireDt.Text
                 If DATE_ABANDON Is Nothing Then
                     DATE_ABANDON = ""
                 End If
@@ -523,23 +522,23 @@ Partial Public Class ViewandQA
                 Township_Name = ddl_TownshipName2.Text
                 subdivision = ddl_SubDiv2.Text
                 PREMISE_NO = txt_PremiseNo2.Text
-                Site_ID = Replace(txt_SiteID2.Text, "'", "''")
+                Site_ID = txt_SiteID2.Text
                 LOA = ddl_LOA2.Text
-                Linen_Number = Replace(txt_LinenNo2.Text, "'", "''")
+                Linen_Number = txt_LinenNo2.Text
                 Material_Type = ddl_MaterialType2.Text
                 Riser_Type = ddl_RiserType2.Text
                 Grid_Code = txt_GridCode2.Text
                 TypeOfService = ddl_TypeService2.Text
-                date_installed = Replace(txt_SercviceDt2.Text, "'", "''")
+                date_installed = txt_SercviceDt2.Text
                 If date_installed Is Nothing Then
                     date_installed = ""
                 End If
                 Status = ddl_Status2.Text
-                Regulator_install_Dt = Replace(txt_RegulatorDt2.Text, "'", "''")
+                Regulator_install_Dt = txt_RegulatorDt2.Text
                 If Regulator_install_Dt Is Nothing Then
                     Regulator_install_Dt = ""
                 End If
-                DATE_ABANDON = Replace(txt_RetireDt2.Text, "'", "''")
+                DATE_ABANDON = txt_RetireDt2.Text
                 If DATE_ABANDON Is Nothing Then
                     DATE_ABANDON = ""
                 End If
