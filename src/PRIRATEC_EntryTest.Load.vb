@@ -41,19 +41,20 @@ Partial Public Class PRIRATEC_EntryTest
 
     ''' <summary>
     ''' Returns a time-limited GET link for objectkey in bucketName. If building the client or
-    ''' signing throws, both catch blocks swallow the error and the result is an empty string, so
-    ''' callers must treat an empty result as "no link".
+    ''' signing throws, the error is shown and the result is an empty string, so callers must
+    ''' treat an empty result as "no link".
     ''' </summary>
     Private Function GeneratePreSignedURL(ByVal objectkey As String) As String
         'http://docs.aws.amazon.com/AmazonS3/latest/dev/ShareObjectPreSignedURLDotNetSDK.html
         'http://dotnet.awsblog.com/post/Tx3U92N7WYLUNDF/Generate-Pre-signed-URL-for-Amazon-S3-Upload
 
         Dim urlString As String = ""
+        Dim s3Client As Object = Nothing
 
         Try
             ' Typed As Object, so GetPreSignedURL below is bound at run time, and its string
             ' result is assigned straight to urlString.
-            Dim s3Client As Object = New AmazonS3Client(awsKeyId, awsSecretKey, bucketRegion)
+            s3Client = New AmazonS3Client(awsKeyId, awsSecretKey, bucketRegion)
 
             ' Links expire 15 minutes after this call. The expiry is computed from UtcNow, so the
             ' local time zone does not shift it.
@@ -64,7 +65,11 @@ Partial Public Class PRIRATEC_EntryTest
             urlString = response
 
         Catch amazonS3Exception As AmazonS3Exception
+            MessageBox.Show(amazonS3Exception.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If TypeOf s3Client Is IDisposable Then DirectCast(s3Client, IDisposable).Dispose()
         End Try
 
         Return urlString

@@ -32,8 +32,9 @@ Public Class frm_quickview
         If dr1.Read Then
             Me.txt_fileid.Text = CStr(CInt(dr1(0).ToString))
             Me.txt_filedesc.Text = dr1(1).ToString
-            Dim s3Client As New AmazonS3Client(awsKeyId, awsSecretKey, bucketRegion)
-            wbr_awsfiles.Navigate(s3Client.GetPreSignedURL(New GetPreSignedUrlRequest With {.BucketName = bucketName, .Key = txt_filedesc.Text, .Expires = DateTime.UtcNow.AddMinutes(15)}))
+            Using s3Client As New AmazonS3Client(awsKeyId, awsSecretKey, bucketRegion)
+                wbr_awsfiles.Navigate(s3Client.GetPreSignedURL(New GetPreSignedUrlRequest With {.BucketName = bucketName, .Key = txt_filedesc.Text, .Expires = DateTime.UtcNow.AddMinutes(15)}))
+            End Using
         End If
         dr1.Close()
     End Sub
