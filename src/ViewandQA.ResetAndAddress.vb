@@ -411,19 +411,15 @@ Partial Public Class ViewandQA
             If cnt > 1 Then
                 ret = ""
                 MsgBox("Multiple Address, Choose correct city .", MsgBoxStyle.Information, "Address Exception")
-                ' Two rows were already consumed by the loop, so this Read succeeds only when a
-                ' third row exists. Only then is the city list refilled. For example, 2 matches
-                ' give the message alone, and 3 matches also refilter the list.
-                If dr.Read() Then
-                    filter_cities(cityname)
-                End If
+                ' The city list is refilled for the user to choose from.
+                dr.Close()
+                filter_cities(cityname)
 
             End If
         Else
             ret = ""
-            If dr.Read() Then
-                filter_cities("SO_frmQaGetcombovalue")
-            End If
+            dr.Close()
+            filter_cities("SO_frmQaGetcombovalue")
             MsgBox("Address does not matches. Check it again.", MsgBoxStyle.Information, "Address Exception")
         End If
 
