@@ -179,6 +179,7 @@ Public Class Get_premisePRIRATEC
         ' With a blank house number no search runs and the grid keeps its earlier rows.
         If HOUSE_NO.Trim.Length = 0 Then
             Dim premiseno As String = ""
+            conn.Close()
             Exit Sub
         End If
         Dim sqldr As SqlDataReader = Nothing
@@ -214,6 +215,7 @@ Public Class Get_premisePRIRATEC
             gdv_overall.Columns(9).Width = 60
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If (conn.State <> ConnectionState.Closed) Then
                 conn.Close()

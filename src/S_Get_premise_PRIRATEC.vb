@@ -149,6 +149,7 @@ Public Class S_Get_premise_PRIRATEC
 
         ' Without a house number no search runs, and the grid keeps its earlier results.
         If HOUSE_NO.Trim.Length = 0 Then
+            conn.Close()
             Return
         End If
         Dim cmd As SqlCommand = Nothing
@@ -186,6 +187,7 @@ Public Class S_Get_premise_PRIRATEC
             gdv_overall.Columns(9).Width = 60
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Try
         Finally
             If conn.State <> ConnectionState.Closed Then
