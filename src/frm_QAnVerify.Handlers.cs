@@ -12,8 +12,8 @@ namespace Service_Order_DRATAVIO
     {
         /// <summary>
         /// Marks the file using the pass comment and the current user. The connection is neither
-        /// opened nor closed here, so the caller must leave it open. Any failure is discarded
-        /// without a message.
+        /// opened nor closed here, so the caller must leave it open. Any failure is shown in a
+        /// message.
         /// </summary>
         private void update_fileid_status(string file_id)
         {
@@ -34,6 +34,7 @@ namespace Service_Order_DRATAVIO
             {
                 ProjectData.SetProjectError(exception1);
                 Exception exception = exception1;
+                MessageBox.Show(exception.Message, this.Text, MessageBoxButtons.OK, MessageBoxIcon.Error);
                 ProjectData.ClearProjectError();
             }
             if (this.rbt_qa.Checked)
