@@ -123,6 +123,22 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Public Sub Without_a_card_navigation_create_and_get_address_tell_why()
+        Db.Exec("update files set assigned_to = null where file_id between 9401 and 9403")
+        Using d As New Dialogs With {.Answer = "OK"}
+            Dim f = Open()
+            f.btn_next.PerformClick()
+            f.btn_first.PerformClick()
+            f.txt_nos.Text = "2"
+            f.btn_create.PerformClick()
+            f.btn_GetAddress.PerformClick()
+            Assert.Equal({"No file assigned to you, Contact system admin !!! ", "No More image files available.",
+                          "Are you sure, you want to go to first record?", "No More image files available.",
+                          "File ID or no of duplicate Numbers should be numeric.", "No Previous Record available."}, d.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Submit_refuses_a_card_without_its_required_fields()
         Dim f = Open()
         Key(f)
@@ -323,6 +339,24 @@ Public Class EntryTests
             Assert.Equal({"Address does not matches. Check it again.", "Multiple Address, Choose correct city ."}, d.Messages)
         End Using
         Assert.Equal("", f.txt_PremiseNo.Text)
+    End Sub
+
+    <Fact>
+    Public Sub An_ambiguous_or_unknown_address_clears_the_city_and_refills_its_list()
+        Dim f = Open()
+        Using d As New Dialogs With {.Answer = "OK"}
+            f.txt_StreetNo.Text = "42"
+            f.ddl_StreetName.Text = "ELM"
+            f.ddl_Type.Text = "AVE"
+            Screens.Raise(f, "ddl_Type_Leave")
+            Assert.Equal("", f.ddl_CityName.Text)
+            Assert.Contains("LAKEVIEW", f.ddl_CityName.Items.Cast(Of DataRowView).Select(Function(r) CStr(r("t_values"))))
+            f.ddl_CityName.Text = "RIVERTON"
+            f.txt_StreetNo.Text = "43"
+            Screens.Raise(f, "ddl_Type_Leave")
+            Assert.Equal({"Multiple Address, Choose correct city .", "Address does not matches. Check it again."}, d.Messages)
+        End Using
+        Assert.Equal({"", ""}, {f.txt_PremiseNo.Text, f.ddl_CityName.Text})
     End Sub
 
     <Fact>
