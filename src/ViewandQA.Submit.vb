@@ -95,7 +95,7 @@ Partial Public Class ViewandQA
     ''' </summary>
     Public Function getprev_fileid(ByVal file_id As Integer, ByVal QAtype As Integer, ByVal UID As Integer)
 
-        If conn.State = 0 Then
+        If conn.State = ConnectionState.Closed Then
             conn.Open()
         End If
         Dim userid As Integer = 1
@@ -128,7 +128,7 @@ Partial Public Class ViewandQA
     ''' </summary>
     Public Function getnext_fileid(ByVal file_id As Integer, ByVal QAtype As Integer, ByVal UID As Integer)
 
-        If conn.State = 0 Then
+        If conn.State = ConnectionState.Closed Then
             conn.Open()
         End If
         Dim userid As Integer = 1
@@ -258,7 +258,7 @@ Partial Public Class ViewandQA
 
         Dim return_value As Boolean = False
         Dim objReader As SqlDataReader = Nothing
-        If conn.State = 0 Then
+        If conn.State = ConnectionState.Closed Then
             conn.Open()
         End If
         Dim cmd As New SqlCommand
@@ -283,7 +283,7 @@ Partial Public Class ViewandQA
             return_value = False
         End If
         objReader.Close()
-        If conn.State = 1 Then
+        If conn.State = ConnectionState.Open Then
             conn.Close()
         End If
         Return return_value
@@ -292,7 +292,7 @@ Partial Public Class ViewandQA
     ''btn_submit_Click
     Private Sub btn_submit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_submit.Click
 
-        If conn.State = 0 Then
+        If conn.State = ConnectionState.Closed Then
             conn.Open()
         End If
 
@@ -308,7 +308,7 @@ Partial Public Class ViewandQA
             End If
             ' get_submitted_flag reads with CommandBehavior.CloseConnection and then closes the
             ' connection, so it has to be reopened here before the update runs on it.
-            If conn.State = 0 Then
+            If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
             Dim str_dataEntry As String = ""
@@ -703,7 +703,7 @@ Partial Public Class ViewandQA
             ' loaded with Go, Previous or Next.
             txt_fileid.Text = ""
             resetfiledata()
-            If conn.State = 1 Then
+            If conn.State = ConnectionState.Open Then
                 conn.Close()
             End If
 
