@@ -371,9 +371,8 @@ Partial Public Class ViewandQA
 
         '*** If there is no city name in the selected address then weh have to choose the city by filter the citynames of particular address.
         '*** some time same address and premise no may exist in different cities. so we have to filter the city based on zipcode from selected address and changes to respective city.
-        Dim cityname As String
-        ' This holds the name of the procedure used to refill the city list, not a city.
-        cityname = "SO_FrmQagettownname"
+        Dim storedproc As String
+        storedproc = "SO_FrmQagettownname"
 
         cmd = New SqlCommand("Get_premise_no", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -413,7 +412,7 @@ Partial Public Class ViewandQA
                 MsgBox("Multiple Address, Choose correct city .", MsgBoxStyle.Information, "Address Exception")
                 ' The city list is refilled for the user to choose from.
                 dr.Close()
-                filter_cities(cityname)
+                filter_cities(storedproc)
 
             End If
         Else
