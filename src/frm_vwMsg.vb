@@ -45,7 +45,7 @@ Public Class frm_vwMsg
         Dim sp As String
         Dim adapter As SqlClient.SqlDataAdapter
         Dim sql, nodeid1 As String
-        Dim dsT6 As DataSet
+        Dim dsRemarks As DataSet
         Dim cod, dbcod As String
         Try
             cod = ""
@@ -58,15 +58,13 @@ Public Class frm_vwMsg
                 conn.Open()
             End If
             sp = "Service_card_remark"
-            command1 = New SqlClient.SqlCommand
-            command1 = Nothing
             command1 = New SqlClient.SqlCommand(sp, conn)
             command1.CommandType = CommandType.StoredProcedure
             command1.Parameters.AddWithValue("@file_id", file_id)
-            dsT6 = New DataSet
+            dsRemarks = New DataSet
             adapter = New SqlClient.SqlDataAdapter(command1)
-            adapter.Fill(dsT6)
-            grd_vwMsg.DataSource = dsT6.Tables(0)
+            adapter.Fill(dsRemarks)
+            grd_vwMsg.DataSource = dsRemarks.Tables(0)
             ' These indexes expect the procedure to return at least five columns; the first is
             ' hidden.
             grd_vwMsg.Columns(0).Visible = False
