@@ -178,7 +178,6 @@ Public Class Get_premisePRIRATEC
 
         ' With a blank house number no search runs and the grid keeps its earlier rows.
         If HOUSE_NO.Trim.Length = 0 Then
-            Dim premiseno As String = ""
             conn.Close()
             Exit Sub
         End If

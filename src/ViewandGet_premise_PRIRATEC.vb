@@ -144,7 +144,6 @@ Public Class ViewandGet_premise_PRIRATEC
         End If
         ' With no house number no search is run and the grid keeps its previous rows.
         If HOUSE_NO.Trim.Length = 0 Then
-            Dim abc As String = ""
             conn.Close()
             Exit Sub
         End If

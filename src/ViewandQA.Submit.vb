@@ -386,8 +386,6 @@ Partial Public Class ViewandQA
             Dim cmd As SqlClient.SqlCommand = Nothing
             Dim Proc As String = "Update_Data"
 
-            Dim Proc_a As String = ""
-
             Dim file_id As Integer
             Dim file_name As String = ""
             Dim file_type As String = ""

@@ -44,13 +44,8 @@ Public Class frm_vwMsg
         Dim command1 As SqlClient.SqlCommand
         Dim sp As String
         Dim adapter As SqlClient.SqlDataAdapter
-        Dim sql, nodeid1 As String
         Dim dsRemarks As DataSet
-        Dim cod, dbcod As String
         Try
-            cod = ""
-            dbcod = ""
-            sql = ""
             ' dr1 was opened with CloseConnection, so closing it here also closes conn; the check
             ' below reopens it for the remark query.
             dr1.Close()
