@@ -303,7 +303,6 @@ Partial Public Class PRIRATEC_EntryTest
             cmd.Parameters.AddWithValue("MAIN_TYPE", MAIN_TYPE)
             cmd.Parameters.AddWithValue("PIPE_SIZE", PIPE_SIZE)
             cmd.Parameters.AddWithValue("MAIN_SIZE", MAIN_SIZE)
-            reader = Nothing
             ' CloseConnection ties the connection's lifetime to this reader, so closing the reader
             ' also closes conn.
             reader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
