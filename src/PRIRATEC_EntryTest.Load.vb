@@ -314,22 +314,11 @@ Partial Public Class PRIRATEC_EntryTest
                 Grid_Code = txt_GridCode.Text
                 TypeOfService = ddl_TypeService.Text
                 date_installed = txt_SercviceDt.Text
-                ' A value of Nothing is turned into "", because a parameter whose value is
-                ' Nothing counts as not supplied to the procedure.
-                If date_installed Is Nothing Then
-                    date_installed = ""
-                End If
 
                 Status = ddl_Status.Text
                 Regulator_install_Dt = txt_RegulatorDt.Text
-                If Regulator_install_Dt Is Nothing Then
-                    Regulator_install_Dt = ""
-                End If
 
                 DATE_ABANDON = txt_RetireDt.Text
-                If DATE_ABANDON Is Nothing Then
-                    DATE_ABANDON = ""
-                End If
 
                 remark = txt_Remarks11.Text
                 Development = txt_Development.Text
@@ -385,21 +374,11 @@ Partial Public Class PRIRATEC_EntryTest
                 Grid_Code = txt_GridCode2.Text
                 TypeOfService = ddl_TypeService2.Text
                 date_installed = txt_SercviceDt2.Text
-                ' Same guard against Nothing as the Service Record branch.
-                If date_installed Is Nothing Then
-                    date_installed = ""
-                End If
 
                 Status = ddl_Status2.Text
                 Regulator_install_Dt = txt_RegulatorDt2.Text
-                If Regulator_install_Dt Is Nothing Then
-                    Regulator_install_Dt = ""
-                End If
 
                 DATE_ABANDON = txt_RetireDt2.Text
-                If DATE_ABANDON Is Nothing Then
-                    DATE_ABANDON = ""
-                End If
 
                 remark = txt_Remarks2.Text
 

@@ -309,23 +309,12 @@ Partial Public Class PRIRATEC_EntryTest
                     gridcode = txt_GridCode.Text
                     typeservice = ddl_TypeService.Text
                     install_Date = txt_SercviceDt.Text
-                    ' A value of Nothing is turned into "", because a parameter whose value is
-                    ' Nothing counts as not supplied to the procedure.
-                    If install_Date Is Nothing Then
-                        install_Date = ""
-                    End If
 
                     statuss = ddl_Status.Text
 
                     RegulatorDt = txt_RegulatorDt.Text
-                    If RegulatorDt Is Nothing Then
-                        RegulatorDt = ""
-                    End If
 
                     RetireDt = txt_RetireDt.Text
-                    If RetireDt Is Nothing Then
-                        RetireDt = ""
-                    End If
 
                     remarks = txt_Remarks11.Text
                     development = txt_Development.Text
@@ -375,21 +364,12 @@ Partial Public Class PRIRATEC_EntryTest
                     gridcode = txt_GridCode2.Text
                     typeservice = ddl_TypeService2.Text
                     install_Date = txt_SercviceDt2.Text
-                    If install_Date Is Nothing Then
-                        install_Date = ""
-                    End If
 
                     statuss = ddl_Status2.Text
 
                     RegulatorDt = txt_RegulatorDt2.Text
-                    If RegulatorDt Is Nothing Then
-                        RegulatorDt = ""
-                    End If
 
                     RetireDt = txt_RetireDt2.Text
-                    If RetireDt Is Nothing Then
-                        RetireDt = ""
-                    End If
 
                     remarks = txt_Remarks2.Text
                     ruralroute = txt_RuralRoute2.Text

@@ -465,22 +465,11 @@ Partial Public Class ViewandQA
                 Grid_Code = txt_GridCode.Text
                 TypeOfService = ddl_TypeService.Text
                 date_installed = txt_SercviceDt.Text
-                ' A parameter whose value is Nothing is not sent, so the procedure would report it
-                ' as missing. The Nothing check sends an empty string instead.
-                If date_installed Is Nothing Then
-                    date_installed = ""
-                End If
 
                 Status = ddl_Status.Text
                 Regulator_install_Dt = txt_RegulatorDt.Text
-                If Regulator_install_Dt Is Nothing Then
-                    Regulator_install_Dt = ""
-                End If
 
                 DATE_ABANDON = txt_RetireDt.Text
-                If DATE_ABANDON Is Nothing Then
-                    DATE_ABANDON = ""
-                End If
                 remark = txt_Remarks.Text
                 RuralRoute = txt_RuralRoute.Text
                 ServiceSketch = ddl_ServiceSketch.Text
@@ -528,18 +517,9 @@ Partial Public Class ViewandQA
                 Grid_Code = txt_GridCode2.Text
                 TypeOfService = ddl_TypeService2.Text
                 date_installed = txt_SercviceDt2.Text
-                If date_installed Is Nothing Then
-                    date_installed = ""
-                End If
                 Status = ddl_Status2.Text
                 Regulator_install_Dt = txt_RegulatorDt2.Text
-                If Regulator_install_Dt Is Nothing Then
-                    Regulator_install_Dt = ""
-                End If
                 DATE_ABANDON = txt_RetireDt2.Text
-                If DATE_ABANDON Is Nothing Then
-                    DATE_ABANDON = ""
-                End If
                 remark = txt_Remarks2.Text
                 RuralRoute = txt_RuralRoute2.Text
                 ZipCode = txt_zipcode2.Text
