@@ -314,18 +314,11 @@ Partial Public Class PRIRATEC_EntryTest
             Else
                 id = ""
             End If
-            ' Because of CloseConnection, this also closes conn. Without that, the connection
-            ' would stay open after every call.
-            reader.Close()
-
-            ' On the normal path the connection is already closed by reader.Close, so this only
-            ' acts if the state is still Open.
-            If conn.State = ConnectionState.Open Then
-                conn.Close()
-            End If
         Catch ex As Exception
 
         Finally
+            ' Runs on success and on failure. Because of CloseConnection, closing the reader also
+            ' closes conn; the state check covers a failure before the reader was opened.
             If reader IsNot Nothing AndAlso Not reader.IsClosed Then
                 reader.Close()
             End If
