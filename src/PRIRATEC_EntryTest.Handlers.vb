@@ -182,7 +182,7 @@ Partial Public Class PRIRATEC_EntryTest
                     Dim Nos As Integer
 
                     Try
-                        Fileid = CInt(txt_fileid.Text.Trim())
+                        Fileid = fileIdValue
                         Nos = CInt(txt_nos.Text.Trim())
                     Catch ex As Exception
                         MessageBox.Show("File ID or no of duplicate Numbers should be numeric.")
