@@ -64,8 +64,6 @@ Partial Public Class PRIRATEC_EntryTest
 
             urlString = response
 
-        Catch amazonS3Exception As AmazonS3Exception
-            MessageBox.Show(amazonS3Exception.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally

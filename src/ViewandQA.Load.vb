@@ -494,8 +494,6 @@ Partial Public Class ViewandQA
 
 
             url = urlString
-        Catch ex As Amazon.S3.AmazonS3Exception
-            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
