@@ -601,12 +601,15 @@ Partial Public Class PRIRATEC_EntryTest
             da.Fill(ds)
             ' Binding replaces the whole list. The result must contain a street_nm column, because
             ' it is used as both the display and the value member.
+            Dim typed As String = comboField.Text
             comboField.DataSource = ds.Tables(0)
             comboField.DisplayMember = "street_nm"
             comboField.ValueMember = "street_nm"
             ' Binding a data source selects the first item; resetting the index keeps any street
-            ' name from being picked for the user.
+            ' name from being picked for the user, and the street name already in the box is put
+            ' back, so entering the box does not wipe it.
             comboField.SelectedIndex = -1
+            comboField.Text = typed
 
 
         Catch ex As Exception

@@ -56,12 +56,14 @@ Partial Public Class ViewandQA
 
             ' The first result set of the procedure supplies the rows. If the procedure returns
             ' none, Tables(0) throws and the Catch shows the message.
+            Dim typed As String = comboField.Text
             comboField.DataSource = ds.Tables(0)
             comboField.DisplayMember = "street_nm"
             comboField.ValueMember = "street_nm"
             ' Binding selects the first row by default. -1 clears that so no street is chosen
-            ' until the user picks one.
+            ' until the user picks one; the street name already in the box is then put back.
             comboField.SelectedIndex = -1
+            comboField.Text = typed
 
 
         Catch ex As Exception

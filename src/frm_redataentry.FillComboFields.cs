@@ -267,10 +267,13 @@ namespace Service_Order_DRATAVIO
                 ds.Tables.Clear();
                 System.Data.SqlClient.SqlDataAdapter adapter = new System.Data.SqlClient.SqlDataAdapter(cmd);
                 adapter.Fill(ds);
+                // The street name already in the box is kept: rebinding the list would clear it.
+                string typed = comboField.Text;
                 comboField.DataSource = ds.Tables[0];
                 comboField.DisplayMember = "street_nm";
                 comboField.ValueMember = "street_nm";
                 comboField.SelectedIndex = -1;
+                comboField.Text = typed;
             }
             catch (System.Exception ex)
             {

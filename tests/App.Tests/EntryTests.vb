@@ -318,6 +318,7 @@ Public Class EntryTests
         Screens.Raise(f, "ddl_Prefix_Leave")
         Assert.Equal({"MAIN"}, f.ddl_StreetName.Items.Cast(Of DataRowView).Select(Function(r) CStr(r("street_nm"))).ToArray())
         f.ddl_StreetName.Text = "MAIN"
+        Screens.Raise(f, "ddl_StreetName_Enter")
         Screens.Raise(f, "ddl_StreetName_Leave")
         Assert.Equal("ST", f.ddl_Type.Text)
         Screens.Raise(f, "ddl_Type_Leave")

@@ -146,6 +146,7 @@ Public Class ViewandQATests
         Dim f = OpenCard("9501")
         f.txt_StreetNo.Text = "951"
         f.ddl_StreetName.Text = "ZQ ROAD"
+        Screens.Raise(f, "ddl_StreetName_Enter")
         f.ddl_Type.Text = "RD"
         Using d As New Dialogs
             Screens.Raise(f, "ddl_Type_Leave")

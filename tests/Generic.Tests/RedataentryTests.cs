@@ -203,6 +203,7 @@ public class RedataentryTests : IDisposable
             f.cmb_formtype.Text = "ORIGINAL-R";
             f.txt_r_add1.Text = "12";
             f.cmb_r_add3.Text = "RDMAIN";
+            Screens.Raise(f, "cmb_r_add3_Enter");
             Screens.Raise(f, "cmb_r_add3_Leave");
             Assert.Equal("ST", f.cmb_r_add4.Text);
             Screens.Raise(f, "cmb_r_add4_Leave");
