@@ -69,9 +69,9 @@ Public Class frm_manualpopup
     End Sub
 
     Private Sub txt_fileid_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_fileid.KeyPress
-        ' Only backspace (8) and digits (48-57) are accepted as typed keys; Enter (13) is rejected
-        ' too.
-        If Asc(e.KeyChar) <> 8 Then
+        ' Only backspace (8), Enter (13), which puts the next id on its own line, and digits
+        ' (48-57) are accepted as typed keys.
+        If Asc(e.KeyChar) <> 8 And Asc(e.KeyChar) <> 13 Then
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = True
             End If

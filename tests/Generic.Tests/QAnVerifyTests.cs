@@ -270,6 +270,9 @@ public class QAnVerifyTests : IDisposable
             var main = Application.OpenForms.OfType<frm_main>().Last();
             main.Controls[0].Controls.OfType<Button>().First(b => b.Text == "Manual QA").PerformClick();
             var popup = Application.OpenForms.OfType<frm_manualpopup>().Single();
+            var enter = new KeyPressEventArgs('\r'); // Enter puts the next id on its own line
+            Screens.Raise(popup, "txt_fileid_KeyPress", enter);
+            Assert.False(enter.Handled);
             popup.Controls.Find("txt_fileid", true).Single().Text = ids;
             ((Button)popup.Controls.Find("btn_add", true).Single()).PerformClick();
         };
